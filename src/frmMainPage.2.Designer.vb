@@ -1,0 +1,62 @@
+Partial Class frmMainPage
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents FrameH2GPLoc As System.Windows.Forms.GroupBox
+    Public WithEvents FrameH2StoreMethod As System.Windows.Forms.GroupBox
+    Public WithEvents FrameH2TransType As System.Windows.Forms.GroupBox
+    Public WithEvents FrameFacilitySelection As System.Windows.Forms.GroupBox
+    Public WithEvents FrameFinDetails As System.Windows.Forms.GroupBox
+    Public WithEvents FrameIntBorro As System.Windows.Forms.GroupBox
+    Public WithEvents TxtBorrowInt As System.Windows.Forms.TextBox
+    Public WithEvents cmdHlpFin As System.Windows.Forms.Button
+    Public WithEvents TxtInflR As System.Windows.Forms.TextBox
+    Public WithEvents TxtRealDiscR As System.Windows.Forms.TextBox
+    Public WithEvents FrameDbtEqt As System.Windows.Forms.GroupBox
+    Public WithEvents TxtDbt As System.Windows.Forms.TextBox
+    Public WithEvents TxtEqt As System.Windows.Forms.TextBox
+    Public WithEvents FrameTaxRate As System.Windows.Forms.GroupBox
+    Public WithEvents TxtTaxRate As System.Windows.Forms.TextBox
+    Public WithEvents FrameDepPeriod As System.Windows.Forms.GroupBox
+    Public WithEvents TxtDepPeriod As System.Windows.Forms.TextBox
+    Public WithEvents lblInflR As System.Windows.Forms.Label
+    Public WithEvents lblRealDiscR As System.Windows.Forms.Label
+    Public WithEvents CmdStoreCase As System.Windows.Forms.Button
+    Public WithEvents CmdGoPrevious As System.Windows.Forms.Button
+    Public WithEvents FrameTPs As System.Windows.Forms.GroupBox
+    Public WithEvents cmdHlpTP As System.Windows.Forms.Button
+    Public WithEvents CmdAdvIP_TP As System.Windows.Forms.Button
+    Public WithEvents FrameTPOp As System.Windows.Forms.GroupBox
+    Public WithEvents TxtTPOp As System.Windows.Forms.TextBox
+    Public WithEvents FrameTPConst As System.Windows.Forms.GroupBox
+    Public WithEvents TxtTPConst As System.Windows.Forms.TextBox
+    Public WithEvents CmdQuickEst As System.Windows.Forms.Button
+    Friend WithEvents LblNote As System.Windows.Forms.Label
+    Friend WithEvents FGDetNPP As System.Windows.Forms.DataGridView
+    Friend WithEvents FGDetH2G As System.Windows.Forms.DataGridView
+    Friend WithEvents FGDetH2S As System.Windows.Forms.DataGridView
+    Friend WithEvents FGDetH2T As System.Windows.Forms.DataGridView
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+
+    Friend WithEvents CMDCaseOpen As System.Windows.Forms.OpenFileDialog
+    Public WithEvents FrameResults As System.Windows.Forms.GroupBox
+    Public WithEvents cmdHlpRes As System.Windows.Forms.Button
+    Public WithEvents cmdReport As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Public WithEvents cmdGoUp As System.Windows.Forms.Button
+    Public WithEvents PieChart As System.Windows.Forms.PictureBox
+    Public WithEvents FrameL2Legend As System.Windows.Forms.GroupBox
+    Friend WithEvents FGFacilityCost As System.Windows.Forms.DataGridView
+    Public WithEvents FrameL1Legend As System.Windows.Forms.GroupBox
+    Public WithEvents lblH2Cost As System.Windows.Forms.Label
+    Friend WithEvents PBL1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PBL2 As System.Windows.Forms.PictureBox
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents CMDCaseSave As System.Windows.Forms.SaveFileDialog
+    Public WithEvents FrameROE As System.Windows.Forms.GroupBox
+    Public WithEvents lblROE As System.Windows.Forms.Label
+    Public WithEvents TxtROE As System.Windows.Forms.TextBox
+    Public WithEvents ChkRealRates As System.Windows.Forms.CheckBox
+    Friend WithEvents lblEffNPP As System.Windows.Forms.Label
+    Friend WithEvents lblEffH2GP As System.Windows.Forms.Label
+End Class
