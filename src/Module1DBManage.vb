@@ -26,7 +26,7 @@ L0:
     ''' </summary>
     Public Sub Read_Currency_Types()
         Dim i As Short
-        If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\CurList.dbf ") Then
+        If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\CurList.dbf") Then
 
             On Error GoTo L0
             FileOpen(1, My.Application.Info.DirectoryPath & "\CurList.dbf", OpenMode.Input)

@@ -444,7 +444,7 @@ Module Module1MainPage
          .LblNote.Height = (28 * SFV)
          ' Fonts use the smaller of SFH and SFV so text fits both ways. SFH 1.2 with SFV 0.8 gives
          ' 8.25 * 0.8 = 6.6 pt.
-         .LblNote.Font = New Drawing.Font(.LblNote.Font.Name, 8.25 * Math.Min(SFH, SFV), .LblNote.Font.Style)
+         .LblNote.Font = New Drawing.Font(.LblNote.Font.Name, CSng(8.25 * Math.Min(SFH, SFV)), .LblNote.Font.Style)
 
          For i = 0 To .FGDetH2G.RowCount - 1
             .FGDetH2G.Item(2, i).Value = "Edit"
@@ -457,7 +457,7 @@ Module Module1MainPage
 
          For i = 0 To .FGDetH2G.ColumnCount - 1
             For j = 0 To .FGDetH2G.RowCount - 1
-               .FGDetH2G.Item(i, j).Style.Font = New Drawing.Font(.FGDetH2G.Font.Name, 8.25 * Math.Min(SFH, SFV), .FGDetH2G.Font.Style)
+               .FGDetH2G.Item(i, j).Style.Font = New Drawing.Font(.FGDetH2G.Font.Name, CSng(8.25 * Math.Min(SFH, SFV)), .FGDetH2G.Font.Style)
             Next j
          Next i
       End With
@@ -563,7 +563,7 @@ Module Module1MainPage
 
          For i = 0 To .FGDetH2S.ColumnCount - 1
             For j = 0 To .FGDetH2S.RowCount - 1
-               .FGDetH2S.Item(i, j).Style.Font = New Drawing.Font(.FGDetH2S.Font.Name, 8.25 * Math.Min(SFH, SFV), .FGDetH2S.Font.Style)
+               .FGDetH2S.Item(i, j).Style.Font = New Drawing.Font(.FGDetH2S.Font.Name, CSng(8.25 * Math.Min(SFH, SFV)), .FGDetH2S.Font.Style)
             Next j
          Next i
 
@@ -654,7 +654,7 @@ Module Module1MainPage
 
          For i = 0 To .FGDetH2T.ColumnCount - 1
             For j = 0 To .FGDetH2T.RowCount - 1
-               .FGDetH2T.Item(i, j).Style.Font = New Drawing.Font(.FGDetH2T.Font.Name, 8.25 * Math.Min(SFH, SFV), .FGDetH2T.Font.Style)
+               .FGDetH2T.Item(i, j).Style.Font = New Drawing.Font(.FGDetH2T.Font.Name, CSng(8.25 * Math.Min(SFH, SFV)), .FGDetH2T.Font.Style)
             Next j
          Next i
       End With
@@ -755,7 +755,7 @@ Module Module1MainPage
 
          For i = 0 To .FGDetNPP.ColumnCount - 1
             For j = 0 To .FGDetNPP.RowCount - 1
-               .FGDetNPP.Item(i, j).Style.Font = New Drawing.Font(.FGDetNPP.Font.Name, 8.25 * Math.Min(SFH, SFV), .FGDetNPP.Font.Style)
+               .FGDetNPP.Item(i, j).Style.Font = New Drawing.Font(.FGDetNPP.Font.Name, CSng(8.25 * Math.Min(SFH, SFV)), .FGDetNPP.Font.Style)
             Next j
          Next i
 

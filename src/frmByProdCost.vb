@@ -180,7 +180,7 @@ Public Class frmByProdCost
 
         'Command button '-------------------------
         With cmdAdd
-            .Font = New Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             .Width = CInt(294 * SFH)
             .Height = CInt(25 * SFV)
         End With
@@ -188,7 +188,7 @@ Public Class frmByProdCost
 
         'Label'-----------------------------------
         With lblNBPT
-            .Font = New Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             ' This depends on cmdAdd's new width, and TxtNBPT depends on this label, so the order
             ' of these blocks matters.
             .Left = cmdAdd.Left + cmdAdd.Width + CInt(4 * SFH)

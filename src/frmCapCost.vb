@@ -163,7 +163,7 @@ Partial Public Class frmCapCost
         ' All fonts scale by the smaller of the horizontal and vertical factors so text fits both
         ' ways. For example, SFH 1.2 and SFV 0.9 give 9.75 × 0.9 = 8.775 pt.
         pButtonCC.Font = New System.Drawing.Font(pButtonCC.Font.Name, _
-            9.75 * Math.Min(SFH, SFV), pButtonCC.Font.Style)
+            CSng(9.75 * Math.Min(SFH, SFV)), pButtonCC.Font.Style)
         pButtonCC.Width = 154 * SFH
         pButtonCC.Height = 50 * SFV
         ' Places the bottom button row just above 95% of form height. Later controls take their
@@ -172,7 +172,7 @@ Partial Public Class frmCapCost
         pButtonCC = Nothing
         pButtonCC = CmdUpDB_CapCost
         pButtonCC.Font = New System.Drawing.Font(pButtonCC.Font.Name, _
-            9.75 * Math.Min(SFH, SFV), pButtonCC.Font.Style)
+            CSng(9.75 * Math.Min(SFH, SFV)), pButtonCC.Font.Style)
         pButtonCC.Width = 154 * SFH
         pButtonCC.Height = 50 * SFV
         pButtonCC.Top = CmdStore_CapCost.Top
@@ -212,37 +212,37 @@ Partial Public Class frmCapCost
         pLabelCC.Left = 0.5 * (Me.Width - pLabelCC.Width)
         pLabelCC = Nothing
         pLabelCC = lblMessage
-        pLabelCC.Font = New System.Drawing.Font(pLabelCC.Font.Name, 9.75 * _
-            Math.Min(SFH, SFV), pLabelCC.Font.Style)
+        pLabelCC.Font = New System.Drawing.Font(pLabelCC.Font.Name, CSng(9.75 * _
+            Math.Min(SFH, SFV)), pLabelCC.Font.Style)
         pLabelCC.Width = 242 * SFH
         pLabelCC.Height = 42 * SFV
         pLabelCC.Left = Me.Width - pLabelCC.Width - CInt(8 * SFH)
         pLabelCC = Nothing
         pCheckBoxCC = chkCapCostCal
         pCheckBoxCC.Font = New System.Drawing.Font(pCheckBoxCC.Font.Name, _
-            9.75 * Math.Min(SFH, SFV), pCheckBoxCC.Font.Style)
+            CSng(9.75 * Math.Min(SFH, SFV)), pCheckBoxCC.Font.Style)
         pCheckBoxCC.Width = 160 * SFH
         pCheckBoxCC.Height = 36 * SFV
         pCheckBoxCC = Nothing
         pLabelCC = lblSpCapCost
         pLabelCC.Font = New System.Drawing.Font(pLabelCC.Font.Name, _
-            9.75 * Math.Min(SFH, SFV), pLabelCC.Font.Style)
+            CSng(9.75 * Math.Min(SFH, SFV)), pLabelCC.Font.Style)
         pLabelCC.Width = 166 * SFH
         ' Takes chkCapCostCal's scaled height, so the checkbox must be sized first.
         pLabelCC.Top = chkCapCostCal.Top + chkCapCostCal.Height + CInt(0 * SFV)
         pLabelCC.Height = 36 * SFV
         pLabelCC = Nothing
         pTextBoxCC = TxtSpCapCost
-        pTextBoxCC.Font = New System.Drawing.Font(pTextBoxCC.Font.Name, 9.75 * _
-            Math.Min(SFH, SFV), pTextBoxCC.Font.Style)
+        pTextBoxCC.Font = New System.Drawing.Font(pTextBoxCC.Font.Name, CSng(9.75 * _
+            Math.Min(SFH, SFV)), pTextBoxCC.Font.Style)
         pTextBoxCC.Left = lblSpCapCost.Left + lblSpCapCost.Width + CInt(0 * SFH)
         pTextBoxCC.Height = 22 * SFV
         pTextBoxCC.Top = lblSpCapCost.Top + 0.5 * (lblSpCapCost.Height - _
            pTextBoxCC.Height)
         pTextBoxCC = Nothing
         pLabelCC = lblSpCapCostCur
-        pLabelCC.Font = New System.Drawing.Font(pLabelCC.Font.Name, 9.75 * _
-            Math.Min(SFH, SFV), pLabelCC.Font.Style)
+        pLabelCC.Font = New System.Drawing.Font(pLabelCC.Font.Name, CSng(9.75 * _
+            Math.Min(SFH, SFV)), pLabelCC.Font.Style)
         pLabelCC.Width = 86 * SFH
         pLabelCC.Height = 20 * SFV
         pLabelCC.Left = TxtSpCapCost.Left + TxtSpCapCost.Width + CInt(0 * SFH)
@@ -250,21 +250,21 @@ Partial Public Class frmCapCost
             pLabelCC.Height)
         pLabelCC = Nothing
         pGroupBoxCC = FrameOptforBCDet
-        pGroupBoxCC.Font = New System.Drawing.Font(pGroupBoxCC.Font.Name, 9.75 * _
-            Math.Min(SFH, SFV), pGroupBoxCC.Font.Style)
+        pGroupBoxCC.Font = New System.Drawing.Font(pGroupBoxCC.Font.Name, CSng(9.75 * _
+            Math.Min(SFH, SFV)), pGroupBoxCC.Font.Style)
         pGroupBoxCC.Width = 600 * SFH
         pGroupBoxCC.Height = 142 * SFV
         pGroupBoxCC = Nothing
         pLabelCC = lblTotalCapCost
-        pLabelCC.Font = New System.Drawing.Font(pLabelCC.Font.Name, 11.25 * _
-            Math.Min(SFH, SFV), pLabelCC.Font.Style)
+        pLabelCC.Font = New System.Drawing.Font(pLabelCC.Font.Name, CSng(11.25 * _
+            Math.Min(SFH, SFV)), pLabelCC.Font.Style)
         pLabelCC.Width = 362 * SFH
         pLabelCC.Height = 42 * SFV
         pLabelCC.Top = FrameOptforBCDet.Height - pLabelCC.Height - CInt(6 * SFV)
         pLabelCC = Nothing
         pTextBoxCC = TxtTCC
-        pTextBoxCC.Font = New System.Drawing.Font(pTextBoxCC.Font.Name, 11.25 * _
-            Math.Min(SFH, SFV), pTextBoxCC.Font.Style)
+        pTextBoxCC.Font = New System.Drawing.Font(pTextBoxCC.Font.Name, CSng(11.25 * _
+            Math.Min(SFH, SFV)), pTextBoxCC.Font.Style)
         pTextBoxCC.Width = 150 * SFH
         pTextBoxCC.Height = 24 * SFV
         pTextBoxCC.Top = lblTotalCapCost.Top + 0.5 * (lblTotalCapCost.Height - _
@@ -285,8 +285,8 @@ Partial Public Class frmCapCost
 
         '____________________________________________________________
         pLabelCC = lblCCFractionEle
-        pLabelCC.Font = New System.Drawing.Font(pLabelCC.Font.Name, 9.75 * _
-            Math.Min(SFH, SFV), pLabelCC.Font.Style)
+        pLabelCC.Font = New System.Drawing.Font(pLabelCC.Font.Name, CSng(9.75 * _
+            Math.Min(SFH, SFV)), pLabelCC.Font.Style)
         pLabelCC = Nothing
         pGroupBoxCC = FrameFinOpt
         ' The finance frame sits directly right of the options frame, which must already be sized.
@@ -309,7 +309,7 @@ Partial Public Class frmCapCost
             .Top = 8
             .Height = FrameDbtEqt.Height - CInt(12 * SFH)
             .Text = "Equity :  Debt " & vbCr & "%        %" & vbCr & ":"
-            .Font = New System.Drawing.Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), _
+            .Font = New System.Drawing.Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), _
                 .Font.Style)
         End With
         With TxtDbt
@@ -342,7 +342,7 @@ Partial Public Class frmCapCost
             .Height = FrameBorrowInt.Height - CInt(12 * SFH)
             .Text = "Market Borrowings" & vbCr & _
                 "Int. Rate (%)            Return period (yrs)"
-            .Font = New System.Drawing.Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), _
+            .Font = New System.Drawing.Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), _
                 .Font.Style)
         End With
         With TxtBorrowInt
@@ -368,8 +368,8 @@ Partial Public Class frmCapCost
         pGroupBoxCC.Top = FrameDbtEqt.Top
         pGroupBoxCC = Nothing
         ChkRealRates.Left = 171 * SFH
-        ChkRealRates.Font = New System.Drawing.Font(ChkRealRates.Font.Name, 9.75 * _
-            Math.Min(SFH, SFV), ChkRealRates.Font.Style)
+        ChkRealRates.Font = New System.Drawing.Font(ChkRealRates.Font.Name, CSng(9.75 * _
+            Math.Min(SFH, SFV)), ChkRealRates.Font.Style)
         ChkRealRates.Width = 140 * SFH
         With lblTaxRate
             .Parent = FrameTaxRate
@@ -378,7 +378,7 @@ Partial Public Class frmCapCost
             .Top = 8
             .Height = FrameTaxRate.Height - CInt(12 * SFH)
             .Text = "Tax Rate (%)"
-            .Font = New System.Drawing.Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), _
+            .Font = New System.Drawing.Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), _
                 .Font.Style)
         End With
         With TxtTaxRate
@@ -390,7 +390,7 @@ Partial Public Class frmCapCost
                 .Font.Style)
         End With
         With cmdBCCF
-            .Font = New System.Drawing.Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), _
+            .Font = New System.Drawing.Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), _
                 .Font.Style)
             .Left = FrameDbtEqt.Left
             .Width = 134 * SFH
@@ -405,7 +405,7 @@ Partial Public Class frmCapCost
         pGroupBoxCC.Top = cmdBCCF.Top + 0.5 * (cmdBCCF.Height - _
                     FrameDepPeriod.Height)
         pGroupBoxCC.Font = New System.Drawing.Font(pGroupBoxCC.Font.Name, _
-            8.25 * Math.Min(SFH, SFV), pGroupBoxCC.Font.Style)
+            CSng(8.25 * Math.Min(SFH, SFV)), pGroupBoxCC.Font.Style)
         pGroupBoxCC = Nothing
         With lblDepPeriod
             .Parent = FrameDepPeriod
@@ -414,7 +414,7 @@ Partial Public Class frmCapCost
             .Height = 20 * SFV
             .Top = 0.5 * (FrameDepPeriod.Height + CInt(8 * SFV) - .Height)
             .Text = "Depreciation period (yrs):"
-            .Font = New System.Drawing.Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), _
+            .Font = New System.Drawing.Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), _
                 .Font.Style)
         End With
         With TxtDepPeriod

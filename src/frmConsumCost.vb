@@ -16,13 +16,13 @@ Partial Public Class frmConsumCost
             ' Fonts scale by the smaller of SFH and SFV so text still fits when one axis shrinks
             ' more, e.g. SFH 1.5 and SFV 1.2 give 9.75 * 1.2 = 11.7 pt while the width becomes 294
             ' * 1.5 = 441.
-            .Font = New Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             .Width = 294 * SFH
             .Height = 25 * SFV
         End With
 
         With lblNCT
-            .Font = New Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             ' Keeps a 4-pixel gap after cmdAdd, scaled with the width.
             .Left = cmdAdd.Left + cmdAdd.Width + CInt(4 * SFH)
             .Width = 176 * SFH

@@ -60,14 +60,14 @@ Partial Public Class frmDecomCost
             .Left = (Me.Width - .Width) * 0.5
         End With
         With lblMessage
-            .Font = New System.Drawing.Font(lblMessage.Font.Name, 9.75 * Math.Min(SFH, SFV), lblMessage.Font.Style)
+            .Font = New System.Drawing.Font(lblMessage.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), lblMessage.Font.Style)
             .Width = 242 * SFH
             .Height = 42 * SFV
             .Left = Me.Width - .Width - CInt(8 * SFH)
 
         End With
         With CmdStore_DCCost
-            .Font = New System.Drawing.Font(CmdStore_DCCost.Font.Name, 9.75 * Math.Min(SFH, SFV), CmdStore_DCCost.Font.Style)
+            .Font = New System.Drawing.Font(CmdStore_DCCost.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), CmdStore_DCCost.Font.Style)
             .Width = 154 * SFH
             .Height = 50 * SFV
             ' The Store button sits 95% of the way down the form, less its own height. With a form
@@ -76,7 +76,7 @@ Partial Public Class frmDecomCost
             .Top = 0.95 * Me.Height - CmdStore_DCCost.Height - CInt(2 * SFV)
         End With
         With CmdUpDB_DCCost
-            .Font = New System.Drawing.Font(CmdUpDB_DCCost.Font.Name, 9.75 * Math.Min(SFH, SFV), CmdUpDB_DCCost.Font.Style)
+            .Font = New System.Drawing.Font(CmdUpDB_DCCost.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), CmdUpDB_DCCost.Font.Style)
             .Width = 154 * SFH
             .Height = 50 * SFV
             .Top = CmdStore_DCCost.Top
@@ -101,13 +101,13 @@ Partial Public Class frmDecomCost
             .Left = CmdGoNext.Left + CmdGoNext.Width
         End With
         With FrameOptforDecomCDet
-            .Font = New System.Drawing.Font(FrameOptforDecomCDet.Font.Name, 9.75 * Math.Min(SFH, SFV), FrameOptforDecomCDet.Font.Style)
+            .Font = New System.Drawing.Font(FrameOptforDecomCDet.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), FrameOptforDecomCDet.Font.Style)
             .Width = 992 * SFH
             ' OptDecomCClick later overrides this height according to the chosen option.
             .Height = 386 * SFV
         End With
         With cmdHlpDecomCostDet
-            .Font = New System.Drawing.Font(cmdHlpDecomCostDet.Font.Name, 8.0 * Math.Min(SFH, SFV), cmdHlpDecomCostDet.Font.Style)
+            .Font = New System.Drawing.Font(cmdHlpDecomCostDet.Font.Name, CSng(8.0 * Math.Min(SFH, SFV)), cmdHlpDecomCostDet.Font.Style)
             .Width = 60 * SFH
             .Height = 22 * SFV
             .Left = FrameDecomCost.Width - .Width - CInt(2 * SFH)
@@ -119,7 +119,7 @@ Partial Public Class frmDecomCost
             .Left = FrameOptforDecomCDet.Width - .Width - CInt(12 * SFH)
         End With
         With FrameBlockEst
-            .Font = New System.Drawing.Font(FrameBlockEst.Font.Name, 9.75 * Math.Min(SFH, SFV), FrameBlockEst.Font.Style)
+            .Font = New System.Drawing.Font(FrameBlockEst.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), FrameBlockEst.Font.Style)
             .Width = 424 * SFH
             .Height = 180 * SFV
         End With
@@ -129,28 +129,28 @@ Partial Public Class frmDecomCost
             .Height = 24 * SFV
         End With
         With TxtDecomBlockEst
-            .Font = New System.Drawing.Font(TxtDecomBlockEst.Font.Name, 9.75 * Math.Min(SFH, SFV), TxtDecomBlockEst.Font.Style)
+            .Font = New System.Drawing.Font(TxtDecomBlockEst.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), TxtDecomBlockEst.Font.Style)
             .Width = 32 * SFH
             .Height = 22 * SFV
             .Left = lbDecomBlockEst.Left + lbDecomBlockEst.Width + CInt(0 * SFH)
         End With
         With CmdAddDecomHead
-            .Font = New System.Drawing.Font(CmdAddDecomHead.Font.Name, 9.75 * Math.Min(SFH, SFV), CmdAddDecomHead.Font.Style)
+            .Font = New System.Drawing.Font(CmdAddDecomHead.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), CmdAddDecomHead.Font.Style)
             .Width = 140 * SFH
             .Height = 58 * SFV
         End With
         With CmdHideSub
-            .Font = New System.Drawing.Font(CmdHideSub.Font.Name, 9.75 * Math.Min(SFH, SFV), CmdHideSub.Font.Style)
+            .Font = New System.Drawing.Font(CmdHideSub.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), CmdHideSub.Font.Style)
             .Width = 140 * SFH
             .Height = 58 * SFV
         End With
         With CmdCopyDetails
-            .Font = New System.Drawing.Font(CmdCopyDetails.Font.Name, 9.75 * Math.Min(SFH, SFV), CmdCopyDetails.Font.Style)
+            .Font = New System.Drawing.Font(CmdCopyDetails.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), CmdCopyDetails.Font.Style)
             .Width = 100 * SFH
             .Height = 58 * SFV
         End With
         FrameBlockEst_OU.Top = lbDecomBlockEst.Top + lbDecomBlockEst.Height + CInt(8 * SFV)
-        FrameBlockEst_OU.Font = New System.Drawing.Font(FrameBlockEst_OU.Font.Name, 9.75 * Math.Min(SFH, SFV), FrameBlockEst_OU.Font.Style)
+        FrameBlockEst_OU.Font = New System.Drawing.Font(FrameBlockEst_OU.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), FrameBlockEst_OU.Font.Style)
 
     End Sub
 	''' <summary>

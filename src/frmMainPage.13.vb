@@ -55,7 +55,7 @@ Partial Public Class frmMainPage
 		CmdPicRep.BringToFront
 
 		'resize the picturebox
-		BMP = New Bitmap(1024 * SFH, 768 * SFV)
+		BMP = New Bitmap(CInt(1024 * SFH), CInt(768 * SFV))
 		' PicRepGraph must be set before any Show_ call, since they all draw through it.
 		PicRepGraph = System.Drawing.Graphics.FromImage(BMP)
 		

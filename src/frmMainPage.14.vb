@@ -13,13 +13,13 @@ Partial Class frmMainPage
             .Height = 78 * SFV
             ' Fonts scale by the smaller of the two factors so text fits both the scaled width and
             ' the scaled height. For example, SFH 1.5 and SFV 1.2 give 9.75 × 1.2 = 11.7 pt.
-            .Font = New Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
         End With
 
         With lblRealDiscR
             .Width = 134 * SFH
             .Height = 17 * SFV
-            .Font = New Font(.Font.Name, 8.25 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(8.25 * Math.Min(SFH, SFV)), .Font.Style)
 
         End With
 
@@ -29,7 +29,7 @@ Partial Class frmMainPage
             ' lblRealDiscR must already be sized, since this label is placed below it with a 9 ×
             ' SFV gap.
             .Top = lblRealDiscR.Top + lblRealDiscR.Height + 9 * SFV
-            .Font = New Font(.Font.Name, 8.25 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(8.25 * Math.Min(SFH, SFV)), .Font.Style)
 
         End With
 
@@ -52,7 +52,7 @@ Partial Class frmMainPage
 
         With ChkRealRates
             .Left = 171 * SFH
-            .Font = New Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             .Width = 140 * SFH
         End With
 
@@ -78,7 +78,7 @@ Partial Class frmMainPage
             .Width = FrameDbtEqt.Width - 8 * SFH
             .Height = FrameDbtEqt.Height - 4 * SFH
             .Text = "Equity :  Debt " & vbCr & " %        %" & vbCr & ":"
-            .Font = New Font(.Font.Name, 8.25 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(8.25 * Math.Min(SFH, SFV)), .Font.Style)
 
         End With
 
@@ -108,7 +108,7 @@ Partial Class frmMainPage
             .Left = FrameDbtEqt.Left + FrameDbtEqt.Width + 84 * (SFH - 1) * 0
             .Width = 78 * SFH
             .Height = 50 * SFV
-            .Font = New Font(.Font.Name, 8.25 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(8.25 * Math.Min(SFH, SFV)), .Font.Style)
 
         End With
 
@@ -119,7 +119,7 @@ Partial Class frmMainPage
             .Width = FrameIntBorro.Width - 8 * SFH
             .Height = FrameIntBorro.Height - 4 * SFH
             .Text = "Borrowing interest (%)"
-            .Font = New Font(.Font.Name, 8.25 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(8.25 * Math.Min(SFH, SFV)), .Font.Style)
 
 
         End With
@@ -138,7 +138,7 @@ Partial Class frmMainPage
             .Left = FrameIntBorro.Left + FrameIntBorro.Width + 78 * (SFH - 1) * 0
             .Width = 65 * SFH
             .Height = 50 * SFV
-            .Font = New Font(.Font.Name, 8.25 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(8.25 * Math.Min(SFH, SFV)), .Font.Style)
 
         End With
 
@@ -149,7 +149,7 @@ Partial Class frmMainPage
             .Width = FrameTaxRate.Width - 8 * SFH
             .Height = FrameTaxRate.Height - 4 * SFH
             .Text = "Tax Rate (%)"
-            .Font = New Font(.Font.Name, 8.25 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(8.25 * Math.Min(SFH, SFV)), .Font.Style)
 
         End With
 
@@ -166,7 +166,7 @@ Partial Class frmMainPage
             .Left = FrameTaxRate.Left + FrameTaxRate.Width + 65 * (SFH - 1) * 0
             .Width = 84 * SFH
             .Height = 50 * SFV
-            .Font = New Font(.Font.Name, 8.25 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(8.25 * Math.Min(SFH, SFV)), .Font.Style)
 
         End With
 
@@ -177,7 +177,7 @@ Partial Class frmMainPage
             .Width = FrameDepPeriod.Width - 8 * SFH
             .Height = FrameDepPeriod.Height - 4 * SFH
             .Text = "Depreciation period (yrs)"
-            .Font = New Font(.Font.Name, 8.25 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(8.25 * Math.Min(SFH, SFV)), .Font.Style)
 
         End With
 
@@ -197,7 +197,7 @@ Partial Class frmMainPage
             .Left = FrameFinDetails.Left + FrameFinDetails.Width + 5 * SFH
             .Width = 244 * SFH
             .Height = 78 * SFV
-            .Font = New Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
         End With
 
         With FrameTPConst
@@ -215,7 +215,7 @@ Partial Class frmMainPage
             .Width = FrameTPConst.Width - 8 * SFH
             .Height = FrameTPConst.Height - 4 * SFH
             .Text = "Construction Period (yrs)"
-            .Font = New Font(.Font.Name, 8.25 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(8.25 * Math.Min(SFH, SFV)), .Font.Style)
 
         End With
 
@@ -243,7 +243,7 @@ Partial Class frmMainPage
             .Width = FrameTPOp.Width - 8 * SFH
             .Height = FrameTPOp.Height - 4 * SFH
             .Text = "Operating Period (yrs)"
-            .Font = New Font(.Font.Name, 8.25 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(8.25 * Math.Min(SFH, SFV)), .Font.Style)
 
         End With
 
@@ -260,7 +260,7 @@ Partial Class frmMainPage
             .Left = FrameTPOp.Left + FrameTPOp.Width + 8 * SFH
             .Width = 74 * SFH
             .Height = 52 * SFV
-            .Font = New Font(.Font.Name, 8.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(8.75 * Math.Min(SFH, SFV)), .Font.Style)
         End With
 
         With cmdHlpTP
@@ -271,14 +271,14 @@ Partial Class frmMainPage
         With CmdGoPrevious
             .Left = FrameTPs.Left + FrameTPs.Width + 7 * SFH
             .Width = 90 * SFH
-            .Font = New Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             .Height = 27 * SFV
         End With
 
         With CmdStoreCase
             .Left = CmdGoPrevious.Left
             .Width = CmdGoPrevious.Width
-            .Font = New Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             .Height = 41 * SFV
             .Top = CmdGoPrevious.Top + CmdGoPrevious.Height + 6 * SFV
         End With
@@ -287,13 +287,13 @@ Partial Class frmMainPage
             .Left = CmdGoPrevious.Left + CmdGoPrevious.Width + 2 * SFH
             .Width = 204 * SFH
             .Height = 24 * SFV
-            .Font = New Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
         End With
 
         With CmdSensitivity
             .Left = CmdQuickEst.Left
             .Width = CmdQuickEst.Width
-            .Font = New Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             .Height = 24 * SFV
             .Top = CmdQuickEst.Top + CmdQuickEst.Height + 1 * SFV
         End With
@@ -301,7 +301,7 @@ Partial Class frmMainPage
         With CmdPicRep
             .Left = CmdQuickEst.Left
             .Width = CmdQuickEst.Width
-            .Font = New Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             .Height = 24 * SFV
             .Top = CmdSensitivity.Top + CmdSensitivity.Height + 1 * SFV
         End With
@@ -466,7 +466,7 @@ Err1:
         Next i
     End Sub
 
-    Private Sub frmMainPage_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub frmMainPage_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         ' When returning via GoBack, MainPageLoaded is left as it was. FormMainPageLoad is cleared
         ' on every close.

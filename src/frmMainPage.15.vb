@@ -10,7 +10,7 @@ Partial Public Class frmMainPage
     ''' result options, and the legends. It then sets the help context and fills the page for a new
     ''' case or a read case. Every load creates fresh controls and attaches fresh handlers.
     ''' </summary>
-    Private Sub frmMainPage_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub frmMainPage_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Load
 
         MdiParent = MDIMainHEEP
         WindowState = FormWindowState.Maximized
@@ -38,7 +38,7 @@ Partial Public Class frmMainPage
             ' 816 before scaling.
             FormatControl(ChkFacilities(I), CInt((24 + I * 24 * 11) * SFH), CInt(160 * SFH), CInt(16 * SFV), CInt(18 * SFV), "Tahoma", 8.25 * Math.Min(SFH, SFV), 0, 3)
             ChkFacilities(I).ForeColor = System.Drawing.SystemColors.ControlText
-            AddHandler ChkFacilities(I).CheckedChanged, AddressOf ChkFacilities_CheckStateChanged
+            AddHandler ChkFacilities(I).CheckedChanged, AddressOf ChkFacilitiesClick
             ' Storage and transportation start disabled, so only the first two facilities can be
             ' chosen at load.
             If I = 2 Or I = 3 Then ChkFacilities(I).Enabled = False
@@ -66,7 +66,7 @@ Partial Public Class frmMainPage
             ' frame's scaled width.
             FormatControl(CmdHlpFacility(I), FrameDetails(I).Width - CInt(50 * SFH), CInt(50 * SFH), 0, CInt(20 * SFV), "Arial", 8, 0, 3)
             CmdHlpFacility(I).ForeColor = System.Drawing.SystemColors.ControlText
-            AddHandler CmdHlpFacility(I).Click, AddressOf CmdHlpFacility_Click
+            AddHandler CmdHlpFacility(I).Click, AddressOf CmdHlpFacilityClick
 
             ChkDbUtil(I) = New CheckBox
             Me.Controls.Add(ChkDbUtil(I))
@@ -74,7 +74,7 @@ Partial Public Class frmMainPage
             ChkDbUtil(I).Text = "Use Library Utility"
             FormatControl(ChkDbUtil(I), CInt(2 * SFH), CInt(60 * SFH), CInt(12 * SFV), CInt(48 * SFV), "Arial", 8, 0, 3)
             ChkDbUtil(I).ForeColor = System.Drawing.SystemColors.ControlText
-            AddHandler ChkDbUtil(I).CheckedChanged, AddressOf ChkDbUtil_CheckStateChanged
+            AddHandler ChkDbUtil(I).CheckedChanged, AddressOf ChkDbUtilClick
 
             ' OptReadLib and OptNewLib share FrameDetails(I) as their parent, so each facility has
             ' its own exclusive pair.
@@ -87,7 +87,7 @@ Partial Public Class frmMainPage
             ' ChkDbUtil spans 2 to 62 units across and 12 to 60 down, so it overlaps the left edge
             ' of both radio buttons; BringToFront keeps the radio buttons clickable over it.
             OptReadLib(I).BringToFront()
-            AddHandler OptReadLib(I).CheckedChanged, AddressOf OptReadLib_CheckedChanged
+            AddHandler OptReadLib(I).CheckedChanged, AddressOf OptReadLibClick
 
             OptNewLib(I) = New RadioButton
             Me.Controls.Add(OptNewLib(I))
@@ -96,7 +96,7 @@ Partial Public Class frmMainPage
             FormatControl(OptNewLib(I), CInt(56 * SFH), CInt(120 * SFH), CInt(38 * SFV), CInt(18 * SFV), "Arial", 8, 0, 3)
             OptNewLib(I).ForeColor = System.Drawing.SystemColors.ControlText
             OptNewLib(I).BringToFront()
-            AddHandler OptNewLib(I).CheckedChanged, AddressOf OptNewLib_CheckedChanged
+            AddHandler OptNewLib(I).CheckedChanged, AddressOf OptNewLibClick
 
             CmdUpDBMain(I) = New Button
             Me.Controls.Add(CmdUpDBMain(I))
@@ -108,7 +108,7 @@ Partial Public Class frmMainPage
             FormatControl(CmdUpDBMain(I), CInt(170 * SFH), CInt(80 * SFH), CInt(20 * SFV), CInt(36 * SFV), "Arial", 8, 0, 3)
             CmdUpDBMain(I).BringToFront()
             CmdUpDBMain(I).ForeColor = System.Drawing.SystemColors.ControlText
-            AddHandler CmdUpDBMain(I).Click, AddressOf CmdUpDBMain_Click
+            AddHandler CmdUpDBMain(I).Click, AddressOf CmdUpDBMainClick
 
             FrameNewDB(I) = New GroupBox
             Me.Controls.Add(FrameNewDB(I))
@@ -124,7 +124,7 @@ Partial Public Class frmMainPage
             TxtNewDB(I).Text = ""
             FormatControl(TxtNewDB(I), CInt(8 * SFH), CInt(210 * SFH), CInt(29 * SFV), CInt(22 * SFV), "Arial", CDbl(9.75), 0, 3)
             TxtNewDB(I).ForeColor = System.Drawing.SystemColors.ControlText
-            AddHandler TxtNewDB(I).TextChanged, AddressOf TxtNewDB_TextChanged
+            AddHandler TxtNewDB(I).TextChanged, AddressOf TxtNewDBTextChanged
 
             FrameLstDB(I) = New GroupBox
             Me.Controls.Add(FrameLstDB(I))
@@ -159,7 +159,7 @@ Partial Public Class frmMainPage
             Me.Controls.Add(OptH2GPLoc(I))
             OptH2GPLoc(I).Parent = FrameH2GPLoc
             OptH2GPLoc(I).ForeColor = System.Drawing.SystemColors.ControlText
-            AddHandler OptH2GPLoc(I).CheckedChanged, AddressOf OptH2GPLoc_CheckedChanged
+            AddHandler OptH2GPLoc(I).CheckedChanged, AddressOf OptH2GPLocCheckedChanged
         Next I
         FormatControl(OptH2GPLoc(0), CInt(6 * SFH), CInt(116 * SFH), CInt(12 * SFV), CInt(18 * SFV), "Arial", 8, 0, 3)
         OptH2GPLoc(0).Text = "Co-located"
@@ -174,7 +174,7 @@ Partial Public Class frmMainPage
             Me.Controls.Add(OptH2StoreMethod(I))
             OptH2StoreMethod(I).Parent = FrameH2StoreMethod
             OptH2StoreMethod(I).ForeColor = System.Drawing.SystemColors.ControlText
-            AddHandler OptH2StoreMethod(I).CheckedChanged, AddressOf OptH2StoreMethod_CheckedChanged
+            AddHandler OptH2StoreMethod(I).CheckedChanged, AddressOf OptH2StoreMethodCheckedChanged
         Next I
         FormatControl(OptH2StoreMethod(0), CInt(4 * SFH), CInt(116 * SFH), CInt(14 * SFV), CInt(18 * SFV), "Arial", 8, 0, 3)
         OptH2StoreMethod(0).Text = "Compressed Gas"
@@ -191,7 +191,7 @@ Partial Public Class frmMainPage
             Me.Controls.Add(OptH2TTy(I))
             OptH2TTy(I).Parent = FrameH2TransType
             OptH2TTy(I).ForeColor = System.Drawing.SystemColors.ControlText
-            AddHandler OptH2TTy(I).CheckedChanged, AddressOf OptH2TTy_CheckedChanged
+            AddHandler OptH2TTy(I).CheckedChanged, AddressOf OptH2TTyCheckedChanged
         Next I
         FormatControl(OptH2TTy(0), CInt(8 * SFH), CInt(112 * SFH), CInt(24 * SFV), CInt(18 * SFV), "Arial", 8, 0, 3)
         OptH2TTy(0).Text = "Pipe"
@@ -265,7 +265,7 @@ Partial Public Class frmMainPage
             OptRes(I).Parent = FrameResults
             FormatControl(OptRes(I), CInt((405 + 194 * I) * SFH), CInt(194 * SFH), CInt(22 * SFV), CInt(20 * SFV), "Arial", CDbl(9.75), 0, 3)
             OptRes(I).BringToFront()
-            AddHandler OptRes(I).CheckedChanged, AddressOf OptRes_CheckedChanged
+            AddHandler OptRes(I).CheckedChanged, AddressOf OptResClick
         Next I
         OptRes(0).Text = "Hydrogen Cost Details"
         OptRes(1).Text = "Thermal Energy Cost Details"

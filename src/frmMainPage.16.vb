@@ -289,7 +289,7 @@ Error1:
             LstParameters.Visible = True
             ' Handlers are attached to newly created controls each time, so one control never gets
             ' a second handler.
-            AddHandler LstParameters.SelectedIndexChanged, AddressOf Me.LstParameters_SelectedIndexChanged
+            AddHandler LstParameters.SelectedIndexChanged, AddressOf Me.LstParametersClick
 
             ''Label 2
             LblParameterRange = New System.Windows.Forms.Label
@@ -393,7 +393,7 @@ Error1:
             FormatControl(CmdExecuteSA, 8, 268, CShort(LblNStepsMax.Top + LblNStepsMax.Height + 4), 48, "Century Gothic", 9.75, 1, 3)
             CmdExecuteSA.ForeColor = System.Drawing.SystemColors.ControlText
             CmdExecuteSA.Visible = False
-            AddHandler CmdExecuteSA.Click, AddressOf Me.CmdExecuteSA_Click
+            AddHandler CmdExecuteSA.Click, AddressOf Me.CmdExecuteSAClick
 
             FGSensitivityResults = New System.Windows.Forms.DataGridView
             Me.Controls.Add(FGSensitivityResults)
@@ -432,7 +432,7 @@ Error1:
             ' The help button is pinned to the top-right corner and scaled by SFH and SFV.
             FormatControl(CmdHlpSA, CShort(FrameSensitivityParameters.Width - CInt(50 * SFH)), 50 * SFH, 0, 20 * SFV, "Arial", 8.0, 0, 3)
             CmdHlpSA.ForeColor = System.Drawing.SystemColors.ControlText
-            AddHandler CmdHlpSA.Click, AddressOf Me.cmdHlpSA_Click
+            AddHandler CmdHlpSA.Click, AddressOf Me.CmdHlpSAClick
 
 
             CmdSensitivity.Text = "Show Reference Case"

@@ -197,13 +197,13 @@ Public Class frmOMCost
             .Left = CInt(0.5 * (Me.Width - .Width))
         End With
         With lblMessage
-            .Font = New System.Drawing.Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New System.Drawing.Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             .Width = CInt(242 * SFH)
             .Height = CInt(42 * SFV)
             .Left = Me.Width - .Width - CInt(8 * SFH)
         End With
         With CmdStore_OMCost
-            .Font = New System.Drawing.Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New System.Drawing.Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             .Width = CInt(154 * SFH)
             .Height = CInt(50 * SFV)
             ' The buttons sit at 95% of form height. CmdUpDB_OMCost and FrameProceed are placed
@@ -211,7 +211,7 @@ Public Class frmOMCost
             .Top = CInt(0.95 * Me.Height - .Height - CInt(2 * SFV))
         End With
         With CmdUpDB_OMCost
-            .Font = New System.Drawing.Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New System.Drawing.Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             .Width = CInt(154 * SFH)
             .Height = CInt(50 * SFV)
             .Top = CmdStore_OMCost.Top
@@ -236,7 +236,7 @@ Public Class frmOMCost
             .Left = CmdGoNext.Left + CmdGoNext.Width
         End With
         With FrameOptforOMCDet
-            .Font = New System.Drawing.Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New System.Drawing.Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             .Width = CInt(992 * SFH)
             .Height = CInt(386 * SFV)
         End With
@@ -247,7 +247,7 @@ Public Class frmOMCost
             .Left = FrameOptforOMCDet.Width - .Width - CInt(2 * SFH)
         End With
         With chkOMECost
-            .Font = New System.Drawing.Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New System.Drawing.Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             .Width = CInt(184 * SFH)
             .Height = CInt(58 * SFV)
         End With
@@ -256,12 +256,12 @@ Public Class frmOMCost
             .Height = CInt(74 * SFV)
         End With
         With lblOMECost
-            .Font = New System.Drawing.Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New System.Drawing.Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             .Width = CInt(136 * SFH)
             .Height = CInt(36 * SFV)
         End With
         With TxtOMEcost
-            .Font = New System.Drawing.Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New System.Drawing.Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             ' Placed from lblOMECost, so the label is sized first.
             .Top = lblOMECost.Top + lblOMECost.Height
             .Width = CInt(136 * SFH)
@@ -281,7 +281,7 @@ Public Class frmOMCost
             .Left = FrameOptforOMCDet.Width - .Width - CInt(12 * SFH)
         End With
         With FrameBlockEst
-            .Font = New System.Drawing.Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New System.Drawing.Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             .Width = CInt(568 * SFH)
             .Height = CInt(296 * SFV)
         End With
@@ -291,7 +291,7 @@ Public Class frmOMCost
             .Height = CInt(42 * SFV)
         End With
         With TxtOMBlockEst
-            .Font = New System.Drawing.Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New System.Drawing.Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             .Width = CInt(32 * SFH)
             .Height = CInt(22 * SFV)
             .Left = lbOMBlockEst.Left + lbOMBlockEst.Width + CInt(0 * SFH)
@@ -303,28 +303,28 @@ Public Class frmOMCost
             .Left = TxtOMBlockEst.Left + TxtOMBlockEst.Width + CInt(24 * SFH)
         End With
         With TxtRefBlockEst
-            .Font = New System.Drawing.Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New System.Drawing.Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             .Width = CInt(32 * SFH)
             .Height = CInt(22 * SFV)
             .Left = lbRefBlockEst.Left + lbRefBlockEst.Width + CInt(0 * SFH)
         End With
         With CmdAddOMHead
-            .Font = New System.Drawing.Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New System.Drawing.Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             .Width = CInt(80 * SFH)
             .Height = CInt(44 * SFV)
         End With
         With CmdHideSub
-            .Font = New System.Drawing.Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New System.Drawing.Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             .Width = CInt(100 * SFH)
             .Height = CInt(44 * SFV)
         End With
         With CmdCopyDetails
-            .Font = New System.Drawing.Font(.Font.Name, 9.75 * Math.Min(SFH, SFV), .Font.Style)
+            .Font = New System.Drawing.Font(.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), .Font.Style)
             .Width = CInt(100 * SFH)
             .Height = CInt(44 * SFV)
         End With
         FrameBlockEst_OU.Top = lbOMBlockEst.Top + lbOMBlockEst.Height + CInt(8 * SFV)
-        FrameBlockEst_OU.Font = New System.Drawing.Font(FrameBlockEst_OU.Font.Name, 9.75 * Math.Min(SFH, SFV), FrameBlockEst_OU.Font.Style)
+        FrameBlockEst_OU.Font = New System.Drawing.Font(FrameBlockEst_OU.Font.Name, CSng(9.75 * Math.Min(SFH, SFV)), FrameBlockEst_OU.Font.Style)
 	End Sub
 	Private Sub frmOMCost_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         '   Used when the form is unloaded

@@ -9,10 +9,12 @@ Partial Public Class frmSplashHEEP
 	Private Sub frmSplashHEEP_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		
 		Dim DC As IntPtr
+		Dim G As Graphics = Graphics.FromHwnd(IntPtr.Zero)
 		
 		' HORZRES and VERTRES give the screen size in pixels for ScaleFactor.
-		DC = Graphics.FromHwnd(IntPtr.Zero).GetHdc
-		ScaleFactor(GetDeviceCaps(DC, HORZRES), GetDeviceCaps(DC, VERTRES))
+		DC = G.GetHdc
+		ScaleFactor(GetDeviceCaps(DC, DeviceCap.HORZRES), GetDeviceCaps(DC, DeviceCap.VERTRES))
+		G.ReleaseHdc(DC)
 		
 		'When you draw on the designer 3-D effects don't show correctly and
 		'thus form has to be resized at runtime
@@ -372,13 +374,13 @@ Partial Public Class frmSplashHEEP
 	Private Sub CmdUpCurList_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdUpCurList.Click
 		
 		'If File of File not already there then STOP running the code
-		If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\DataBase\CurList.dbf ") Then
+		If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\CurList.dbf") Then
             Reply = MsgBox("Data file already exists." & vbNewLine & "Do you want to overwrite?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question)
 			If Reply = MsgBoxResult.No Then
 				Exit Sub
 			End If
 
-            FileOpen(1, My.Application.Info.DirectoryPath & "\DataBase\CurList.dbf", OpenMode.Output)
+            FileOpen(1, My.Application.Info.DirectoryPath & "\CurList.dbf", OpenMode.Output)
 			' File layout: the count, then the names, then the rates in the same order. Count - 2
 			' leaves out the header and the "ADD NEW" entry.
 			PrintLine(1, LstCur.Items.Count - 2)
