@@ -14,7 +14,7 @@ Module Module1HEEP
     Public old_LOCALE_STHOUSAND As String
     Public LCID As Integer
     Public iRet As Integer
-    Public lpLCDataVar As String
+    Public lpLCDataVar As String = ""
     Public Symbol As String
     Public iRet2 As Integer
     Public pos As Short

@@ -1,0 +1,83 @@
+Imports System.Collections.Concurrent
+Imports System.Reflection
+Imports System.Threading
+Imports Microsoft.VisualBasic.ApplicationServices
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' Runs test bodies on the one thread that owns the program's forms (My.Forms is per thread), and
+' answers the message boxes the program raises on the way.
+Public Module Ui
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private ReadOnly Worker As Thread = StartWorker()
+    Private Started As Boolean
+
+    Private Function StartWorker() As Thread
+        Dim T As New Thread(Sub()
+                                For Each A In Work.GetConsumingEnumerable()
+                                    A()
+                                Next
+                            End Sub)
+        T.IsBackground = True
+        T.SetApartmentState(ApartmentState.STA)
+        T.Start()
+        Return T
+    End Function
+
+    ' Runs Body on the forms' thread; each message box it raises is answered with Answer and its
+    ' text is returned.
+    Public Function Run(ByVal Body As Action, Optional ByVal Answer As DialogResult = DialogResult.OK) As List(Of String)
+        Dim Failure As Exception = Nothing
+        Dim Texts As New List(Of String)
+        Using Done As New ManualResetEventSlim
+            Work.Add(Sub()
+                         Dim Closer As New System.Windows.Forms.Timer With {.Interval = 50}
+                         AddHandler Closer.Tick, Sub()
+                                                     For Each F In Application.OpenForms.Cast(Of Form).ToList()
+                                                         If F.GetType().Name.Contains("MessageBox") Then
+                                                             Texts.Add(MessageText(F))
+                                                             F.DialogResult = Answer
+                                                             F.Close()
+                                                         End If
+                                                     Next
+                                                 End Sub
+                         Closer.Start()
+                         Try
+                             Body()
+                         Catch E As Exception
+                             Failure = E
+                         Finally
+                             Closer.Dispose()
+                             Done.Set()
+                         End Try
+                     End Sub)
+            Done.Wait()
+        End Using
+        If Failure IsNot Nothing Then Throw New TargetInvocationException(Failure)
+        Return Texts
+    End Function
+
+    ' Mono's message box draws its text itself and keeps it in a private field.
+    Private Function MessageText(ByVal F As Form) As String
+        Dim Field = F.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Return If(Field Is Nothing, "", CStr(Field.GetValue(F)))
+    End Function
+
+    ' The program's start, once: MyApplication's Startup handler, then its main form, the splash,
+    ' created and loaded as OnCreateMainForm names it.
+    Public Function StartProgram() As Form
+        Dim Splash As Form = Nothing
+        Run(Sub()
+                Dim App As New Global.HEEP.My.MyApplication
+                If Not Started Then
+                    Dim Args As New StartupEventArgs(New ObjectModel.ReadOnlyCollection(Of String)(New String() {}))
+                    GetType(WindowsFormsApplicationBase).GetMethod("OnStartup", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(App, New Object() {Args})
+                    Started = True
+                End If
+                GetType(WindowsFormsApplicationBase).GetMethod("OnCreateMainForm", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(App, Nothing)
+                Splash = CType(GetType(WindowsFormsApplicationBase).GetProperty("MainForm", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(App), Form)
+                Splash.Show()
+            End Sub)
+        Return Splash
+    End Function
+End Module
