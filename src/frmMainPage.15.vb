@@ -405,6 +405,33 @@ Partial Public Class frmMainPage
 
     End Sub
 
+    ''' <summary>
+    ''' Choosing a library in list box I (0 NPP, 1 H2GP, 2 H2S, 3 H2T) reads it and refills that
+    ''' facility's detail grid with what was read, as the load fills it.
+    ''' </summary>
+    Private Sub LstDBList_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim I As Short = Array.IndexOf(LstDBList, sender)
+        If LstDBList(I).SelectedIndex < 0 Then Exit Sub
+        Select Case I
+            Case 0
+                ReadNPP_Data()
+                Format_FGDetNPP()
+                Fill_FGDetNPP()
+            Case 1
+                ReadH2G_Data()
+                Format_FGDetH2G()
+                Fill_FGDetH2G()
+            Case 2
+                ReadH2S_Data()
+                Format_FGDetH2S()
+                Fill_FGDetH2S()
+            Case 3
+                ReadH2T_Data()
+                Format_FGDetH2T()
+                Fill_FGDetH2T()
+        End Select
+    End Sub
+
 #End Region
 
     ''' <summary>
