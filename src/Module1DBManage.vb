@@ -276,6 +276,577 @@ L0:
 L0:
     End Sub
 
+    ''' <summary>
+    ''' Reads what UpDB_CapCost_NPP writes, taking the same branches on CapCostVal_NPP and
+    ''' OptCapCost_NPP. The file does not hold main-head totals, so each is rebuilt as the sum of its
+    ''' sub-heads and TotalCC_NPP as the sum of the main heads, as Store_CCMH does.
+    ''' </summary>
+    Public Sub Read_CapCost_NPP()
+        Dim yr, NYrs As Short
+        Dim mod1, sch As Short
+
+        On Error GoTo L0
+        Input(1, CapCostVal_NPP)
+        If CapCostVal_NPP = 0 Then
+            Input(1, TotalCC_NPP)
+            TotalCC_NPP = TotalCC_NPP * CurExR
+        End If
+        If CapCostVal_NPP = 1 Then
+            Input(1, OptCapCost_NPP)
+            If OptCapCost_NPP = 0 Then
+                Input(1, SpCapCost_NPP)
+                SpCapCost_NPP = SpCapCost_NPP * CurExR
+            End If
+            If OptCapCost_NPP = 1 Then
+                TotalCC_NPP = 0
+                Input(1, NMHCC_NPP)
+                For mod1 = 1 To NMHCC_NPP
+                    Input(1, MHCCD_NPP(mod1))
+                    Input(1, NSHCC_NPP(mod1))
+                    MHCCCost_NPP(mod1) = 0
+                    For sch = 1 To NSHCC_NPP(mod1)
+                        Input(1, SHCCD_NPP(mod1, sch))
+                        Input(1, SHCCCost_NPP(mod1, sch))
+                        SHCCCost_NPP(mod1, sch) = SHCCCost_NPP(mod1, sch) * CurExR
+                        MHCCCost_NPP(mod1) = MHCCCost_NPP(mod1) + SHCCCost_NPP(mod1, sch)
+                    Next sch
+                    TotalCC_NPP = TotalCC_NPP + MHCCCost_NPP(mod1)
+                Next mod1
+            End If
+        End If
+        ' One line per construction year, five shares each, stored as written (not money).
+        Input(1, NYrs)
+        For yr = 1 To NYrs
+            Input(1, TotalCC_Per_NPP(yr))
+            Input(1, CC_Ele_Per(yr))
+            Input(1, CC_Desal_Per(yr))
+            Input(1, CC_DH_Per(yr))
+            Input(1, CC_IH_Per(yr))
+        Next yr
+        Input(1, OptIDC_NPP)
+        CCStore_NPP = True
+L0:
+    End Sub
+
+    Public Sub Read_CapCost_H2GP()
+        Dim yr, NYrs As Short
+        Dim mod1, sch As Short
+
+        On Error GoTo L0
+        Input(1, CapCostVal_H2GP)
+        If CapCostVal_H2GP = 0 Then
+            Input(1, TotalCC_H2GP)
+            TotalCC_H2GP = TotalCC_H2GP * CurExR
+        End If
+        If CapCostVal_H2GP = 1 Then
+            ' The writer puts a tab before this flag; Input skips it.
+            Input(1, OptCapCost_H2GP)
+            If OptCapCost_H2GP = 0 Then
+                Input(1, SpCapCost_H2GP)
+                SpCapCost_H2GP = SpCapCost_H2GP * CurExR
+            End If
+            If OptCapCost_H2GP = 1 Then
+                TotalCC_H2GP = 0
+                Input(1, NMHCC_H2GP)
+                For mod1 = 1 To NMHCC_H2GP
+                    Input(1, MHCCD_H2GP(mod1))
+                    Input(1, NSHCC_H2GP(mod1))
+                    MHCCCost_H2GP(mod1) = 0
+                    For sch = 1 To NSHCC_H2GP(mod1)
+                        Input(1, SHCCD_H2GP(mod1, sch))
+                        Input(1, SHCCCost_H2GP(mod1, sch))
+                        SHCCCost_H2GP(mod1, sch) = SHCCCost_H2GP(mod1, sch) * CurExR
+                        MHCCCost_H2GP(mod1) = MHCCCost_H2GP(mod1) + SHCCCost_H2GP(mod1, sch)
+                    Next sch
+                    TotalCC_H2GP = TotalCC_H2GP + MHCCCost_H2GP(mod1)
+                Next mod1
+            End If
+        End If
+        Input(1, NYrs)
+        For yr = 1 To NYrs
+            Input(1, TotalCC_Per_H2GP(yr))
+        Next yr
+        Input(1, OptIDC_H2GP)
+        CCStore_H2GP = True
+L0:
+    End Sub
+
+    Public Sub Read_CapCost_H2S()
+        Dim yr, NYrs As Short
+        Dim mod1, sch As Short
+
+        On Error GoTo L0
+        Input(1, CapCostVal_H2S)
+        If CapCostVal_H2S = 0 Then
+            Input(1, TotalCC_H2S)
+            TotalCC_H2S = TotalCC_H2S * CurExR
+        End If
+        If CapCostVal_H2S = 1 Then
+            Input(1, OptCapCost_H2S)
+            ' The storage method decides which reference sizes, costs and exponents follow.
+            If OptCapCost_H2S = 0 Then
+                Input(1, H2StoreMethod)
+                If H2StoreMethod = 0 Then
+                    Input(1, H2SRefCompSize)
+                    Input(1, H2SRefCompCost)
+                    Input(1, H2SRefComPr)
+                    Input(1, H2SCompSizeExp)
+                    Input(1, H2SComPrExp)
+                    Input(1, H2SRefTankSize)
+                    Input(1, H2SRefTankCost)
+                    Input(1, H2SRefTankPr)
+                    Input(1, H2STankSizeExp)
+                    Input(1, H2STankPrExp)
+                    H2SRefCompCost = H2SRefCompCost * CurExR
+                    H2SRefTankCost = H2SRefTankCost * CurExR
+                ElseIf H2StoreMethod = 1 Then
+                    Input(1, H2SRefLiqSize)
+                    Input(1, H2SRefLiqCost)
+                    Input(1, H2SLiqSizeExp)
+                    Input(1, H2SRefDewSize)
+                    Input(1, H2SRefDewCost)
+                    Input(1, H2SDewSizeExp)
+                    H2SRefLiqCost = H2SRefLiqCost * CurExR
+                    H2SRefDewCost = H2SRefDewCost * CurExR
+                ElseIf H2StoreMethod = 2 Then
+                    Input(1, H2HydStoreRate)
+                    H2HydStoreRate = H2HydStoreRate * CurExR
+                End If
+            End If
+            If OptCapCost_H2S = 1 Then
+                TotalCC_H2S = 0
+                Input(1, NMHCC_H2S)
+                For mod1 = 1 To NMHCC_H2S
+                    Input(1, MHCCD_H2S(mod1))
+                    Input(1, NSHCC_H2S(mod1))
+                    MHCCCost_H2S(mod1) = 0
+                    For sch = 1 To NSHCC_H2S(mod1)
+                        Input(1, SHCCD_H2S(mod1, sch))
+                        Input(1, SHCCCost_H2S(mod1, sch))
+                        SHCCCost_H2S(mod1, sch) = SHCCCost_H2S(mod1, sch) * CurExR
+                        MHCCCost_H2S(mod1) = MHCCCost_H2S(mod1) + SHCCCost_H2S(mod1, sch)
+                    Next sch
+                    TotalCC_H2S = TotalCC_H2S + MHCCCost_H2S(mod1)
+                Next mod1
+            End If
+        End If
+        Input(1, NYrs)
+        For yr = 1 To NYrs
+            Input(1, TotalCC_Per_H2S(yr))
+        Next yr
+        Input(1, OptIDC_H2S)
+        CCStore_H2S = True
+L0:
+    End Sub
+
+    Public Sub Read_CapCost_H2T()
+        Dim yr, NYrs As Short
+        Dim mod1, sch As Short
+
+        On Error GoTo L0
+        Input(1, CapCostVal_H2T)
+        If CapCostVal_H2T = 0 Then
+            Input(1, TotalCC_H2T)
+            TotalCC_H2T = TotalCC_H2T * CurExR
+        End If
+        If CapCostVal_H2T = 1 Then
+            Input(1, OptCapCost_H2T)
+            ' The transport type decides whether pipeline or vehicle prices follow.
+            If OptCapCost_H2T = 0 Then
+                Input(1, H2TTy)
+                If H2TTy = 0 Then
+                    Input(1, H2TRefCompSize)
+                    Input(1, H2TRefCompCost)
+                    Input(1, H2TRefComPr)
+                    Input(1, H2TCompSizeExp)
+                    Input(1, H2TComPrExp)
+                    Input(1, H2TPLPrice)
+                    H2TRefCompCost = H2TRefCompCost * CurExR
+                    H2TPLPrice = H2TPLPrice * CurExR
+                ElseIf H2TTy = 1 Then
+                    Input(1, TransVehPrice)
+                    TransVehPrice = TransVehPrice * CurExR
+                End If
+            End If
+            If OptCapCost_H2T = 1 Then
+                TotalCC_H2T = 0
+                Input(1, NMHCC_H2T)
+                For mod1 = 1 To NMHCC_H2T
+                    Input(1, MHCCD_H2T(mod1))
+                    Input(1, NSHCC_H2T(mod1))
+                    MHCCCost_H2T(mod1) = 0
+                    For sch = 1 To NSHCC_H2T(mod1)
+                        Input(1, SHCCD_H2T(mod1, sch))
+                        Input(1, SHCCCost_H2T(mod1, sch))
+                        SHCCCost_H2T(mod1, sch) = SHCCCost_H2T(mod1, sch) * CurExR
+                        MHCCCost_H2T(mod1) = MHCCCost_H2T(mod1) + SHCCCost_H2T(mod1, sch)
+                    Next sch
+                    TotalCC_H2T = TotalCC_H2T + MHCCCost_H2T(mod1)
+                Next mod1
+            End If
+        End If
+        Input(1, NYrs)
+        For yr = 1 To NYrs
+            Input(1, TotalCC_Per_H2T(yr))
+        Next yr
+        Input(1, OptIDC_H2T)
+        CCStore_H2T = True
+L0:
+    End Sub
+
+    ''' <summary>
+    ''' Reads what UpDB_OM_NPP writes. The block-estimate fractions are not money and are kept as
+    ''' read. The yearly totals are not in the file; each is rebuilt as the sum of that year's
+    ''' sub-heads, as Memorise_OMSHeads makes it.
+    ''' </summary>
+    Public Sub Read_OMCost_NPP()
+        Dim i, j As Short
+
+        On Error GoTo L0
+        Input(1, OptOMC_NPP)
+        Input(1, OMRefYr_NPP)
+        Input(1, OMEscal_NPP)
+        If OptOMC_NPP = 0 Then
+            Input(1, SpOMCost_NPP)
+            Input(1, SpRfurCost_NPP)
+            Input(1, SpOMCost_NPP_Ele)
+            Input(1, SpRfurCost_NPP_Ele)
+            Input(1, SpOMCost_NPP_Desal)
+            Input(1, SpRfurCost_NPP_Desal)
+            Input(1, SpOMCost_NPP_DH)
+            Input(1, SpRfurCost_NPP_DH)
+            Input(1, SpOMCost_NPP_IH)
+            Input(1, SpRfurCost_NPP_IH)
+        End If
+        If OptOMC_NPP = 1 Then
+            Input(1, NMHOM_NPP)
+            For i = 1 To NMHOM_NPP
+                Input(1, NSHOM_NPP(i))
+                MHOMCost_NPP(i) = 0
+                MHOMCost_NPP_Ele(i) = 0
+                MHOMCost_NPP_Desal(i) = 0
+                MHOMCost_NPP_DH(i) = 0
+                MHOMCost_NPP_IH(i) = 0
+                For j = 1 To NSHOM_NPP(i)
+                    Input(1, SHOMD_NPP(i, j))
+                    Input(1, SHOMCost_NPP(i, j))
+                    Input(1, SHOMCost_NPP_Ele(i, j))
+                    Input(1, SHOMCost_NPP_Desal(i, j))
+                    Input(1, SHOMCost_NPP_DH(i, j))
+                    Input(1, SHOMCost_NPP_IH(i, j))
+                    SHOMCost_NPP(i, j) = SHOMCost_NPP(i, j) * CurExR
+                    SHOMCost_NPP_Ele(i, j) = SHOMCost_NPP_Ele(i, j) * CurExR
+                    SHOMCost_NPP_Desal(i, j) = SHOMCost_NPP_Desal(i, j) * CurExR
+                    SHOMCost_NPP_DH(i, j) = SHOMCost_NPP_DH(i, j) * CurExR
+                    SHOMCost_NPP_IH(i, j) = SHOMCost_NPP_IH(i, j) * CurExR
+                    MHOMCost_NPP(i) = MHOMCost_NPP(i) + SHOMCost_NPP(i, j)
+                    MHOMCost_NPP_Ele(i) = MHOMCost_NPP_Ele(i) + SHOMCost_NPP_Ele(i, j)
+                    MHOMCost_NPP_Desal(i) = MHOMCost_NPP_Desal(i) + SHOMCost_NPP_Desal(i, j)
+                    MHOMCost_NPP_DH(i) = MHOMCost_NPP_DH(i) + SHOMCost_NPP_DH(i, j)
+                    MHOMCost_NPP_IH(i) = MHOMCost_NPP_IH(i) + SHOMCost_NPP_IH(i, j)
+                Next j
+            Next i
+        End If
+        OMCStore_NPP = True
+L0:
+    End Sub
+
+    Public Sub Read_OMCost_H2GP()
+        Dim i, j As Short
+
+        On Error GoTo L0
+        Input(1, OptOMC_H2GP)
+        Input(1, OMECostVal_H2GP)
+        Input(1, OptECostCal_H2GP)
+        Input(1, OMRefYr_H2GP)
+        Input(1, OMEscal_H2GP)
+        If OptOMC_H2GP = 0 Then
+            Input(1, SpOMCost_H2GP)
+            Input(1, SpRfurCost_H2GP)
+            Input(1, OMECost_H2GP)
+            OMECost_H2GP = OMECost_H2GP * CurExR
+            ' The energy rates or costs are written unconverted, so they are kept as read.
+            If OptECostCal_H2GP = 0 Then
+                Input(1, H2GOMThER)
+                Input(1, H2GOMEleR)
+            ElseIf OptECostCal_H2GP = 1 Then
+                Input(1, H2GOMTheCost)
+                Input(1, H2GOMEleCost)
+            End If
+        End If
+        If OptOMC_H2GP = 1 Then
+            Input(1, NMHOM_H2GP)
+            For i = 1 To NMHOM_H2GP
+                Input(1, NSHOM_H2GP(i))
+                MHOMCost_H2GP(i) = 0
+                For j = 1 To NSHOM_H2GP(i)
+                    Input(1, SHOMD_H2GP(i, j))
+                    Input(1, SHOMCost_H2GP(i, j))
+                    SHOMCost_H2GP(i, j) = SHOMCost_H2GP(i, j) * CurExR
+                    MHOMCost_H2GP(i) = MHOMCost_H2GP(i) + SHOMCost_H2GP(i, j)
+                Next j
+            Next i
+        End If
+        OMCStore_H2GP = True
+L0:
+    End Sub
+
+    Public Sub Read_OMCost_H2S()
+        Dim i, j As Short
+
+        On Error GoTo L0
+        Input(1, OptOMC_H2S)
+        Input(1, OMECostVal_H2S)
+        Input(1, OptECostCal_H2S)
+        Input(1, OMRefYr_H2S)
+        Input(1, OMEscal_H2S)
+        If OptOMC_H2S = 0 Then
+            Input(1, SpOMCost_H2S)
+            Input(1, SpRfurCost_H2S)
+            Input(1, OMECost_H2S)
+            OMECost_H2S = OMECost_H2S * CurExR
+            ' The storage method and its energy values are present only when OMECostVal_H2S is 1.
+            ' Methods 0 and 1 share one layout.
+            If OMECostVal_H2S = 1 Then
+                Input(1, H2StoreMethod)
+                If H2StoreMethod = 0 Or H2StoreMethod = 1 Then
+                    If OptECostCal_H2S = 0 Then
+                        Input(1, H2SOMThER)
+                        Input(1, H2SOMEleR)
+                        Input(1, H2SOMCWR)
+                        H2SOMThER = H2SOMThER * CurExR
+                        H2SOMEleR = H2SOMEleR * CurExR
+                        H2SOMCWR = H2SOMCWR * CurExR
+                    End If
+                    If OptECostCal_H2S = 1 Then
+                        Input(1, H2SOMTheCost)
+                        Input(1, H2SOMEleCost)
+                        Input(1, H2SOMCWCost)
+                        H2SOMTheCost = H2SOMTheCost * CurExR
+                        H2SOMEleCost = H2SOMEleCost * CurExR
+                        H2SOMCWCost = H2SOMCWCost * CurExR
+                    End If
+                ElseIf H2StoreMethod = 2 Then
+                    If OptECostCal_H2S = 0 Then
+                        Input(1, H2HydHeatR)
+                        Input(1, H2HydCoolR)
+                        H2HydHeatR = H2HydHeatR * CurExR
+                        H2HydCoolR = H2HydCoolR * CurExR
+                    End If
+                    If OptECostCal_H2S = 1 Then
+                        Input(1, H2SHydHeatCost)
+                        Input(1, H2SHydCoolCost)
+                        H2SHydHeatCost = H2SHydHeatCost * CurExR
+                        H2SHydCoolCost = H2SHydCoolCost * CurExR
+                    End If
+                End If
+            End If
+        End If
+        If OptOMC_H2S = 1 Then
+            Input(1, NMHOM_H2S)
+            For i = 1 To NMHOM_H2S
+                Input(1, NSHOM_H2S(i))
+                MHOMCost_H2S(i) = 0
+                For j = 1 To NSHOM_H2S(i)
+                    Input(1, SHOMD_H2S(i, j))
+                    Input(1, SHOMCost_H2S(i, j))
+                    SHOMCost_H2S(i, j) = SHOMCost_H2S(i, j) * CurExR
+                    MHOMCost_H2S(i) = MHOMCost_H2S(i) + SHOMCost_H2S(i, j)
+                Next j
+            Next i
+        End If
+        OMCStore_H2S = True
+L0:
+    End Sub
+
+    Public Sub Read_OMCost_H2T()
+        Dim i, j As Short
+
+        On Error GoTo L0
+        Input(1, OptOMC_H2T)
+        Input(1, OMECostVal_H2T)
+        Input(1, OptECostCal_H2T)
+        Input(1, OMRefYr_H2T)
+        Input(1, OMEscal_H2T)
+        If OptOMC_H2T = 0 Then
+            Input(1, SpOMCost_H2T)
+            Input(1, SpRfurCost_H2T)
+            Input(1, OMECost_H2T)
+            OMECost_H2T = OMECost_H2T * CurExR
+            ' The transport type decides whether electricity or driver and fuel values follow.
+            Input(1, H2TTy)
+            If H2TTy = 0 Then
+                If OptECostCal_H2T = 0 Then
+                    Input(1, H2TOMEleR)
+                    H2TOMEleR = H2TOMEleR * CurExR
+                ElseIf OptECostCal_H2T = 1 Then
+                    Input(1, H2TOMEleCost)
+                    H2TOMEleCost = H2TOMEleCost * CurExR
+                End If
+            ElseIf H2TTy = 1 Then
+                If OptECostCal_H2T = 0 Then
+                    Input(1, TransVehDriverR)
+                    Input(1, TransVehFuelR)
+                    TransVehDriverR = TransVehDriverR * CurExR
+                    TransVehFuelR = TransVehFuelR * CurExR
+                ElseIf OptECostCal_H2T = 1 Then
+                    Input(1, TransVehDriverCost)
+                    Input(1, TransVehFuelCost)
+                    TransVehDriverCost = TransVehDriverCost * CurExR
+                    TransVehFuelCost = TransVehFuelCost * CurExR
+                End If
+            End If
+        End If
+        If OptOMC_H2T = 1 Then
+            Input(1, NMHOM_H2T)
+            For i = 1 To NMHOM_H2T
+                Input(1, NSHOM_H2T(i))
+                MHOMCost_H2T(i) = 0
+                For j = 1 To NSHOM_H2T(i)
+                    Input(1, SHOMD_H2T(i, j))
+                    Input(1, SHOMCost_H2T(i, j))
+                    SHOMCost_H2T(i, j) = SHOMCost_H2T(i, j) * CurExR
+                    MHOMCost_H2T(i) = MHOMCost_H2T(i) + SHOMCost_H2T(i, j)
+                Next j
+            Next i
+        End If
+        OMCStore_H2T = True
+L0:
+    End Sub
+
+    ''' <summary>
+    ''' Reads what UpDB_DC_NPP writes. The block-estimate fractions are kept as read. The yearly
+    ''' totals are not in the file; each is rebuilt as the sum of that year's sub-heads, as
+    ''' Memorise_DCSHeads makes it.
+    ''' </summary>
+    Public Sub Read_DecomCost_NPP()
+        Dim i, j As Short
+
+        On Error GoTo L0
+        Input(1, OptDCC_NPP)
+        Input(1, DCRefYr_NPP)
+        Input(1, DCEscal_NPP)
+        If OptDCC_NPP = 0 Then
+            Input(1, SpDCCost_NPP)
+            Input(1, SpDCCost_NPP_Ele)
+            Input(1, SpDCCost_NPP_Desal)
+            Input(1, SpDCCost_NPP_DH)
+            Input(1, SpDCCost_NPP_IH)
+        End If
+        If OptDCC_NPP = 1 Then
+            Input(1, NMHDC_NPP)
+            For i = 1 To NMHDC_NPP
+                Input(1, NSHDC_NPP(i))
+                MHDCCost_NPP(i) = 0
+                MHDCCost_NPP_Ele(i) = 0
+                MHDCCost_NPP_Desal(i) = 0
+                MHDCCost_NPP_DH(i) = 0
+                MHDCCost_NPP_IH(i) = 0
+                For j = 1 To NSHDC_NPP(i)
+                    Input(1, SHDCD_NPP(i, j))
+                    Input(1, SHDCCost_NPP(i, j))
+                    Input(1, SHDCCost_NPP_Ele(i, j))
+                    Input(1, SHDCCost_NPP_Desal(i, j))
+                    Input(1, SHDCCost_NPP_DH(i, j))
+                    Input(1, SHDCCost_NPP_IH(i, j))
+                    SHDCCost_NPP(i, j) = SHDCCost_NPP(i, j) * CurExR
+                    SHDCCost_NPP_Ele(i, j) = SHDCCost_NPP_Ele(i, j) * CurExR
+                    SHDCCost_NPP_Desal(i, j) = SHDCCost_NPP_Desal(i, j) * CurExR
+                    SHDCCost_NPP_DH(i, j) = SHDCCost_NPP_DH(i, j) * CurExR
+                    SHDCCost_NPP_IH(i, j) = SHDCCost_NPP_IH(i, j) * CurExR
+                    MHDCCost_NPP(i) = MHDCCost_NPP(i) + SHDCCost_NPP(i, j)
+                    MHDCCost_NPP_Ele(i) = MHDCCost_NPP_Ele(i) + SHDCCost_NPP_Ele(i, j)
+                    MHDCCost_NPP_Desal(i) = MHDCCost_NPP_Desal(i) + SHDCCost_NPP_Desal(i, j)
+                    MHDCCost_NPP_DH(i) = MHDCCost_NPP_DH(i) + SHDCCost_NPP_DH(i, j)
+                    MHDCCost_NPP_IH(i) = MHDCCost_NPP_IH(i) + SHDCCost_NPP_IH(i, j)
+                Next j
+            Next i
+        End If
+        DCStore_NPP = True
+L0:
+    End Sub
+
+    Public Sub Read_DecomCost_H2GP()
+        Dim i, j As Short
+
+        On Error GoTo L0
+        Input(1, OptDCC_H2GP)
+        Input(1, DCRefYr_H2GP)
+        Input(1, DCEscal_H2GP)
+        If OptDCC_H2GP = 0 Then
+            Input(1, SpDCCost_H2GP)
+        End If
+        If OptDCC_H2GP = 1 Then
+            Input(1, NMHDC_H2GP)
+            For i = 1 To NMHDC_H2GP
+                Input(1, NSHDC_H2GP(i))
+                MHDCCost_H2GP(i) = 0
+                For j = 1 To NSHDC_H2GP(i)
+                    Input(1, SHDCD_H2GP(i, j))
+                    Input(1, SHDCCost_H2GP(i, j))
+                    SHDCCost_H2GP(i, j) = SHDCCost_H2GP(i, j) * CurExR
+                    MHDCCost_H2GP(i) = MHDCCost_H2GP(i) + SHDCCost_H2GP(i, j)
+                Next j
+            Next i
+        End If
+        DCStore_H2GP = True
+L0:
+    End Sub
+
+    Public Sub Read_DecomCost_H2S()
+        Dim i, j As Short
+
+        On Error GoTo L0
+        Input(1, OptDCC_H2S)
+        Input(1, DCRefYr_H2S)
+        Input(1, DCEscal_H2S)
+        If OptDCC_H2S = 0 Then
+            Input(1, SpDCCost_H2S)
+        End If
+        If OptDCC_H2S = 1 Then
+            Input(1, NMHDC_H2S)
+            For i = 1 To NMHDC_H2S
+                Input(1, NSHDC_H2S(i))
+                MHDCCost_H2S(i) = 0
+                For j = 1 To NSHDC_H2S(i)
+                    Input(1, SHDCD_H2S(i, j))
+                    Input(1, SHDCCost_H2S(i, j))
+                    SHDCCost_H2S(i, j) = SHDCCost_H2S(i, j) * CurExR
+                    MHDCCost_H2S(i) = MHDCCost_H2S(i) + SHDCCost_H2S(i, j)
+                Next j
+            Next i
+        End If
+        DCStore_H2S = True
+L0:
+    End Sub
+
+    Public Sub Read_DecomCost_H2T()
+        Dim i, j As Short
+
+        On Error GoTo L0
+        Input(1, OptDCC_H2T)
+        Input(1, DCRefYr_H2T)
+        Input(1, DCEscal_H2T)
+        If OptDCC_H2T = 0 Then
+            Input(1, SpDCCost_H2T)
+        End If
+        If OptDCC_H2T = 1 Then
+            Input(1, NMHDC_H2T)
+            For i = 1 To NMHDC_H2T
+                Input(1, NSHDC_H2T(i))
+                MHDCCost_H2T(i) = 0
+                For j = 1 To NSHDC_H2T(i)
+                    Input(1, SHDCD_H2T(i, j))
+                    Input(1, SHDCCost_H2T(i, j))
+                    SHDCCost_H2T(i, j) = SHDCCost_H2T(i, j) * CurExR
+                    MHDCCost_H2T(i) = MHDCCost_H2T(i) + SHDCCost_H2T(i, j)
+                Next j
+            Next i
+        End If
+        DCStore_H2T = True
+L0:
+    End Sub
+
     Public Sub Read_TimeSchedule()
         Dim i As Short
 
