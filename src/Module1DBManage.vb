@@ -1041,7 +1041,7 @@ L0:
         End If
         Call Calculate_H2S_TotalEnergy()
 
-        TDStore_H2GP = True
+        TDStore_H2S = True
 L0:
     End Sub
 
