@@ -344,10 +344,14 @@ Module Module1TechDet
             .FGPLDet(1, 1).Value = H2PipeDia
             .FGPLDet(1, 2).Value = H2FricFact
             .FGPLDet(1, 3).Value = H2TransTemp
-            ' Row 4, the delivery pressure, is an input like rows 0–3. Under option 0, rows 5–6
-            ' keep their current value and are only greyed. Otherwise they show the stored
-            ' results. Pressures are converted from Pa to MPa.
-            .FGPLDet(1, 4).Value = H2TransPrDel / 1000000.0!
+            ' Under option 0, rows 4–6 keep their current value and are only greyed. Otherwise
+            ' they show the stored results, with pressures converted from Pa to MPa.
+            If .OptPTData(0).Checked Then
+                .FGPLDet(1, 4).Style.BackColor = System.Drawing.SystemColors.ButtonFace
+            Else
+                .FGPLDet(1, 4).Value = H2TransPrDel / 1000000.0!
+                .FGPLDet(1, 4).Style.BackColor = System.Drawing.SystemColors.HighlightText
+            End If
             If .OptPTData(0).Checked Then
                 .FGPLDet(1, 5).Style.BackColor = System.Drawing.SystemColors.ButtonFace
             Else
