@@ -16,7 +16,7 @@ Partial Module Module1Store
             N_Const_NPP = N_Const
             N_Const_H2GP = N_Const
             N_Const_H2S = N_Const
-            N_Const_NPP = N_Const
+            N_Const_H2T = N_Const
             'Data validation
             If .FGTP(1, 1).Value = Nothing _
                 Or Not IsNumeric(.FGTP(1, 1).Value) Then WarnMessageA("operating period")
