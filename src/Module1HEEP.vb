@@ -390,6 +390,243 @@ Module Module1HEEP
         Con_NPP = NPP_Con_H2GP + NPP_Con_H2S + NPP_Con_H2T
 
     End Sub
+
+    ''' <summary>
+    ''' Sets the nuclear plant's levelized unit electricity cost LUEC_* (currency per kWh(e)) and
+    ''' levelized thermal energy cost LTEC_* (currency per kWh(th)) by component, and their sums.
+    ''' Method: a discounted cash flow over the construction, operation, cooling and
+    ''' decommissioning years (Barray(1) to Barray(4); the fuel back end also runs over the
+    ''' spent-fuel and HLW cooling years, Barray(5) and Barray(6)) at the real discount rate
+    ''' RateArray(1). Capital is spent by the yearly fractions and financed by the equity share
+    ''' RateArray(4), earning the return on equity RateArray(5), and by debt at the borrowing
+    ''' interest RateArray(2), repaid over BorrowretYrs_NPP years; tax is at RateArray(3) with
+    ''' straight-line depreciation over Barray(7) years (see Finance). The levelized cost of a
+    ''' component is the present value of its costs over the present value of the output, so with
+    ''' every rate zero and no financing it is its total cost over the total output. The costs of
+    ''' the electricity-generating infrastructure (CC_Ele_Per_LUEC, OMC_Ele, RefurC_Ele, DCC_Ele)
+    ''' go to electricity. The rest of the plant's costs, with fuel and consumables, are split in
+    ''' proportion to the heat each output takes: PowerThforH2Gen goes to heat and the rest of
+    ''' Power_Th drives the turbines.
+    ''' </summary>
+    Sub NPP()
+        Dim nC As Integer = Barray(1), nOp As Integer = Barray(2), nDC As Integer = Barray(3) + Barray(4)
+        Dim NY As Integer = nC + nOp + nDC + Barray(5) + Barray(6)
+        Dim CC(NY), CCe(NY), Dt(NY), Dte(NY), Eq(NY), Eqe(NY), OM(NY), OMe(NY), Rf(NY), Rfe(NY), DC(NY), DCe(NY), Fu(NY), Cn(NY), Z(NY), EOut(NY), HOut(NY) As Double
+        Dim w, f, t0, n As Integer
+        Dim Front, Back As Double
+        Dim r As Double = RateArray(1), fH As Double = PowerThforH2Gen / Power_Th
+
+        For w = 1 To nC
+            CC(w) = TotalCC_NPP * NU_NPP * TotalCC_Per_NPP_LUEC(w)
+            CCe(w) = TotalCC_NPP * NU_NPP * CC_Ele_Per_LUEC(w)
+        Next w
+        Finance(CC, nC, nOp, RateArray(2), RateArray(4), RateArray(5), RateArray(3), BorrowretYrs_NPP, Barray(7), Dt, Eq)
+        Finance(CCe, nC, nOp, RateArray(2), RateArray(4), RateArray(5), RateArray(3), BorrowretYrs_NPP, Barray(7), Dte, Eqe)
+        For w = 1 To nOp
+            OM(nC + w) = OMC_NPP(w)
+            OMe(nC + w) = OMC_Ele(w)
+            Rf(nC + w) = RefurC_NPP(w)
+            Rfe(nC + w) = RefurC_Ele(w)
+            EOut(nC + w) = Power_E * 1000 * 8760 * NU_NPP * CapFactor_NPP * AvailFactor_NPP
+            HOut(nC + w) = PowerThforH2Gen * 1000 * 8760 * NU_NPP * CapFactor_NPP * AvailFactor_NPP
+        Next w
+        For w = 1 To nOp + nDC
+            DC(nC + w) = DCC_NPP(w)
+            DCe(nC + w) = DCC_Ele(w)
+        Next w
+
+        ' Each fuel type is bought for its years of use, the initial core in the first. Its back
+        ' end is paid when it leaves spent-fuel cooling and its waste disposal after HLW cooling.
+        ' Reprocessing (BEFC_UEC 1) adds its charge less the value of the recovered U, Pu and Th.
+        For f = 1 To NFT
+            Front = PurCost(f) + ConvCost(f) + EnrichmentCost(f) + FuelFabCost(f)
+            Back = SpFuelTransport
+            If BEFC_UEC = 1 Then Back = Back + SpFuelRepro - NatOrLEU_Spent(f) * ReU_Rate - Pu_Spent(f) * RePu_Rate - Th_Spent(f) * ReTh_Rate
+            t0 = nC + Math.Max(Periodfrom(f), 1)
+            n = nC + Math.Min(Periodto(f), nOp) - t0 + 1
+            Add_Charges(Fu, t0, n, FuelWtIni_NU(f), FuelWtAnn_NU(f), Front)
+            Add_Charges(Fu, t0 + Barray(5), n, FuelWtIni_NU(f), FuelWtAnn_NU(f), Back)
+            Add_Charges(Fu, t0 + Barray(5) + Barray(6), n, FuelWtIni_NU(f), FuelWtAnn_NU(f), HLWDispose)
+        Next f
+        Add_Consumables(Cn, nC, nOp, NConsum_NPP, ConsumIQ_NPP_NU, ConsumAF_NPP_NU, ConsumRate_NPP, ConsumAdvP_NPP_single, 1)
+
+        Share(Dt, Dte, fH, EOut, HOut, r, LUEC_Dt_NPP, LTEC_Dt_NPP)
+        Share(Eq, Eqe, fH, EOut, HOut, r, LUEC_Eq_NPP, LTEC_Eq_NPP)
+        Share(OM, OMe, fH, EOut, HOut, r, LUEC_OM_NPP, LTEC_OM_NPP)
+        Share(Rf, Rfe, fH, EOut, HOut, r, LUEC_Refur_NPP, LTEC_Refur_NPP)
+        Share(DC, DCe, fH, EOut, HOut, r, LUEC_DC_NPP, LTEC_DC_NPP)
+        Share(Fu, Z, fH, EOut, HOut, r, LUEC_Fuel_NPP, LTEC_Fuel_NPP)
+        Share(Cn, Z, fH, EOut, HOut, r, LUEC_Con_NPP, LTEC_Con_NPP)
+        LUEC_NPP = LUEC_Dt_NPP + LUEC_Eq_NPP + LUEC_OM_NPP + LUEC_Refur_NPP + LUEC_Fuel_NPP + LUEC_Con_NPP + LUEC_DC_NPP
+        LTEC_NPP = LTEC_Dt_NPP + LTEC_Eq_NPP + LTEC_OM_NPP + LTEC_Refur_NPP + LTEC_Fuel_NPP + LTEC_Con_NPP + LTEC_DC_NPP
+    End Sub
+
+    ''' <summary>
+    ''' Costs per kg of hydrogen of one facility (generation, storage or transport). The NPP_*
+    ''' outputs are the NPP's cost of the energy the facility takes: LUEC_* times the electricity
+    ''' EE plus LTEC_* times the heat ThE (kWh per year), over the hydrogen made per year,
+    ''' H2GenCap_Rated x NU x CapF % x AvailF %. OM, DC, Eq, Dt, Ref and Con are the facility's
+    ''' own levelized costs. Method: a discounted cash flow over the construction, operation,
+    ''' cooling (N_Cool) and decommissioning years at the real discount rate. Capital (TotalCC per
+    ''' unit, for NU units) is spent by the yearly fractions CCPer and financed by the equity share
+    ''' EqtS, earning the return on equity ROEq, and by debt at the borrowing interest BorrowI,
+    ''' repaid over RetYrs years; tax is at TaxRate with straight-line depreciation over N_Dep
+    ''' years (see Finance). The levelized cost of a component is the present value of its costs
+    ''' over the present value of the hydrogen, so with every rate zero and no financing it is its
+    ''' total cost over the total hydrogen. With RealRates 0 the rates are nominal and are made
+    ''' real with the inflation Infl, as the Store_Values_LCHG routines do.
+    ''' </summary>
+    Sub H2GST(ByVal DiscR As Single, ByVal BorrowI As Single, ByVal TaxRate As Single, ByVal EqtS As Single, ByVal Infl As Single, ByVal ROEq As Single, ByVal RetYrs As Integer, ByVal ThE As Single, ByVal EE As Single, ByVal CapF As Single, ByVal AvailF As Single, ByVal nC As Integer, ByVal nOp As Integer, ByVal nD As Integer, ByVal TotalCC As Single, ByVal NU As Integer, ByVal CCPer() As Single, ByVal NCon As Integer, ByVal ConIQ() As Single, ByVal ConAF() As Single, ByVal ConRate() As Single, ByVal ConAdvP() As Single, ByVal OMC() As Single, ByVal RefurC() As Single, ByVal DCC() As Single, _
+                     ByRef NPP_Fuel As Single, ByRef NPP_OM As Single, ByRef NPP_DC As Single, ByRef NPP_Eq As Single, ByRef NPP_Dt As Single, ByRef NPP_Refur As Single, ByRef NPP_Con As Single, _
+                     ByRef OM As Single, ByRef DC As Single, ByRef Eq As Single, ByRef Dt As Single, ByRef Ref As Single, ByRef Con As Single)
+        Dim NY As Integer = nC + nOp + N_Cool + nD
+        Dim CC(NY), DtY(NY), EqY(NY), OMY(NY), RfY(NY), DCY(NY), CnY(NY), H2(NY) As Double
+        Dim r As Double = Real(DiscR, Infl), w As Integer
+        Dim H2Yr As Double = H2GenCap_Rated * NU * CapF * AvailF * 0.01 * 0.01
+
+        NPP_Fuel = (LUEC_Fuel_NPP * EE + LTEC_Fuel_NPP * ThE) / H2Yr
+        NPP_OM = (LUEC_OM_NPP * EE + LTEC_OM_NPP * ThE) / H2Yr
+        NPP_DC = (LUEC_DC_NPP * EE + LTEC_DC_NPP * ThE) / H2Yr
+        NPP_Eq = (LUEC_Eq_NPP * EE + LTEC_Eq_NPP * ThE) / H2Yr
+        NPP_Dt = (LUEC_Dt_NPP * EE + LTEC_Dt_NPP * ThE) / H2Yr
+        NPP_Refur = (LUEC_Refur_NPP * EE + LTEC_Refur_NPP * ThE) / H2Yr
+        NPP_Con = (LUEC_Con_NPP * EE + LTEC_Con_NPP * ThE) / H2Yr
+
+        For w = 1 To nC
+            CC(w) = TotalCC * NU * CCPer(w)
+        Next w
+        Finance(CC, nC, nOp, Real(BorrowI, Infl), EqtS, Real(ROEq, Infl), Real(TaxRate, Infl), RetYrs, N_Dep, DtY, EqY)
+        For w = 1 To nOp
+            OMY(nC + w) = OMC(w)
+            RfY(nC + w) = RefurC(w)
+            H2(nC + w) = H2Yr
+        Next w
+        For w = 1 To nOp + N_Cool + nD
+            DCY(nC + w) = DCC(w)
+        Next w
+        Add_Consumables(CnY, nC, nOp, NCon, ConIQ, ConAF, ConRate, ConAdvP, NU)
+
+        OM = Levelized(PV(OMY, r), H2, r)
+        DC = Levelized(PV(DCY, r), H2, r)
+        Eq = Levelized(PV(EqY, r), H2, r)
+        Dt = Levelized(PV(DtY, r), H2, r)
+        Ref = Levelized(PV(RfY, r), H2, r)
+        Con = Levelized(PV(CnY, r), H2, r)
+    End Sub
+
+    ''' <summary>
+    ''' The levelized by-product credit per kg of hydrogen: each year of the NOp operating years
+    ''' earns the annual quantities BPAF (for the whole plant) times their prices BPRate, set
+    ''' against the hydrogen made, H2GenCap_Rated x NU x CapFactor_H2GP % x AvailFactor_H2GP %.
+    ''' Method: the present value of the credits over the present value of the hydrogen, at the
+    ''' real discount rate (made real with Infl when RealRates is 0).
+    ''' </summary>
+    Sub Calculate_ByProd_Cost(ByVal NBP As Integer, ByVal BPAF() As Single, ByVal NU As Integer, ByVal BPRate() As Single, ByVal NOp As Integer, ByVal DiscR As Single, ByVal Infl As Single, ByRef ByProd As Single)
+        Dim Credit(NOp), H2(NOp) As Double
+        Dim w, b As Integer
+        For w = 1 To NOp
+            For b = 1 To NBP
+                Credit(w) = Credit(w) + BPAF(b) * BPRate(b)
+            Next b
+            H2(w) = H2GenCap_Rated * NU * CapFactor_H2GP * AvailFactor_H2GP * 0.01 * 0.01
+        Next w
+        ByProd = Levelized(PV(Credit, Real(DiscR, Infl)), H2, Real(DiscR, Infl))
+    End Sub
+
+    ''' <summary>
+    ''' Present value at the start of construction of the amounts A(1), A(2), ..., each paid at the
+    ''' end of its year, at the rate r.
+    ''' </summary>
+    Private Function PV(ByVal A() As Double, ByVal r As Double) As Double
+        For t As Integer = 1 To UBound(A)
+            PV = PV + A(t) / (1 + r) ^ t
+        Next t
+    End Function
+
+    ''' <summary>
+    ''' A present value of costs over the present value of the output Out; 0 when there is no
+    ''' output.
+    ''' </summary>
+    Private Function Levelized(ByVal PVCost As Double, ByVal Out() As Double, ByVal r As Double) As Single
+        If PV(Out, r) = 0 Then Return 0
+        Return PVCost / PV(Out, r)
+    End Function
+
+    ''' <summary>
+    ''' Levelizes one NPP component: electricity takes the costs Ele of its own infrastructure and
+    ''' the share 1 - fH of the rest of Tot; heat takes the share fH of the rest.
+    ''' </summary>
+    Private Sub Share(ByVal Tot() As Double, ByVal Ele() As Double, ByVal fH As Double, ByVal EOut() As Double, ByVal HOut() As Double, ByVal r As Double, ByRef LUEC As Single, ByRef LTEC As Single)
+        Dim Rest As Double = PV(Tot, r) - PV(Ele, r)
+        LUEC = Levelized(PV(Ele, r) + (1 - fH) * Rest, EOut, r)
+        LTEC = Levelized(fH * Rest, HOut, r)
+    End Sub
+
+    ''' <summary>
+    ''' Yearly capital charges, from the first operating year, of the capital CC(1..nC) spent in the
+    ''' construction years. The equity share EqS earns the return on equity RoE through
+    ''' construction and is then recovered with that return in level sums over the nOp operating
+    ''' years (Eq). The rest is debt: it earns the borrowing interest Bi through construction and is
+    ''' repaid with interest in level instalments over nRet years, or over the operating years
+    ''' when nRet is 0 or longer (Dt). Each part also carries the income tax at Tx on its charges
+    ''' less interest and less its share of straight-line depreciation over nDep years.
+    ''' </summary>
+    Private Sub Finance(ByVal CC() As Double, ByVal nC As Integer, ByVal nOp As Integer, ByVal Bi As Double, ByVal EqS As Double, ByVal RoE As Double, ByVal Tx As Double, ByVal nRet As Integer, ByVal nDep As Integer, ByVal Dt() As Double, ByVal Eq() As Double)
+        Dim Debt, Equity, Bal, AD, AE, Intr As Double
+        Dim y, w As Integer
+        For y = 1 To nC
+            Debt = Debt + (1 - EqS) * CC(y) * (1 + Bi) ^ (nC - y)
+            Equity = Equity + EqS * CC(y) * (1 + RoE) ^ (nC - y)
+        Next y
+        If nRet < 1 Or nRet > nOp Then nRet = nOp
+        AD = Annuity(Debt, Bi, nRet)
+        AE = Annuity(Equity, RoE, nOp)
+        Bal = Debt
+        For w = 1 To nOp
+            If w > nRet Then AD = 0
+            Intr = Bal * Bi
+            Bal = Bal - (AD - Intr)
+            Dt(nC + w) = AD + Tx / (1 - Tx) * (AD - Intr - If(w <= nDep, Debt / nDep, 0))
+            Eq(nC + w) = AE + Tx / (1 - Tx) * (AE - If(w <= nDep, Equity / nDep, 0))
+        Next w
+    End Sub
+
+    ''' <summary>
+    ''' The level yearly sum over n years that repays P with interest at r.
+    ''' </summary>
+    Private Function Annuity(ByVal P As Double, ByVal r As Double, ByVal n As Integer) As Double
+        If r = 0 Then Return P / n
+        Return P * r / (1 - (1 + r) ^ -n)
+    End Function
+
+    ''' <summary>
+    ''' Adds Unit times Ini in year t0 and Unit times Ann in each of the n - 1 years after it.
+    ''' </summary>
+    Private Sub Add_Charges(ByVal C() As Double, ByVal t0 As Integer, ByVal n As Integer, ByVal Ini As Double, ByVal Ann As Double, ByVal Unit As Double)
+        For t As Integer = t0 To t0 + n - 1
+            C(t) = C(t) + Unit * If(t = t0, Ini, Ann)
+        Next t
+    End Sub
+
+    ''' <summary>
+    ''' Consumables 1 to N over the nOp operating years: the initial quantity IQ and then the annual
+    ''' feed AF, times Scale units and the rate, each bought AdvP years ahead.
+    ''' </summary>
+    Private Sub Add_Consumables(ByVal C() As Double, ByVal nC As Integer, ByVal nOp As Integer, ByVal N As Integer, ByVal IQ() As Single, ByVal AF() As Single, ByVal Rate() As Single, ByVal AdvP() As Single, ByVal Scale As Double)
+        For ic As Integer = 1 To N
+            Add_Charges(C, Math.Max(nC + 1 - CInt(AdvP(ic)), 1), nOp, IQ(ic) * Scale, AF(ic) * Scale, Rate(ic))
+        Next ic
+    End Sub
+
+    ''' <summary>
+    ''' The real rate of Rate: Rate itself when RealRates is 1, otherwise (Rate - Infl) / (1 + Infl),
+    ''' floored at 0, as in the Store_Values routines.
+    ''' </summary>
+    Private Function Real(ByVal Rate As Single, ByVal Infl As Single) As Double
+        If RealRates = 1 Then Return Rate
+        If Rate > Infl Then Return (Rate - Infl) / (1 + Infl)
+        Return 0
+    End Function
     ''' <summary>
     ''' Marks every H2GP data category as not stored. The Check_Data_Storage routines then report
     ''' each category until it is stored again.
