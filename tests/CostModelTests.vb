@@ -1,0 +1,145 @@
+' The cost model (NPP, H2GST, Calculate_ByProd_Cost) through the main page's Quick estimate.
+Public Class CostModelTests
+    Private Const H2Yr As Double = 50000000.0 * 0.9 ' kg/yr: 5E7 per unit x 90 % capacity x 100 % availability
+    Private Const kWh As Double = 1000 * 8760 * 0.9 ' kWh per MW-year at the NPP's 0.9 capacity factor
+
+    ' A new case as the splash's "Build new case" makes it (shipped fiscal and schedule defaults),
+    ' with a 3000 MWth plant (1000 MWth to hydrogen, 600 MWe, 3E9, 25 % electric share, 2 % O&M)
+    ' and a co-located hydrogen plant (5E7 kg/yr, 900 MWth, 50 MWe, 1E9, 3 % O&M), storage off.
+    Private Function NewCase() As frmMainPage
+        Dim Splash = CType(Ui.StartProgram(), frmSplashHEEP)
+        Dim Main As frmMainPage = Nothing
+        Ui.Run(Sub()
+                   Splash.cmdNewCase.PerformClick()
+                   Main = Global.HEEP.My.MyProject.Forms.frmMainPage
+                   Fill_GCData()
+                   For F As Integer = 0 To 3
+                       ' As ChkFacilitiesClick sets it for the box the user clicks.
+                       Main.ChkFacilities(F).Checked = F < 2
+                       Facility(F) = If(F < 2, 1, 0)
+                   Next
+                   Main.OptH2GPLoc(0).Checked = True
+                   Enter(Main.FGDetNPP, "3000", "1000", "600", "1", "0", "0", "3E9", "25", "0", "2")
+                   Enter(Main.FGDetH2G, "5E7", "900", "50", "1", "1E9", "0", "3")
+               End Sub)
+        Return Main
+    End Function
+
+    Private Sub Enter(ByVal Grid As DataGridView, ParamArray Values() As String)
+        For R As Integer = 0 To Values.Length - 1
+            Grid.Item(1, R).Value = Values(R)
+        Next
+    End Sub
+
+    Private Function Table(ByVal Main As frmMainPage, ByVal Col As Integer, ByVal Row As Integer) As Double
+        Return CDbl(Main.FGFacilityCost.Item(Col, Row).Value)
+    End Function
+
+    <Fact>
+    Public Sub QuickEstimateCostsFollowTheInput()
+        Dim Main = NewCase()
+        Ui.Run(Sub()
+                   Main.CmdQuickEst.PerformClick()
+                   ' O&M is the same every year, so any discounting leaves it at yearly cost over
+                   ' yearly hydrogen. The NPP's electricity part (2 % of its 25 % share) goes to
+                   ' electricity, the rest 1:2 to heat and electricity; the hydrogen plant takes 900
+                   ' MWth and 50 MWe.
+                   ' (The electric part's rate is set to the plant's when first asked, and kept.)
+                   Dim OMEle = 0.02 * 750000000.0 * 0.9, OMIsland = 0.02 * 3000000000.0 * 0.9 - OMEle
+                   Dim NPPOM As Func(Of Double, Double) = Function(Island) ((OMEle + Island * 2 / 3) / 600 * 50 + Island / 3 / 1000 * 900) / H2Yr
+                   Assert.Equal(0.03 * 1000000000.0 / H2Yr, OM_H2GP, 4)
+                   Assert.Equal(NPPOM(OMIsland), OM_NPP, 4)
+                   Assert.Equal((OMEle + OMIsland * 2 / 3) / (600 * kWh), LUEC_OM_NPP, 6)
+                   Assert.Equal(OMIsland / 3 / (1000 * kWh), LTEC_OM_NPP, 6)
+                   Assert.Equal(Math.Round(OM_H2GP, 2), Table(Main, 3, 1))
+                   Assert.Equal(Math.Round(OM_NPP, 2), Table(Main, 3, 0))
+                   Assert.True(Dt_H2GP > 0 And Eq_H2GP > 0 And Dt_NPP > 0 And Eq_NPP > 0)
+                   Assert.Equal(Math.Round(Dt_H2GP + Eq_H2GP + OM_H2GP, 2), Table(Main, 7, 1))
+
+                   ' Doubling the plant's O&M rate moves the NPP's O&M share and nothing else.
+                   Dim Before = {Dt_NPP, Eq_NPP, Dt_H2GP, Eq_H2GP, OM_H2GP}
+                   Main.FGDetNPP.Item(1, 9).Value = "4"
+                   Main.CmdQuickEst.PerformClick()
+                   Assert.Equal(NPPOM(0.04 * 3000000000.0 * 0.9 - OMEle), OM_NPP, 4)
+                   Assert.Equal(Before, {Dt_NPP, Eq_NPP, Dt_H2GP, Eq_H2GP, OM_H2GP})
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ZeroRatesGiveTotalCostOverTotalOutputAndEqualRatesRecoverCapitalWithInterest()
+        Dim Main = NewCase()
+        Ui.Run(Sub()
+                   For Each Box In {Main.TxtRealDiscR, Main.TxtInflR, Main.TxtROE, Main.TxtBorrowInt, Main.TxtTaxRate, Main.TxtEqt}
+                       Box.Text = "0"
+                   Next
+                   Main.CmdQuickEst.PerformClick()
+                   ' 40 years of output; the NPP's capital goes 25 % + 2/3 of the rest to
+                   ' electricity and 1/3 of the rest to heat.
+                   Assert.Equal(1000000000.0 / (H2Yr * 40), Dt_H2GP, 4)
+                   Assert.Equal(0, Eq_H2GP)
+                   Assert.Equal(2250000000.0 / (600 * kWh * 40), LUEC_Dt_NPP, 6)
+                   Assert.Equal(750000000.0 / (1000 * kWh * 40), LTEC_Dt_NPP, 6)
+                   Assert.Equal((2250000000.0 / 600 * 50 + 750000000.0 / 1000 * 900) / (H2Yr * 40), Dt_NPP, 4)
+
+                   ' Discount, borrowing and equity all at 5 %, no tax: debt and equity together
+                   ' recover the capital, spent 20 % a year over 5 years, with 5 % interest.
+                   For Each Box In {Main.TxtRealDiscR, Main.TxtROE, Main.TxtBorrowInt}
+                       Box.Text = "5"
+                   Next
+                   Main.TxtEqt.Text = "30"
+                   Main.CmdQuickEst.PerformClick()
+                   Dim AtStart = 0.0, Annuity = (1 - 1.05 ^ -40) / 0.05
+                   For Y As Integer = 1 To 5
+                       AtStart += 200000000.0 * 1.05 ^ (5 - Y)
+                   Next
+                   Assert.Equal(AtStart / Annuity / H2Yr, Dt_H2GP + Eq_H2GP, 4)
+                   Assert.Equal(0.3 * AtStart / Annuity / H2Yr, Eq_H2GP, 4)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeselectedStorageContributesNothing()
+        Dim Main = NewCase()
+        Ui.Run(Sub()
+                   Main.CmdQuickEst.PerformClick()
+                   Dim Alone = {OM_NPP, Dt_NPP, Eq_NPP}
+                   ' Compressed-gas storage for 1E5 kg taking 2 MWe (2000 kWe), costing 1E8 with 2 % O&M.
+                   Main.ChkFacilities(2).Checked = True
+                   Facility(2) = 1
+                   Main.OptH2StoreMethod(0).Checked = True
+                   Enter(Main.FGDetH2S, "1E5", "0", "2000", "1E8", "0", "2")
+                   Main.CmdQuickEst.PerformClick()
+                   ' Its O&M (2 % of capital plus its energy sub-heads) is the same every year.
+                   Assert.Equal(OMC_H2S(1) / H2Yr, OM_H2S, 6)
+                   Assert.True(OMC_H2S(1) >= 0.02 * 100000000.0)
+                   Assert.True(NPP_OM_H2S > 0 And Dt_H2S > 0)
+                   Assert.Equal(Math.Round(OM_H2S, 2), Table(Main, 3, 2))
+
+                   Main.ChkFacilities(2).Checked = False
+                   Facility(2) = 0
+                   Main.CmdQuickEst.PerformClick()
+                   Assert.Equal(0, OM_H2S + Dt_H2S + Eq_H2S + NPP_OM_H2S + NPP_Dt_H2S)
+                   Assert.Equal(Alone, {OM_NPP, Dt_NPP, Eq_NPP})
+                   Assert.Equal(0, Table(Main, 7, 2))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ByProductCreditIsPerKgOfHydrogen()
+        Dim Main = NewCase()
+        Ui.Run(Sub()
+                   ' Oxygen, 7.993106 kg per kg of hydrogen made, sold at 0.05 a kg, as the
+                   ' by-product page stores it.
+                   NByProd_H2GP = 1
+                   ByProdAF_H2GP(1) = H2Yr * 7.993106
+                   ByProdRate_H2GP(1) = 0.05
+                   Try
+                       Main.CmdQuickEst.PerformClick()
+                       Assert.Equal(0.05 * 7.993106, ByProd_H2GP, 4)
+                       Assert.Equal(0.4, Table(Main, 8, 1))
+                   Finally
+                       NByProd_H2GP = 0
+                   End Try
+               End Sub)
+    End Sub
+End Class
