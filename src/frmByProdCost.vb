@@ -73,7 +73,7 @@ Public Class frmByProdCost
 
     Private Sub CmdUpDB_ConCost_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdUpDB_BPCost.Click
 
-        Call Store_ConsumCost(CShort(Iplant))
+        Call Store_ByProdCost(CShort(Iplant))
         If Iplant = 2 Then Call Update_H2GP_BPCDB()
 
     End Sub
@@ -148,8 +148,11 @@ Public Class frmByProdCost
         ' text fits both ways.
         Call FormatControl(FGBP, CShort(FGBP.Left), CShort(FGBP.Width), CShort(FGBP.Top), CShort(FGBP.Height), "Arial", 9.75 * Math.Min(SFH, SFV), 0, 3)
 
-        ' Only H2GP reloads its count. Other plants keep whatever nByProd already holds.
+        ' Only H2GP reloads its count and rows. Other plants keep whatever nByProd already holds.
         If Iplant = 2 Then nByProd = NByProd_H2GP
+        For i As Int16 = 1 To nByProd
+            If Iplant = 2 Then BPty(i - 1) = ByProdTy_H2GP(i) : BPunit(i - 1) = ByProdUnit_H2GP(i) : BPAF(i - 1) = ByProdAF_H2GP(i) : BPRate(i - 1) = ByProdRate_H2GP(i)
+        Next i
 
         Call Format_ByProdCost()
         Call Fill_ByProdCost()

@@ -130,8 +130,15 @@ Partial Public Class frmConsumCost
 
         If Iplant = 1 Then nconsum = CShort(NConsum_NPP)
         If Iplant = 2 Then nconsum = CShort(NConsum_H2GP)
-        If Iplant = 3 Then nconsum = CShort(NConsum_H2S)
-        If Iplant = 4 Then nconsum = CShort(NConsum_H2T)
+        If Iplant = 3 Then nconsum = CShort(NConsum_H2T)
+        If Iplant = 4 Then nconsum = CShort(NConsum_H2S)
+        ' The facility's stored rows are indexed from 1, the working arrays from 0.
+        For i As Int16 = 1 To nconsum
+            If Iplant = 1 Then consumty(i - 1) = ConsumTy_NPP(i) : consumunit(i - 1) = ConsumUnit_NPP(i) : consumiq(i - 1) = ConsumIQ_NPP(i) : consumAF(i - 1) = ConsumAF_NPP(i) : consumRate(i - 1) = ConsumRate_NPP(i) : consumAdvP(i - 1) = ConsumAdvP_NPP(i)
+            If Iplant = 2 Then consumty(i - 1) = ConsumTy_H2GP(i) : consumunit(i - 1) = ConsumUnit_H2GP(i) : consumiq(i - 1) = ConsumIQ_H2GP(i) : consumAF(i - 1) = ConsumAF_H2GP(i) : consumRate(i - 1) = ConsumRate_H2GP(i) : consumAdvP(i - 1) = ConsumAdvP_H2GP(i)
+            If Iplant = 3 Then consumty(i - 1) = ConsumTy_H2T(i) : consumunit(i - 1) = ConsumUnit_H2T(i) : consumiq(i - 1) = ConsumIQ_H2T(i) : consumAF(i - 1) = ConsumAF_H2T(i) : consumRate(i - 1) = ConsumRate_H2T(i) : consumAdvP(i - 1) = ConsumAdvP_H2T(i)
+            If Iplant = 4 Then consumty(i - 1) = ConsumTy_H2S(i) : consumunit(i - 1) = ConsumUnit_H2S(i) : consumiq(i - 1) = ConsumIQ_H2S(i) : consumAF(i - 1) = ConsumAF_H2S(i) : consumRate(i - 1) = ConsumRate_H2S(i) : consumAdvP(i - 1) = ConsumAdvP_H2S(i)
+        Next i
 
         Call Format_ConsumCost() 'ProgLevel Programmer
         Call Fill_CosumCost() 'ProgLevel Programmer
