@@ -1,0 +1,29 @@
+' The main window's "Go to" menu, on a new case as the splash's "Build new case" opens it.
+Public Class MDIMainTests
+    <Fact>
+    Public Sub GoToOpensThePageForTheChosenFacilityAfterClosingTheOpenOne()
+        Dim Splash = CType(Ui.StartProgram(), frmSplashHEEP)
+        Dim Texts = Ui.Run(Sub()
+                               Splash.cmdNewCase.PerformClick()
+                               Dim M = Global.HEEP.My.MyProject.Forms.MDIMainHEEP
+                               Assert.True(M.IsMdiContainer)
+                               SpOMCost_NPP = 0.02 : SpRfurCost_NPP = 0.01 : SpOMCost_H2S = 0.05 : SpRfurCost_H2S = 0.03
+                               M.mnuOMCH2S.PerformClick()
+                               Dim F = Global.HEEP.My.MyProject.Forms.frmOMCost
+                               Assert.Equal({4, 1}, {Iplant, M.MdiChildren.Length})
+                               Assert.Same(F, M.MdiChildren(0))
+                               Assert.Equal({"5", "3"}, {F.TxtOMBlockEst.Text, F.TxtRefBlockEst.Text})
+                               Assert.False(M.mnuOMCH2S.Available)
+                               ' The H2S page closes, with its store prompt, before the NPP page opens.
+                               M.mnuOMCNPP.PerformClick()
+                               F = Global.HEEP.My.MyProject.Forms.frmOMCost
+                               Assert.Equal({1, 1}, {Iplant, M.MdiChildren.Length})
+                               Assert.Equal({"2", "1"}, {F.TxtOMBlockEst.Text, F.TxtRefBlockEst.Text})
+                               Assert.True(M.mnuOMCH2S.Available)
+                               OMCStore_NPP = True
+                               M.Close()
+                           End Sub, DialogResult.No)
+        Assert.Single(Texts)
+        Assert.Contains("O&M cost details for H2S are not stored", Texts(0))
+    End Sub
+End Class
