@@ -19,6 +19,26 @@ Public Class MDIMainHEEP
         Iplant = I
         Set_Plant_Type(Iplant)
     End Sub
+    ''' <summary>
+    ''' A page's FormClosed handler stores its details from the page (MessageD). Mono disposes an
+    ''' MDI child as its older Closed event fires, before FormClosed, so the page would be gone by
+    ''' then; this moves that disposal after the page's FormClosed handlers, as Windows has it. It
+    ''' finds nothing to move on Windows.
+    ''' </summary>
+    Private Sub MDIMainHEEP_MdiChildActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MdiChildActivate
+        Dim Page As System.Windows.Forms.Form = Me.ActiveMdiChild
+        Dim Key As System.Reflection.FieldInfo = GetType(System.Windows.Forms.Form).GetField("ClosedEvent", System.Reflection.BindingFlags.Static Or System.Reflection.BindingFlags.NonPublic)
+        If Page Is Nothing Or Key Is Nothing Then Exit Sub
+        Dim Events As System.ComponentModel.EventHandlerList = GetType(System.ComponentModel.Component).GetProperty("Events", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic).GetValue(Page)
+        Dim Handlers As System.EventHandler = Events(Key.GetValue(Nothing))
+        If Handlers Is Nothing Then Exit Sub
+        For Each Handler As System.EventHandler In Handlers.GetInvocationList()
+            If Handler.Target IsNot Nothing AndAlso Handler.Target.GetType().Name = "MdiWindowManager" Then
+                RemoveHandler Page.Closed, Handler
+                AddHandler Page.FormClosed, Sub(s, a) Handler(s, a)
+            End If
+        Next
+    End Sub
     Private Sub mnuCCNPP_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuCCNPP.Click
         Go_To_Plant(1)
         frmCapCost.Show()

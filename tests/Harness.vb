@@ -63,6 +63,13 @@ Public Module Ui
         Return If(Field Is Nothing, "", CStr(Field.GetValue(F)))
     End Function
 
+    ' Shows a page as the program does: inside the main window, which is shown before any page.
+    Public Function ShowPage(Of T As Form)(ByVal Page As T) As T
+        Global.HEEP.My.MyProject.Forms.MDIMainHEEP.Show()
+        Page.Show()
+        Return Page
+    End Function
+
     ' The program's start, once: MyApplication's Startup handler, then its main form, the splash,
     ' created and loaded as OnCreateMainForm names it.
     Public Function StartProgram() As Form

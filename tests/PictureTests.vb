@@ -8,7 +8,7 @@ Public Class PictureTests
         Ui.StartProgram()
         Ui.Run(Sub()
                    Dim F = HEEP.My.MyProject.Forms.frmMainPage
-                   F.Show()
+                   Ui.ShowPage(F)
                    If F.PicRep IsNot Nothing AndAlso F.PicRep.Visible Then F.CmdPicRep.PerformClick()
                    For I = 0 To 3 : F.ChkFacilities(I).Checked = True : Next
                    Store()

@@ -7,9 +7,7 @@ Public Class TechDetTests
         H2GenCap_Rated = 8760000 : PowerTh_H2GP = 50 : PowerEforH2Gen = 10 : H2CoolWaterR = 209
         For K = 0 To 3 : Facility(K) = 1 : Next
         Iplant = Plant : Set_Plant_Type(Iplant)
-        Dim F = Global.HEEP.My.MyProject.Forms.frmTechDetHEEP
-        F.Show()
-        Return F
+        Return Ui.ShowPage(Global.HEEP.My.MyProject.Forms.frmTechDetHEEP)
     End Function
 
     ' Types V into cell (1, Row) and ends the edit, as a user does.

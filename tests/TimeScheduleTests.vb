@@ -7,9 +7,7 @@ Public Class TimeScheduleTests
         SFH = 1 : SFV = 1 : pt = "NPP"
         N_Const = 5 : N_Op = 40 : N_Cool = 4 : N_Decom = 10 : N_Refur = 1 : N_SpFuelCool = 2 : N_HLWCool = 5
         N_RefurYrs = 0 : Y_ConsStart = 2025 : TSStore = True
-        Dim F = Global.HEEP.My.MyProject.Forms.frmTimeSchHEEP
-        F.Show()
-        Return F
+        Return Ui.ShowPage(Global.HEEP.My.MyProject.Forms.frmTimeSchHEEP)
     End Function
 
     ' Types a value into a period cell as a user does, ending the edit.
