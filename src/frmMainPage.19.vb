@@ -6,10 +6,11 @@ Partial Public Class frmMainPage
 
     ''' <summary>
     ''' Writes the case into the workbook in xlWorkBook: a "Results" sheet with the cost tables and
-    ''' the pie chart of the facility totals, and an "Input Data" sheet with the time schedule, the
-    ''' fiscal details and each selected facility's main page and additional data. During a
-    ''' sensitivity run (SAKey) the results are already on the "Details" sheets, so only the input
-    ''' sheet is added. xlWorksheet is left on the input sheet for the caller's SaveAs.
+    ''' the pie chart of the facility totals, an "Input Data" sheet with the time schedule, the
+    ''' fiscal details and each selected facility's main page data, and an "Additional Data" sheet
+    ''' with each selected facility's additional data. During a sensitivity run (SAKey) the results
+    ''' are already on the "Details" sheets, so only the input sheets are added. xlWorksheet is left
+    ''' on the last sheet for the caller's SaveAs.
     ''' </summary>
     Private Sub Generate_Excel_Report()
         Dim StartRow As Short
@@ -40,8 +41,16 @@ Partial Public Class frmMainPage
         If Facility(1) = 1 Then Call Report_H2GP_MainPage(xlWorksheet, StartRow)
         If Facility(2) = 1 Then Call Report_H2S_MainPage(xlWorksheet, StartRow)
         If Facility(3) = 1 Then Call Report_H2T_MainPage(xlWorksheet, StartRow)
+
+        Check_Sheet_Exists_CreateIfNot("Additional Data")
+        xlWorksheet = xlWorkBook.Sheets("Additional Data")
+        With xlWorksheet
+            .Columns(1, System.Reflection.Missing.Value).Columnwidth = 26
+            .Cells(1, 1) = "Additional input data for Case File:" & CaseFileinExcelSheet
+        End With
         ' The additional data routines take StartRow as the last used row (here the heading) and
         ' leave it on the last row they wrote, so two rows more start the next heading.
+        StartRow = 3
         If Facility(0) = 1 Then
             xlWorksheet.Cells(StartRow, 1) = "Additional inputs of Nuclear Power Plant"
             Call Report_NPP_AddData(xlWorksheet, StartRow)
