@@ -200,8 +200,9 @@ Partial Public Class frmMainPage
         If OptOMC_NPP = 0 Then
             xlworksheet.Cells(StartRow + 2, 1) = "Constant annual O&&M Cost for all years"
             ' When every utility rate equals the plant rate and there is no refurbishment, only
-            ' the heading row is written and StartRow does not move.
+            ' the heading row is written and StartRow moves onto it.
             If SpOMCost_NPP = SpOMCost_NPP_Ele And SpOMCost_NPP = SpOMCost_NPP_Desal And SpOMCost_NPP = SpOMCost_NPP_DH And SpOMCost_NPP = SpOMCost_NPP_IH And SpRfurCost_NPP = 0 Then
+                StartRow = StartRow + 2
             Else
                 StartRow = StartRow + 3
                 xlworksheet.Cells(StartRow, 2) = "Routine O&M cost as % of capital cost"
@@ -247,6 +248,7 @@ Partial Public Class frmMainPage
                 If NPPOthUtil(4) = 1 Then
                     xlworksheet.Cells(StartRow + 5, 3) = SpRfurCost_NPP_IH
                 End If
+                StartRow = StartRow + 5
             End If
         ElseIf OptOMC_NPP = 1 Then
             xlworksheet.Cells(StartRow + 2, 1) = "Varying  O&&M Cost for different years"

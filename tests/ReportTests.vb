@@ -1,0 +1,69 @@
+Imports System.Globalization
+Imports System.Xml.Linq
+
+Public Class ReportTests
+    Private Shared ReadOnly Ss As XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
+
+    ' The text of a cell of the saved SpreadsheetML, "" when the sheet holds none there.
+    Private Shared Function Cell(ByVal Book As XDocument, ByVal Sheet As String, ByVal Row As Integer, ByVal Col As Integer) As String
+        Dim Found = From S In Book.Descendants(Ss + "Worksheet") Where S.Attribute(Ss + "Name").Value = Sheet
+                    From R In S.Elements(Ss + "Table").Elements(Ss + "Row") Where CInt(R.Attribute(Ss + "Index")) = Row
+                    From C In R.Elements(Ss + "Cell") Where CInt(C.Attribute(Ss + "Index")) = Col Select C.Value
+        Return If(Found.FirstOrDefault(), "")
+    End Function
+
+    ' Answers the save dialog with the name already in it.
+    Private Shared Sub ClickSave()
+        For Each Dlg In Application.OpenForms.Cast(Of Form).Where(Function(W) W.Text = "Save As").ToList()
+            Dlg.Controls.OfType(Of Button).First(Function(B) B.Text = "Save").PerformClick()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ReportAfterQuickEstimateHoldsInputsAndCosts()
+        Dim Splash = CType(Ui.StartProgram(), frmSplashHEEP)
+        Dim Xls = IO.Path.Combine(IO.Path.GetTempPath(), "HEEPReportTest.xlsx")
+        IO.File.Delete(Xls)
+        Dim F As frmMainPage = Nothing
+        Ui.Run(Sub()
+                   Splash.cmdNewCase.PerformClick()
+                   F = Global.HEEP.My.MyProject.Forms.frmMainPage
+                   F.ChkFacilities(0).Checked = True
+                   Dim Npp = {3000, 1000, 600, 2, 100000, 20000, 4000000000.0, 50, 100, 2.5}
+                   For R = 0 To 9
+                       F.FGDetNPP(1, R).Value = Npp(R)
+                   Next
+                   F.ChkFacilities(1).Focus()
+                   F.ChkFacilities(1).Checked = True
+                   F.OptH2GPLoc(0).Checked = True
+                   Dim H2g = {100000000.0, 500, 50, 2, 1000000000.0, 1000000.0, 3}
+                   For R = 0 To 6
+                       F.FGDetH2G(1, R).Value = H2g(R)
+                   Next
+                   F.TxtTPConst.Text = "6"
+                   F.CmdQuickEst.PerformClick()
+               End Sub)
+        ' "No" to storing the case first; the report's name is then taken from the save dialog.
+        Ui.Run(Sub()
+                   Dim Saver As New Timer With {.Interval = 50}
+                   AddHandler Saver.Tick, AddressOf ClickSave
+                   Saver.Start()
+                   F.CMDCaseSave.FileName = Xls
+                   F.cmdReport.PerformClick()
+                   Saver.Dispose()
+               End Sub, DialogResult.No)
+        Dim Book = XDocument.Load(Xls)
+        Assert.Equal({"Results", "Input Data", "Additional Data"}, Book.Descendants(Ss + "Worksheet").Select(Function(S) S.Attribute(Ss + "Name").Value).ToArray())
+        Assert.Equal("6", Cell(Book, "Input Data", 4, 2))
+        Assert.Equal("3000", Cell(Book, "Input Data", 16, 2))
+        Assert.Equal("4.00E+09", Cell(Book, "Input Data", 22, 2))
+        Assert.Equal("Details of co-located Hydrogen Generation Plant", Cell(Book, "Input Data", 28, 1))
+        Assert.Equal("1.00E+09", Cell(Book, "Input Data", 33, 2))
+        Assert.Equal("Additional inputs of Nuclear Power Plant", Cell(Book, "Additional Data", 3, 1))
+        Dim Texts = Book.Descendants(Ss + "Data").Select(Function(D) D.Value).ToList()
+        Assert.Contains("Additional inputs of Hydrogen Generation Plant", Texts)
+        Assert.Contains("Electricity generating utility", Texts)
+        Assert.Equal(Math.Round(L1(1), 2), Double.Parse(Cell(Book, "Results", 5, 8), CultureInfo.InvariantCulture))
+        Assert.Equal(Math.Round(L1(1) + L1(2) + L1(3) + L1(4), 2), Double.Parse(Cell(Book, "Results", 9, 8), CultureInfo.InvariantCulture))
+    End Sub
+End Class
