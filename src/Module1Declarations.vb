@@ -358,15 +358,15 @@ Module Module1Declarations
     Public RePu_Rate, ReU_Rate, ReTh_Rate As Single
 
     'Variables mainly used in the NPP O&M table and arrays and also arrays for the LUEC/PHS cost models
-    Public ConsumTy_NPP(5) As String
-    Public ConsumUnit_NPP(5) As String
-    Public ConsumIQ_NPP(5) As Single
-    Public ConsumAF_NPP(5) As Single
-    Public ConsumIQ_NPP_NU(5) As Single
-    Public ConsumAF_NPP_NU(5) As Single
-    Public ConsumRate_NPP(5) As Single
-    Public ConsumAdvP_NPP(5) As Single
-    Public ConsumAdvP_NPP_single(5) As Single
+    Public ConsumTy_NPP(6) As String
+    Public ConsumUnit_NPP(6) As String
+    Public ConsumIQ_NPP(6) As Single
+    Public ConsumAF_NPP(6) As Single
+    Public ConsumIQ_NPP_NU(6) As Single
+    Public ConsumAF_NPP_NU(6) As Single
+    Public ConsumRate_NPP(6) As Single
+    Public ConsumAdvP_NPP(6) As Single
+    Public ConsumAdvP_NPP_single(6) As Single
     Public NConsum_NPP As Integer
     Public OMRefYr_NPP As Integer
     Public OMEscal_NPP As Single
@@ -436,19 +436,19 @@ Module Module1Declarations
     Public BCEscal_H2GP, SpCapCost_H2GP, TotalCC_H2GP As Single
     Public NMHCC_H2GP As Integer
 
-    Public ByProdTy_H2GP(5) As String
-    Public ByProdUnit_H2GP(5) As String
-    Public ByProdAF_H2GP(5) As Single
-    Public ByProdRate_H2GP(5) As Single
-    Public ConsumTy_H2GP(5) As String
-    Public ConsumUnit_H2GP(5) As String
-    Public ConsumIQ_H2GP(5) As Single
-    Public ConsumAF_H2GP(5) As Single
-    Public ConsumRate_H2GP(5) As Single
-    Public ConsumAdvP_H2GP(5) As Single
-    Public ConsumIQ_H2GP_NU(5) As Single
-    Public ConsumAF_H2GP_NU(5) As Single
-    Public ByProdAF_H2GP_NU(5) As Single
+    Public ByProdTy_H2GP(6) As String
+    Public ByProdUnit_H2GP(6) As String
+    Public ByProdAF_H2GP(6) As Single
+    Public ByProdRate_H2GP(6) As Single
+    Public ConsumTy_H2GP(6) As String
+    Public ConsumUnit_H2GP(6) As String
+    Public ConsumIQ_H2GP(6) As Single
+    Public ConsumAF_H2GP(6) As Single
+    Public ConsumRate_H2GP(6) As Single
+    Public ConsumAdvP_H2GP(6) As Single
+    Public ConsumIQ_H2GP_NU(6) As Single
+    Public ConsumAF_H2GP_NU(6) As Single
+    Public ByProdAF_H2GP_NU(6) As Single
     Public NConsum_H2GP, OMRefYr_H2GP As Integer
     Public OMEscal_H2GP As Single
     Public OptECostCal_H2GP, OptOMC_H2GP, OMECostVal_H2GP As Integer
@@ -504,15 +504,15 @@ Module Module1Declarations
     Public NSHCC_H2S(20) As Integer
     Public SHCCD_H2S(20, 20) As String
     Public SHCCCost_H2S(20, 20) As Single
-    Public ConsumTy_H2S(5) As String
-    Public ConsumUnit_H2S(5) As String
-    Public ConsumIQ_H2S(5) As Single
-    Public ConsumAF_H2S(5) As Single
-    Public ConsumRate_H2S(5) As Single
-    Public ConsumAdvP_H2S(5) As Single
-    Public ConsumIQ_H2S_NU(5) As Single
+    Public ConsumTy_H2S(6) As String
+    Public ConsumUnit_H2S(6) As String
+    Public ConsumIQ_H2S(6) As Single
+    Public ConsumAF_H2S(6) As Single
+    Public ConsumRate_H2S(6) As Single
+    Public ConsumAdvP_H2S(6) As Single
+    Public ConsumIQ_H2S_NU(6) As Single
 
-    Public ConsumAF_H2S_NU(5) As Single
+    Public ConsumAF_H2S_NU(6) As Single
     Public NConsum_H2S, OMRefYr_H2S As Integer
     Public OMEscal_H2S As Single
     Public OptECostCal_H2S, OptOMC_H2S, OMECostVal_H2S As Integer
@@ -558,14 +558,14 @@ Module Module1Declarations
     Public NMHCC_H2T As Integer
     Public H2TCompSizeExp, H2TRefCompCost, H2TRefCompSize, H2TRefComPr, H2TComPrExp As Single
     Public H2TPLPrice, H2TCompCost, TransVehPrice, TransVehCost, H2TPLCost As Single
-    Public ConsumTy_H2T(5) As String
-    Public ConsumUnit_H2T(5) As String
-    Public ConsumIQ_H2T(5) As Single
-    Public ConsumAF_H2T(5) As Single
-    Public ConsumRate_H2T(5) As Single
-    Public ConsumAdvP_H2T(5) As Single
-    Public ConsumIQ_H2T_NU(5) As Single
-    Public ConsumAF_H2T_NU(5) As Single
+    Public ConsumTy_H2T(6) As String
+    Public ConsumUnit_H2T(6) As String
+    Public ConsumIQ_H2T(6) As Single
+    Public ConsumAF_H2T(6) As Single
+    Public ConsumRate_H2T(6) As Single
+    Public ConsumAdvP_H2T(6) As Single
+    Public ConsumIQ_H2T_NU(6) As Single
+    Public ConsumAF_H2T_NU(6) As Single
     Public NConsum_H2T, OMRefYr_H2T As Integer
     Public OMEscal_H2T As Single
     Public OptECostCal_H2T, OptOMC_H2T, OMECostVal_H2T, OMECostVal_H2T_P, OMECostVal_H2T_V As Integer
