@@ -188,14 +188,14 @@ Partial Module Module1Store
                 For kmh = 0 To nshom(kom) - 1
                     SHOMD_NPP(kom + 1, kmh + 1) = shomd(kom, kmh)
                     SHOMCost_NPP(kom + 1, kmh + 1) = shomcost(kom, kmh)
-                    If NPPOthUtil(0) = 1 Then _
-                        SHOMCost_NPP_Ele(kom + 1, kmh + 1) = shomcost_ele(1, kmh)
                     If NPPOthUtil(1) = 1 Then _
-                        SHOMCost_NPP_Desal(kom + 1, kmh + 1) = shomcost_desal(1, kmh)
+                        SHOMCost_NPP_Ele(kom + 1, kmh + 1) = shomcost_ele(kom, kmh)
                     If NPPOthUtil(2) = 1 Then _
-                        SHOMCost_NPP_DH(kom + 1, kmh + 1) = shomcost_dh(1, kmh)
+                        SHOMCost_NPP_Desal(kom + 1, kmh + 1) = shomcost_desal(kom, kmh)
                     If NPPOthUtil(3) = 1 Then _
-                        SHOMCost_NPP_IH(kom + 1, kmh + 1) = shomcost_ih(1, kmh)
+                        SHOMCost_NPP_DH(kom + 1, kmh + 1) = shomcost_dh(kom, kmh)
+                    If NPPOthUtil(4) = 1 Then _
+                        SHOMCost_NPP_IH(kom + 1, kmh + 1) = shomcost_ih(kom, kmh)
                 Next kmh
             Next kom
         End If

@@ -143,10 +143,10 @@ Partial Module Module1Store
                     SHDCD_NPP(j1 + 1, j2 + 1) = shdcd(j1, j2)
                     SHDCCost_NPP(j1 + 1, j2 + 1) = shdccost(j1, j2)
                     ' Each other-utility cost is copied only when its NPPOthUtil flag equals 1.
-                    If NPPOthUtil(0) = 1 Then SHDCCost_NPP_Ele(j1 + 1, j2 + 1) = shdccost_ele(1, j2)
-                    If NPPOthUtil(1) = 1 Then SHDCCost_NPP_Desal(j1 + 1, j2 + 1) = shdccost_desal(1, j2)
-                    If NPPOthUtil(2) = 1 Then SHDCCost_NPP_DH(j1 + 1, j2 + 1) = shdccost_dh(1, j2)
-                    If NPPOthUtil(3) = 1 Then SHDCCost_NPP_IH(j1 + 1, j2 + 1) = shdccost_ih(1, j2)
+                    If NPPOthUtil(1) = 1 Then SHDCCost_NPP_Ele(j1 + 1, j2 + 1) = shdccost_ele(j1, j2)
+                    If NPPOthUtil(2) = 1 Then SHDCCost_NPP_Desal(j1 + 1, j2 + 1) = shdccost_desal(j1, j2)
+                    If NPPOthUtil(3) = 1 Then SHDCCost_NPP_DH(j1 + 1, j2 + 1) = shdccost_dh(j1, j2)
+                    If NPPOthUtil(4) = 1 Then SHDCCost_NPP_IH(j1 + 1, j2 + 1) = shdccost_ih(j1, j2)
                 Next j2
             Next j1
         End If
