@@ -5,6 +5,18 @@ Partial Module Module1Store
         Dim i_Consumable As Short
         Dim w As Short
 
+        N_Const_NPP = N_Const
+        N_OP_NPP = N_Op
+        N_COOL_NPP = N_Cool
+        N_Decom_NPP = N_Decom
+        N_Dep_NPP = N_Dep
+
+        Eqt_NPP = Eqt
+        Dbt_NPP = Dbt
+        ROE_NPP = ROE
+        BorrowInt_NPP = BorrowInt
+        TaxR_NPP = TaxR
+
         Barray(1) = N_Const_NPP
         Barray(2) = N_OP_NPP
         Barray(3) = N_COOL_NPP
@@ -54,18 +66,6 @@ Partial Module Module1Store
                 RateArray(5) = 0.0!
             End If
         End If
-
-        N_Const_NPP = N_Const
-        N_OP_NPP = N_Op
-        N_COOL_NPP = N_Cool
-        N_Decom_NPP = N_Decom
-        N_Dep_NPP = N_Dep
-
-        Eqt_NPP = Eqt
-        Dbt_NPP = Dbt
-        ROE_NPP = ROE
-        BorrowInt_NPP = BorrowInt
-        TaxR_NPP = TaxR
 
         Reset_TotalCC_per_NPP()
 

@@ -239,6 +239,7 @@ Partial Public Class frmMainPage
             ' There is one row per step below the reference, one for the reference case and one
             ' per step above it. For example, min 2 and max 3 give 6 rows. Non-numeric text makes
             ' CDbl throw.
+            .AllowUserToAddRows = False
             .RowCount = CInt(CDbl(TxtNStepsMax.Text) + 1 + CDbl(TxtNStepsMin.Text))
 
             For i = 0 To .RowCount - 1

@@ -1,0 +1,67 @@
+Imports System.Globalization
+Imports System.Xml.Linq
+
+' The main page's sensitivity analysis, from the splash's "Build new case" through Quick estimate.
+Public Class SensitivityTests
+    Private Shared ReadOnly Ss As XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
+
+    ' Answers the save dialog with the name already in it.
+    Private Shared Sub ClickSave()
+        For Each Dlg In Application.OpenForms.Cast(Of Form).Where(Function(W) W.Text = "Save As").ToList()
+            Dlg.Controls.OfType(Of Button).First(Function(B) B.Text = "Save").PerformClick()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub BorrowingInterestSweepWritesTheCostOfEachStep()
+        Dim Splash = CType(Ui.StartProgram(), frmSplashHEEP)
+        Dim Xls = IO.Path.Combine(IO.Path.GetTempPath(), "HEEPSensitivityTest.xlsx")
+        IO.File.Delete(Xls)
+        Dim F As frmMainPage = Nothing
+        Dim Ref As Double
+        Ui.Run(Sub()
+                   Splash.cmdNewCase.PerformClick()
+                   F = Global.HEEP.My.MyProject.Forms.frmMainPage
+                   For I = 0 To 3
+                       ' As ChkFacilitiesClick sets it for the box the user clicks.
+                       F.ChkFacilities(I).Checked = I < 2
+                       Facility(I) = If(I < 2, 1, 0)
+                   Next
+                   F.OptH2GPLoc(0).Checked = True
+                   Dim Npp = {"3000", "1000", "600", "1", "0", "0", "3E9", "25", "0", "2"}
+                   For R = 0 To 9
+                       F.FGDetNPP(1, R).Value = Npp(R)
+                   Next
+                   Dim H2g = {"5E7", "900", "50", "1", "1E9", "0", "3"}
+                   For R = 0 To 6
+                       F.FGDetH2G(1, R).Value = H2g(R)
+                   Next
+                   F.CmdQuickEst.PerformClick()
+                   Ref = L1(1) + L1(2) + L1(3) + L1(4)
+                   F.CmdSensitivity.PerformClick()
+                   ' 5 to 7 %, two steps on each side of the reference 6 %.
+                   F.LstParameters.SelectedItem = "Borrowing Interest Rate"
+               End Sub)
+        ' "No" to storing the case first; the report's name is then taken from the save dialog.
+        Ui.Run(Sub()
+                   Dim Saver As New Timer With {.Interval = 50}
+                   AddHandler Saver.Tick, AddressOf ClickSave
+                   Saver.Start()
+                   F.CMDCaseSave.FileName = Xls
+                   F.CmdExecuteSA.PerformClick()
+                   Saver.Dispose()
+               End Sub, DialogResult.No)
+        Dim Summary = XDocument.Load(Xls).Descendants(Ss + "Worksheet").First(Function(S) S.Attribute(Ss + "Name").Value = "Summary")
+        Dim Rows = Summary.Descendants(Ss + "Row").Where(Function(R) CInt(R.Attribute(Ss + "Index")) >= 4).ToList()
+        Dim Rate = Rows.Select(Function(R) Double.Parse(R.Elements(Ss + "Cell")(0).Value, CultureInfo.InvariantCulture)).ToArray()
+        Dim Cost = Rows.Select(Function(R) Double.Parse(R.Elements(Ss + "Cell")(1).Value, CultureInfo.InvariantCulture)).ToArray()
+        Assert.Equal({5, 5.5, 6, 6.5, 7}, Rate)
+        Assert.Equal(Math.Round(Ref, 2), Cost(2))
+        For I = 1 To 4
+            Assert.True(Cost(I) > Cost(I - 1), "cost rises with the borrowing interest: " & String.Join(", ", Cost))
+        Next
+        ' The reference case is restored and computed again, and the grid shows every step.
+        Assert.Equal(Ref, L1(1) + L1(2) + L1(3) + L1(4), 4)
+        Assert.Equal(Math.Round(Cost(4), 2), CDbl(F.FGSensitivityResults(1, 4).Value))
+    End Sub
+End Class
