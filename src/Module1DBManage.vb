@@ -314,11 +314,14 @@ L0:
                 Next mod1
             End If
         End If
-        ' One line per construction year, five shares each, stored as written (not money).
+        ' One line per construction year, five shares each, stored as written (not money). The
+        ' electricity share the main page shows is their sum, as the capital cost page makes it.
         Input(1, NYrs)
+        TotalCC_Ele_Per = 0
         For yr = 1 To NYrs
             Input(1, TotalCC_Per_NPP(yr))
             Input(1, CC_Ele_Per(yr))
+            TotalCC_Ele_Per = TotalCC_Ele_Per + CC_Ele_Per(yr)
             Input(1, CC_Desal_Per(yr))
             Input(1, CC_DH_Per(yr))
             Input(1, CC_IH_Per(yr))

@@ -81,6 +81,8 @@ Partial Public Class frmSplashHEEP
             Next 
 		End With
 		
+		' Both case dialogs open in CaseFile, and reading a case writes CaseFile\Test.txt.
+		If My.Computer.FileSystem.DirectoryExists(My.Application.Info.DirectoryPath & "\CaseFile") = False Then My.Computer.FileSystem.CreateDirectory(My.Application.Info.DirectoryPath & "\CaseFile")
 		Call Default_DBNames()
         Set_Help_File()
 	End Sub
@@ -164,17 +166,24 @@ Partial Public Class frmSplashHEEP
 				Call Assign_Default_Values_H2T()
 			End If
 			
+			If Facility(1) = 1 Then
+				' The by-product block follows all four facility blocks in the file.
+				Call Read_ByProdCost_H2GP()
+			ElseIf Facility(1) = 0 Then 
+				Call Default_ByProdCost_H2GP()
+			End If
+			
 			' FileClose takes an array of file numbers; this closes file 1.
 			Dim File(0) As Integer
 			File(0) = 1
 			FileClose(File)
 			
-			' Results are computed only after every section has been read.
-			Call Execute_LCHG_A1()
-			
 			MDIMainHEEP.Text = "HEEP [Working file:" & CMDCaseOpen.FileName & "]"
 			MDIMainHEEP.Show()
 			frmMainPage.Show()
+			' Results are computed only after every section has been read, from the page the case
+			' fills, and shown there, as its Quick estimate does.
+			frmMainPage.CmdQuickEst.PerformClick()
 			
 		End If
 		' The splash closes whether or not a file was chosen.

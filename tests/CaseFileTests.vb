@@ -1,0 +1,99 @@
+' Case files through the user interface: a case stored by the main page's "Update and store case"
+' and read back, or compared, through the splash's buttons in a new start of the program.
+Public Class CaseFileTests
+    ' Answers the open or save dialog with the name already in it.
+    Private Shared Sub ClickThrough()
+        For Each Dlg In Application.OpenForms.Cast(Of Form).Where(Function(W) W.Text = "Save As" Or W.Text = "Open").ToList()
+            Dlg.Controls.OfType(Of Button).First(Function(B) B.Text = "Save" Or B.Text = "Open").PerformClick()
+        Next
+    End Sub
+
+    ' Clicks a button whose dialog is then given File; message boxes are answered "No".
+    Private Shared Sub Click(ByVal Button As Button, ByVal Dialog As FileDialog, ByVal File As String)
+        Ui.Run(Sub()
+                   Dim T As New Timer With {.Interval = 50}
+                   AddHandler T.Tick, AddressOf ClickThrough
+                   T.Start()
+                   Dialog.FileName = File
+                   Button.PerformClick()
+                   T.Dispose()
+               End Sub, DialogResult.No)
+    End Sub
+
+    ' Closes the main window and starts the program again.
+    Private Shared Function Restart() As frmSplashHEEP
+        Ui.Run(Sub() Global.HEEP.My.MyProject.Forms.MDIMainHEEP.Close(), DialogResult.No)
+        Return CType(Ui.StartProgram(), frmSplashHEEP)
+    End Function
+
+    ' The main page's facilities, construction years and both detail grids; then its results.
+    Private Shared Function Page(ByVal Results As Boolean) As String
+        Dim Text As New List(Of String)
+        Ui.Run(Sub()
+                   Dim F = Global.HEEP.My.MyProject.Forms.frmMainPage
+                   Dim Grids = If(Results, {F.FGFacilityCost}, {F.FGDetNPP, F.FGDetH2G})
+                   Text.Add(If(Results, F.lblH2Cost.Text, String.Join(",", F.ChkFacilities.Select(Function(C) C.Checked)) & F.TxtTPConst.Text))
+                   For Each G In Grids
+                       For Each R As DataGridViewRow In G.Rows
+                           Text.AddRange(From C As DataGridViewCell In R.Cells Select V = C.Value Select If(IsNumeric(V), CDbl(V).ToString(), CStr(V)))
+                       Next
+                   Next
+               End Sub)
+        Return String.Join(";", Text)
+    End Function
+
+    ' A new case from Splash (or the page already open) with a nuclear plant of thermal rating Th
+    ' (one fuel type, as the fuel page adds it) and a co-located hydrogen plant selling ByProd kg
+    ' of oxygen a year at 0.1, estimated and stored as File; gives its inputs and results.
+    Private Shared Function StoreNewCase(ByVal Splash As frmSplashHEEP, ByVal Th As Double, ByVal ByProd As Single, ByVal File As String) As String()
+        Dim F As frmMainPage = Nothing
+        Ui.Run(Sub()
+                   If Splash IsNot Nothing Then Splash.cmdNewCase.PerformClick()
+                   F = Global.HEEP.My.MyProject.Forms.frmMainPage
+                   For I = 0 To 3
+                       F.ChkFacilities(I).Checked = I < 2 ' and Facility(I) as ChkFacilitiesClick sets it
+                       Facility(I) = If(I < 2, 1, 0)
+                   Next
+                   F.OptH2GPLoc(0).Checked = True
+                   NFT = 1
+                   NByProd_H2GP = 1 : ByProdTy_H2GP(1) = "Oxygen" : ByProdUnit_H2GP(1) = "kg" : ByProdAF_H2GP(1) = ByProd : ByProdRate_H2GP(1) = 0.1
+                   Dim Npp = {Th, 1000, 600, 2, 100000, 20000, 4000000000.0, 50, 100, 2.5}
+                   For R = 0 To 9 : F.FGDetNPP(1, R).Value = Npp(R) : Next
+                   Dim H2g = {100000000.0, 500, 50, 2, 1000000000.0, 1000000.0, 3}
+                   For R = 0 To 6 : F.FGDetH2G(1, R).Value = H2g(R) : Next
+                   F.TxtTPConst.Text = "6"
+                   F.CmdQuickEst.PerformClick()
+               End Sub)
+        Dim Shown = {Page(False), Page(True)}
+        IO.File.Delete(File)
+        Click(F.CmdStoreCase, F.CMDCaseSave, File)
+        Return Shown
+    End Function
+
+    <Fact>
+    Public Sub StoredCaseReadsBackWithTheSameInputsAndCost()
+        Dim Cas = IO.Path.Combine(IO.Path.GetTempPath(), "HEEPCaseRead.cas")
+        Dim Stored = StoreNewCase(CType(Ui.StartProgram(), frmSplashHEEP), 3000, 800000000.0, Cas)
+        Assert.Contains("Total H2 Cost=  1.83", Stored(1))
+        Dim Splash = Restart()
+        Click(Splash.cmdReadCase, Splash.CMDCaseOpen, Cas)
+        Assert.Equal(Stored(0), Page(False))
+        Ui.Run(Sub() Global.HEEP.My.MyProject.Forms.frmMainPage.CmdQuickEst.PerformClick())
+        Assert.Equal(Stored(1), Page(True))
+    End Sub
+
+    <Fact>
+    Public Sub CompareCasesShowsEachCasesResults()
+        Dim Cas = {"HEEPCaseA.cas", "HEEPCaseB.cas"}.Select(Function(N) IO.Path.Combine(IO.Path.GetTempPath(), N)).ToArray()
+        Dim A = StoreNewCase(CType(Ui.StartProgram(), frmSplashHEEP), 3000, 800000000.0, Cas(0))(1)
+        Dim B = StoreNewCase(Nothing, 4000, 0, Cas(1))(1)
+        Assert.NotEqual(A, B)
+        For Each Pair In {(Cas(0), A), (Cas(1), B)}
+            Dim Splash = Restart()
+            ' The splash's designer keeps this button hidden.
+            Ui.Run(Sub() Splash.cmdCompareCases.Visible = True)
+            Click(Splash.cmdCompareCases, Splash.CMDCaseOpen, Pair.Item1)
+            Assert.Equal(Pair.Item2, Page(True))
+        Next
+    End Sub
+End Class
