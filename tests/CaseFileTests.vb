@@ -1,5 +1,5 @@
-' Case files through the user interface: a case stored by the main page's "Update and store case"
-' and read back, or compared, through the splash's buttons in a new start of the program.
+' A case stored by the main page's "Update and store case", read back or compared through the
+' splash in a new start of the program.
 Public Class CaseFileTests
     ' Answers the open or save dialog with the name already in it.
     Private Shared Sub ClickThrough()
@@ -8,7 +8,7 @@ Public Class CaseFileTests
         Next
     End Sub
 
-    ' Clicks a button whose dialog is then given File; message boxes are answered "No".
+    ' Clicks Button, giving its dialog File and answering message boxes "No".
     Private Shared Sub Click(ByVal Button As Button, ByVal Dialog As FileDialog, ByVal File As String)
         Ui.Run(Sub()
                    Dim T As New Timer With {.Interval = 50}
@@ -42,21 +42,21 @@ Public Class CaseFileTests
         Return String.Join(";", Text)
     End Function
 
-    ' A new case from Splash (or the page already open) with a nuclear plant of thermal rating Th
-    ' (one fuel type, as the fuel page adds it) and a co-located hydrogen plant selling ByProd kg
-    ' of oxygen a year at 0.1, estimated and stored as File; gives its inputs and results.
+    ' A new case from Splash (or the open page): an NPP of Th MWth with one fuel type (as the fuel
+    ' page adds it), a co-located H2 plant selling ByProd kg/yr of oxygen at 0.1; estimated and
+    ' stored as File. Gives its inputs and results.
     Private Shared Function StoreNewCase(ByVal Splash As frmSplashHEEP, ByVal Th As Double, ByVal ByProd As Single, ByVal File As String) As String()
         Dim F As frmMainPage = Nothing
         Ui.Run(Sub()
                    If Splash IsNot Nothing Then Splash.cmdNewCase.PerformClick()
                    F = Global.HEEP.My.MyProject.Forms.frmMainPage
                    For I = 0 To 3
-                       F.ChkFacilities(I).Checked = I < 2 ' and Facility(I) as ChkFacilitiesClick sets it
+                       F.ChkFacilities(I).Checked = I < 2
                        Facility(I) = If(I < 2, 1, 0)
                    Next
                    F.OptH2GPLoc(0).Checked = True
                    NFT = 1
-                   NByProd_H2GP = 1 : ByProdTy_H2GP(1) = "Oxygen" : ByProdUnit_H2GP(1) = "kg" : ByProdAF_H2GP(1) = ByProd : ByProdRate_H2GP(1) = 0.1
+                   NByProd_H2GP = 1 : ByProdAF_H2GP(1) = ByProd : ByProdRate_H2GP(1) = 0.1
                    Dim Npp = {Th, 1000, 600, 2, 100000, 20000, 4000000000.0, 50, 100, 2.5}
                    For R = 0 To 9 : F.FGDetNPP(1, R).Value = Npp(R) : Next
                    Dim H2g = {100000000.0, 500, 50, 2, 1000000000.0, 1000000.0, 3}
