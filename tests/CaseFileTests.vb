@@ -1,18 +1,11 @@
 ' A case stored by the main page's "Update and store case", read back or compared through the
 ' splash in a new start of the program.
 Public Class CaseFileTests
-    ' Answers the open or save dialog with the name already in it.
-    Private Shared Sub ClickThrough()
-        For Each Dlg In Application.OpenForms.Cast(Of Form).Where(Function(W) W.Text = "Save As" Or W.Text = "Open").ToList()
-            Dlg.Controls.OfType(Of Button).First(Function(B) B.Text = "Save" Or B.Text = "Open").PerformClick()
-        Next
-    End Sub
-
     ' Clicks Button, giving its dialog File and answering message boxes "No".
     Private Shared Sub Click(ByVal Button As Button, ByVal Dialog As FileDialog, ByVal File As String)
         Ui.Run(Sub()
                    Dim T As New Timer With {.Interval = 50}
-                   AddHandler T.Tick, AddressOf ClickThrough
+                   AddHandler T.Tick, AddressOf Ui.ClickThroughFileDialogs
                    T.Start()
                    Dialog.FileName = File
                    Button.PerformClick()

@@ -63,6 +63,13 @@ Public Module Ui
         Return If(Field Is Nothing, "", CStr(Field.GetValue(F)))
     End Function
 
+    ' Answers an open or save dialog with the name already in it (for a timer's Tick).
+    Public Sub ClickThroughFileDialogs()
+        For Each Dlg In Application.OpenForms.Cast(Of Form).Where(Function(W) W.Text = "Save As" Or W.Text = "Open").ToList()
+            Dlg.Controls.OfType(Of Button).First(Function(B) B.Text = "Save" Or B.Text = "Open").PerformClick()
+        Next
+    End Sub
+
     ' Shows a page as the program does: inside the main window, which is shown before any page.
     Public Function ShowPage(Of T As Form)(ByVal Page As T) As T
         Global.HEEP.My.MyProject.Forms.MDIMainHEEP.Show()

@@ -12,13 +12,6 @@ Public Class ReportTests
         Return If(Found.FirstOrDefault(), "")
     End Function
 
-    ' Answers the save dialog with the name already in it.
-    Private Shared Sub ClickSave()
-        For Each Dlg In Application.OpenForms.Cast(Of Form).Where(Function(W) W.Text = "Save As").ToList()
-            Dlg.Controls.OfType(Of Button).First(Function(B) B.Text = "Save").PerformClick()
-        Next
-    End Sub
-
     <Fact>
     Public Sub ReportAfterQuickEstimateHoldsInputsAndCosts()
         Dim Splash = CType(Ui.StartProgram(), frmSplashHEEP)
@@ -48,7 +41,7 @@ Public Class ReportTests
         ' "No" to storing the case first; the report's name is then taken from the save dialog.
         Ui.Run(Sub()
                    Dim Saver As New Timer With {.Interval = 50}
-                   AddHandler Saver.Tick, AddressOf ClickSave
+                   AddHandler Saver.Tick, AddressOf Ui.ClickThroughFileDialogs
                    Saver.Start()
                    F.CMDCaseSave.FileName = Xls
                    F.cmdReport.PerformClick()

@@ -5,13 +5,6 @@ Imports System.Xml.Linq
 Public Class SensitivityTests
     Private Shared ReadOnly Ss As XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
 
-    ' Answers the save dialog with the name already in it.
-    Private Shared Sub ClickSave()
-        For Each Dlg In Application.OpenForms.Cast(Of Form).Where(Function(W) W.Text = "Save As").ToList()
-            Dlg.Controls.OfType(Of Button).First(Function(B) B.Text = "Save").PerformClick()
-        Next
-    End Sub
-
     <Fact>
     Public Sub BorrowingInterestSweepWritesTheCostOfEachStep()
         Dim Splash = CType(Ui.StartProgram(), frmSplashHEEP)
@@ -45,7 +38,7 @@ Public Class SensitivityTests
         ' "No" to storing the case first; the report's name is then taken from the save dialog.
         Ui.Run(Sub()
                    Dim Saver As New Timer With {.Interval = 50}
-                   AddHandler Saver.Tick, AddressOf ClickSave
+                   AddHandler Saver.Tick, AddressOf Ui.ClickThroughFileDialogs
                    Saver.Start()
                    F.CMDCaseSave.FileName = Xls
                    F.CmdExecuteSA.PerformClick()
