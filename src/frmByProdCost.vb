@@ -1,5 +1,11 @@
 Public Class frmByProdCost
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the page's window exists; set later, Mono recreates it and loads the page twice.
+        MdiParent = MDIMainHEEP
+    End Sub
+
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Call Fill_ByProdCost()
         ' At most six by-products. Once the cap is reached no row is added, but the store flag

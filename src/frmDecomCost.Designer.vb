@@ -5,6 +5,8 @@ Partial Class frmDecomCost
 		MyBase.New()
 		'This call is required by the Windows Form Designer.
 		InitializeComponent()
+		' Set before the page's window exists; set later, Mono recreates it and loads the page twice.
+		MdiParent = MDIMainHEEP
 	End Sub
 	'Form overrides dispose to clean up the component list.
 	<System.Diagnostics.DebuggerNonUserCode()> _

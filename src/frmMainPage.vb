@@ -121,6 +121,8 @@ Partial Public Class frmMainPage
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' Set before the page's window exists; set later, Mono recreates it and loads the page twice.
+        MdiParent = MDIMainHEEP
     End Sub
 
     'Form overrides dispose to clean up the component list.

@@ -11,6 +11,12 @@ Public Class frmTimeSchHEEP
     ''' </summary>
     Public TxtYRef(-1) As System.Windows.Forms.TextBox
 
+    Public Sub New()
+        InitializeComponent()
+        ' Set before the page's window exists; set later, Mono recreates it and loads the page twice.
+        MdiParent = MDIMainHEEP
+    End Sub
+
     Private Sub FormatControl(ByVal Cntrl As System.Windows.Forms.Control, ByVal CntrlLeft As Short, ByVal CntrlWidth As Short, ByVal CntrlTop As Short, ByVal CntrlHeight As Short, ByVal CntrlFont As String, ByVal CntrlFontSize As Single, ByVal CntrlFontStyle As Short, ByVal CntrlFontUnit As Short)
         Cntrl.Top = CntrlTop
         Cntrl.Height = CntrlHeight

@@ -143,7 +143,7 @@ Public Class CostReaderTests
         Ui.Run(Sub()
                    Dim Main = Global.HEEP.My.MyProject.Forms.frmMainPage
                    BuildNewCase = True : ReadCase = False
-                   Main.Show()
+                   Ui.ShowPage(Main)
                    NewCaseWithCosts() : WriteLibraries("CostReaderA")
                    Defaults() : Initiate_NPP_Data_Status() : Initiate_H2GP_Data_Status() : Initiate_H2S_Data_Status() : Initiate_H2T_Data_Status()
                    ShowFolderList()

@@ -10,23 +10,7 @@ Public Class ListPageTests
             ByProdTy_H2GP(i) = Rows(i - 1)(0) : ByProdUnit_H2GP(i) = Rows(i - 1)(1)
             ByProdAF_H2GP(i) = Rows(i - 1)(2) : ByProdRate_H2GP(i) = Rows(i - 1)(3)
         Next
-        Return Open(Global.HEEP.My.MyProject.Forms.frmByProdCost)
-    End Function
-
-    ' Shows a page in the main window that the pages' Load makes them children of. Under Mono, a
-    ' page made a child only in its Load upsets the next page once it is closed, so a first page
-    ' that names the main window stays open, and the tested pages get it before they are shown.
-    Private Shared Main As Form
-    Private Function Open(Of T As Form)(ByVal F As T) As T
-        If Main Is Nothing Then
-            Dim First As New frmByProdCost
-            First.Show()
-            Main = First.MdiParent
-            Main.Show()
-        End If
-        F.MdiParent = Main
-        F.Show()
-        Return F
+        Return Ui.ShowPage(Global.HEEP.My.MyProject.Forms.frmByProdCost)
     End Function
 
     Private Function Column(ByVal Grid As DataGridView, ByVal C As Integer) As Object()
@@ -103,7 +87,7 @@ Public Class ListPageTests
                    ConsCStore_H2T = True : ConsCStore_H2S = True
                    For Each Plant In {3, 4}
                        Iplant = Plant
-                       Dim C = Open(Global.HEEP.My.MyProject.Forms.frmConsumCost)
+                       Dim C = Ui.ShowPage(Global.HEEP.My.MyProject.Forms.frmConsumCost)
                        If Plant = 3 Then
                            Assert.Equal({"Diesel"}, Column(C.FGCT, 1))
                            Assert.Equal(New Object() {"l", 10.0F, 400.0F, 1.2F, CShort(1)}, Enumerable.Range(2, 5).Select(Function(I) C.FGCT.Item(I, 0).Value).ToArray())
