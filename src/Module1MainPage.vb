@@ -184,7 +184,7 @@ Module Module1MainPage
          If Facility(0) = 1 Then
             ' Cells are read at i - 1, so rows 0 to RowCount - 2 are tested.
             For i = 1 To .FGDetNPP.RowCount - 1 Step 1
-               If .FGDetNPP.Item(1, i - 1).Value = Nothing Then
+               If .FGDetNPP.Item(1, i - 1).Value & "" = "" Then
                   TableOK = False
                   .TextBox1.Text = .FGDetNPP.Item(1, i - 1).Value
                End If
@@ -195,21 +195,21 @@ Module Module1MainPage
          End If
          If Facility(1) = 1 Then
             For j = 1 To .FGDetH2G.RowCount - 1 Step 1
-               If .FGDetH2G.Item(1, j - 1).Value = Nothing Then TableOK = False
+               If .FGDetH2G.Item(1, j - 1).Value & "" = "" Then TableOK = False
                ' Rows 0 and 3 (H2 generation per unit, number of units) must be non-zero.
                If j = 1 Or j = 4 Then If .FGDetH2G.Item(1, j - 1).Value = 0 Then TableOK = False
             Next j
          End If
          If Facility(2) = 1 Then
             For j = 1 To .FGDetH2S.RowCount - 1 Step 1
-               If .FGDetH2S.Item(1, j - 1).Value = Nothing Then TableOK = False
+               If .FGDetH2S.Item(1, j - 1).Value & "" = "" Then TableOK = False
                ' Row 3, the capital cost, must be non-zero.
                If j = 4 Then If .FGDetH2S.Item(1, j - 1).Value = 0 Then TableOK = False
             Next j
          End If
          If Facility(3) = 1 Then
             For j = 1 To .FGDetH2T.RowCount - 1 Step 1
-               If .FGDetH2T.Item(1, j - 1).Value = Nothing Then TableOK = False
+               If .FGDetH2T.Item(1, j - 1).Value & "" = "" Then TableOK = False
                ' Row 1, the capital cost, must be non-zero.
                If j = 2 Then If .FGDetH2T.Item(1, j - 1).Value = 0 Then TableOK = False
             Next j

@@ -604,6 +604,7 @@ Partial Class frmMainPage
         '
         'FGDetNPP
         '
+        Me.FGDetNPP.AllowUserToAddRows = False
         Me.FGDetNPP.AllowUserToResizeColumns = False
         Me.FGDetNPP.AllowUserToResizeRows = False
         Me.FGDetNPP.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
@@ -624,6 +625,7 @@ Partial Class frmMainPage
         '
         'FGDetH2G
         '
+        Me.FGDetH2G.AllowUserToAddRows = False
         Me.FGDetH2G.AllowUserToResizeColumns = False
         Me.FGDetH2G.AllowUserToResizeRows = False
         Me.FGDetH2G.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
@@ -635,6 +637,7 @@ Partial Class frmMainPage
         '
         'FGDetH2S
         '
+        Me.FGDetH2S.AllowUserToAddRows = False
         Me.FGDetH2S.AllowUserToResizeColumns = False
         Me.FGDetH2S.AllowUserToResizeRows = False
         Me.FGDetH2S.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
@@ -646,6 +649,7 @@ Partial Class frmMainPage
         '
         'FGDetH2T
         '
+        Me.FGDetH2T.AllowUserToAddRows = False
         Me.FGDetH2T.AllowUserToResizeColumns = False
         Me.FGDetH2T.AllowUserToResizeRows = False
         Me.FGDetH2T.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
@@ -778,6 +782,7 @@ Partial Class frmMainPage
         '
         'FGFacilityCost
         '
+        Me.FGFacilityCost.AllowUserToAddRows = False
         Me.FGFacilityCost.AllowUserToResizeColumns = False
         Me.FGFacilityCost.AllowUserToResizeRows = False
         Me.FGFacilityCost.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize

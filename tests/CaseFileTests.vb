@@ -50,10 +50,10 @@ Public Class CaseFileTests
                    F.OptH2GPLoc(0).Checked = True
                    NFT = 1
                    NByProd_H2GP = 1 : ByProdAF_H2GP(1) = ByProd : ByProdRate_H2GP(1) = 0.1
-                   Dim Npp = {Th, 1000, 600, 2, 100000, 20000, 4000000000.0, 50, 100, 2.5}
-                   For R = 0 To 9 : F.FGDetNPP(1, R).Value = Npp(R) : Next
-                   Dim H2g = {100000000.0, 500, 50, 2, 1000000000.0, 1000000.0, 3}
-                   For R = 0 To 6 : F.FGDetH2G(1, R).Value = H2g(R) : Next
+                   Dim Npp = {Th, 1000, 600, 2, 100000, 20000, 4000000000.0, 50, 100, 2.5, 0}
+                   For R = 0 To 10 : F.FGDetNPP(1, R).Value = Npp(R) : Next
+                   Dim H2g = {100000000.0, 500, 50, 2, 1000000000.0, 1000000.0, 3, 0}
+                   For R = 0 To 7 : F.FGDetH2G(1, R).Value = H2g(R) : Next
                    F.TxtTPConst.Text = "6"
                    F.CmdQuickEst.PerformClick()
                End Sub)

@@ -31,6 +31,14 @@ Public Class CostModelTests
         Next
     End Sub
 
+    ' Types V into cell (1, Row) and ends the edit, as a user does.
+    Private Sub Edit(ByVal Grid As DataGridView, ByVal Row As Integer, ByVal V As String)
+        Grid.CurrentCell = Grid(1, Row)
+        Grid.BeginEdit(True)
+        Grid.EditingControl.Text = V
+        Grid.EndEdit()
+    End Sub
+
     Private Function Table(ByVal Main As frmMainPage, ByVal Col As Integer, ByVal Row As Integer) As Double
         Return CDbl(Main.FGFacilityCost.Item(Col, Row).Value)
     End Function
@@ -141,5 +149,22 @@ Public Class CostModelTests
                        NByProd_H2GP = 0
                    End Try
                End Sub)
+    End Sub
+
+    ' The decommissioning row, the last of the grid, takes a typed value into the estimate; a zero
+    ' the page works out itself (the co-located plant's energy cost, after its power is typed)
+    ' counts as entered.
+    <Fact>
+    Public Sub TypedDecommissioningReachesTheEstimate()
+        Dim Main = NewCase()
+        Dim Msgs = Ui.Run(Sub()
+                              Assert.Equal("Decommissioning cost (% of capital cost)", Main.FGDetNPP(0, 10).Value)
+                              Edit(Main.FGDetNPP, 10, "10")
+                              Edit(Main.FGDetH2G, 2, "50")
+                              Main.CmdQuickEst.PerformClick()
+                              Assert.Equal(0.1!, SpDCCost_NPP)
+                              Assert.True(Table(Main, 5, 0) > 0)
+                          End Sub)
+        Assert.Empty(Msgs)
     End Sub
 End Class

@@ -5,6 +5,9 @@ Public Class MDIMainTests
         Dim Splash = CType(Ui.StartProgram(), frmSplashHEEP)
         Dim Texts = Ui.Run(Sub()
                                Splash.cmdNewCase.PerformClick()
+                               ' The main page loads once: the facility boxes it keeps are all it has.
+                               Dim Main = Global.HEEP.My.MyProject.Forms.frmMainPage
+                               Assert.Equal(Main.ChkFacilities.OrderBy(Function(C) C.Text), Main.FrameFacilitySelection.Controls.OfType(Of CheckBox).OrderBy(Function(C) C.Text))
                                Dim M = Global.HEEP.My.MyProject.Forms.MDIMainHEEP
                                Assert.True(M.IsMdiContainer)
                                SpOMCost_NPP = 0.02 : SpRfurCost_NPP = 0.01 : SpOMCost_H2S = 0.05 : SpRfurCost_H2S = 0.03
