@@ -586,8 +586,8 @@ Module Module1CapCost
                     .FGBCCF(1, .FGBCCF.RowCount - 1).Value = TotalTotalCC_Per_Plant
 
                 ElseIf Iplant = 4 Then
-                    .FGBCCF(1, i - 1).Value = CStr(TotalCC_Per_H2GP(i))
-                    TotalTotalCC_Per_Plant = TotalTotalCC_Per_Plant + TotalCC_Per_H2GP(i)
+                    .FGBCCF(1, i - 1).Value = CStr(TotalCC_Per_H2S(i))
+                    TotalTotalCC_Per_Plant = TotalTotalCC_Per_Plant + TotalCC_Per_H2S(i)
                     .FGBCCF(1, .FGBCCF.RowCount - 1).Value = TotalTotalCC_Per_Plant
 
                 End If

@@ -10,7 +10,7 @@ Partial Module Module1Store
             'STORE NPP AGING CAPITAL COST DATA
             '*********************************
             If (Iplant = 1) Then
-                ' Index i is the i-th construction year, one per year before operation starts.
+                ' Grid row i is construction year i + 1, stored at index i + 1 as Fill_ shows it.
                 ' With Y_ConsStart_NPP = 2020 and Y_OpStart_NPP = 2025, i runs 0 to 4. If
                 ' operation does not start after construction, the loop does not run and the
                 ' shares keep their earlier values.
@@ -19,12 +19,12 @@ Partial Module Module1Store
                     ' matches whatever failed here. A numeric text beyond the Single range makes
                     ' CSng throw instead of warning.
                     If IsNumeric(.FGBCCF(1, i).Value) Then
-                        TotalCC_Per_NPP(i) = CSng(.FGBCCF(1, i).Value)
+                        TotalCC_Per_NPP(i + 1) = CSng(.FGBCCF(1, i).Value)
                     ElseIf IsNothing(.FGBCCF(1, i).Value) _
                         Or IsDBNull(.FGBCCF(1, i).Value) _
                         Or Not IsNumeric(.FGBCCF(1, i).Value) Then
                         WarnMessageA("fraction of total cost of NPP required in " & Str(i + Y_ConsStart_NPP - 1) & " year")
-                        TotalCC_Per_NPP(i) = 0
+                        TotalCC_Per_NPP(i + 1) = 0
                     End If
                 Next
                 ' The total is module-level and accumulated in the loop, so it has to be reset
@@ -35,17 +35,17 @@ Partial Module Module1Store
                     ' as it was, and that old value is still added to the total.
                     If NPPOthUtil(1) = 1 Then
                         If IsNumeric(.FGBCCF(2, i).Value) Then
-                            CC_Ele_Per(i) = CSng(.FGBCCF(2, i).Value)
+                            CC_Ele_Per(i + 1) = CSng(.FGBCCF(2, i).Value)
                         ElseIf IsNothing(.FGBCCF(2, i).Value) _
                            Or IsDBNull(.FGBCCF(2, i).Value) _
                            Or Not IsNumeric(.FGBCCF(2, i).Value) Then
                             WarnMessageA("fraction of total cost of electricity generating unit required in " & Str(i + Y_ConsStart_NPP - 1) & " year")
-                            CC_Ele_Per(i) = 0
+                            CC_Ele_Per(i + 1) = 0
                         End If
                     ElseIf NPPOthUtil(1) = 0 Then
-                        CC_Ele_Per(i) = 0
+                        CC_Ele_Per(i + 1) = 0
                     End If
-                    TotalCC_Ele_Per = TotalCC_Ele_Per + CC_Ele_Per(i)
+                    TotalCC_Ele_Per = TotalCC_Ele_Per + CC_Ele_Per(i + 1)
                 Next
                 ' Shares are percentages of the NPP cost. With TotalCC_NPP = 4000 and shares 10,
                 ' 15 and 5, TotalCC_Ele_Per is 30 and TotalCC_Ele is 1200. TotalCC_NPP must be set
@@ -59,17 +59,17 @@ Partial Module Module1Store
                 For i As Int16 = 0 To Y_OpStart_NPP - Y_ConsStart_NPP - 1 'desal 
                     If NPPOthUtil(2) = 1 Then
                         If IsNumeric(.FGBCCF(3, i).Value) Then
-                            CC_Desal_Per(i) = CSng(.FGBCCF(3, i).Value)
+                            CC_Desal_Per(i + 1) = CSng(.FGBCCF(3, i).Value)
                         ElseIf IsNothing(.FGBCCF(3, i).Value) _
                            Or IsDBNull(.FGBCCF(3, i).Value) _
                            Or Not IsNumeric(.FGBCCF(3, i).Value) Then
                             WarnMessageA("fraction of total cost of desalination unit required in " & Str(i + Y_ConsStart_NPP - 1) & " year")
-                            CC_Desal_Per(i) = 0
+                            CC_Desal_Per(i + 1) = 0
                         End If
                     ElseIf NPPOthUtil(2) = 0 Then
-                        CC_Desal_Per(i) = 0
+                        CC_Desal_Per(i + 1) = 0
                     End If
-                    TotalCC_Desal_Per = TotalCC_Desal_Per + CC_Desal_Per(i)
+                    TotalCC_Desal_Per = TotalCC_Desal_Per + CC_Desal_Per(i + 1)
                 Next
                 TotalCC_Desal = TotalCC_NPP * TotalCC_Desal_Per / 100#
 
@@ -77,17 +77,17 @@ Partial Module Module1Store
                 For i As Int16 = 0 To Y_OpStart_NPP - Y_ConsStart_NPP - 1 'district heating
                     If NPPOthUtil(3) = 1 Then
                         If IsNumeric(.FGBCCF(4, i).Value) Then
-                            CC_DH_Per(i) = CSng(.FGBCCF(4, i).Value)
+                            CC_DH_Per(i + 1) = CSng(.FGBCCF(4, i).Value)
                         ElseIf IsNothing(.FGBCCF(4, i).Value) _
                            Or IsDBNull(.FGBCCF(4, i).Value) _
                            Or Not IsNumeric(.FGBCCF(4, i).Value) Then
                             WarnMessageA("fraction of total cost of district heating unit required in " & Str(i + Y_ConsStart_NPP - 1) & " year")
-                            CC_DH_Per(i) = 0
+                            CC_DH_Per(i + 1) = 0
                         End If
                     ElseIf NPPOthUtil(3) = 0 Then
-                        CC_DH_Per(i) = 0
+                        CC_DH_Per(i + 1) = 0
                     End If
-                    TotalCC_DH_Per = TotalCC_DH_Per + CC_DH_Per(i)
+                    TotalCC_DH_Per = TotalCC_DH_Per + CC_DH_Per(i + 1)
                 Next
                 TotalCC_DH = TotalCC_NPP * TotalCC_DH_Per / 100#
 
@@ -95,17 +95,17 @@ Partial Module Module1Store
                 For i As Int16 = 0 To Y_OpStart_NPP - Y_ConsStart_NPP - 1 'ind heating
                     If NPPOthUtil(4) = 1 Then
                         If IsNumeric(.FGBCCF(5, i).Value) Then
-                            CC_IH_Per(i) = CSng(.FGBCCF(5, i).Value)
+                            CC_IH_Per(i + 1) = CSng(.FGBCCF(5, i).Value)
                         ElseIf IsNothing(.FGBCCF(5, i).Value) _
                            Or IsDBNull(.FGBCCF(5, i).Value) _
                            Or Not IsNumeric(.FGBCCF(5, i).Value) Then
                             WarnMessageA("fraction of total cost of ind. heating unit required in " & Str(i + Y_ConsStart_NPP - 1) & " year")
-                            CC_IH_Per(i) = 0
+                            CC_IH_Per(i + 1) = 0
                         End If
                     ElseIf NPPOthUtil(4) = 0 Then
-                        CC_IH_Per(i) = 0
+                        CC_IH_Per(i + 1) = 0
                     End If
-                    TotalCC_IH_Per = TotalCC_IH_Per + CC_IH_Per(i)
+                    TotalCC_IH_Per = TotalCC_IH_Per + CC_IH_Per(i + 1)
                 Next
                 TotalCC_IH = TotalCC_NPP * TotalCC_IH_Per / 100#
             End If
@@ -118,12 +118,12 @@ Partial Module Module1Store
                 ' here.
                 For i As Int16 = 0 To Y_OpStart_H2GP - Y_ConsStart_H2GP - 1
                     If IsNumeric(.FGBCCF(1, i).Value) Then
-                        TotalCC_Per_H2GP(i) = CSng(.FGBCCF(1, i).Value)
+                        TotalCC_Per_H2GP(i + 1) = CSng(.FGBCCF(1, i).Value)
                     ElseIf IsNothing(.FGBCCF(1, i).Value) _
                         Or IsDBNull(.FGBCCF(1, i).Value) _
                         Or Not IsNumeric(.FGBCCF(1, i).Value) Then
                         WarnMessageA("fraction of total cost of H2GP required in " & Str(i + Y_ConsStart_H2GP - 1) & " year")
-                        TotalCC_Per_H2GP(i) = 0
+                        TotalCC_Per_H2GP(i + 1) = 0
                     End If
                 Next
             End If
@@ -134,12 +134,12 @@ Partial Module Module1Store
             If (Iplant = 3) Then
                 For i As Int16 = 0 To Y_OpStart_H2T - Y_ConsStart_H2T - 1
                     If IsNumeric(.FGBCCF(1, i).Value) Then
-                        TotalCC_Per_H2T(i) = CSng(.FGBCCF(1, i).Value)
+                        TotalCC_Per_H2T(i + 1) = CSng(.FGBCCF(1, i).Value)
                     ElseIf IsNothing(.FGBCCF(1, i).Value) _
                         Or IsDBNull(.FGBCCF(1, i).Value) _
                         Or Not IsNumeric(.FGBCCF(1, i).Value) Then
                         WarnMessageA("fraction of total cost of H2 transportation required in " & Str(i + Y_ConsStart_H2T - 1) & " year")
-                        TotalCC_Per_H2T(i) = 0
+                        TotalCC_Per_H2T(i + 1) = 0
                     End If
                 Next
             End If
@@ -150,12 +150,12 @@ Partial Module Module1Store
             If (Iplant = 4) Then
                 For i As Int16 = 0 To Y_OpStart_H2S - Y_ConsStart_H2S - 1
                     If IsNumeric(.FGBCCF(1, i).Value) Then
-                        TotalCC_Per_H2S(i) = CSng(.FGBCCF(1, i).Value)
+                        TotalCC_Per_H2S(i + 1) = CSng(.FGBCCF(1, i).Value)
                     ElseIf IsNothing(.FGBCCF(1, i).Value) _
                         Or IsDBNull(.FGBCCF(1, i).Value) _
                         Or Not IsNumeric(.FGBCCF(1, i).Value) Then
                         WarnMessageA("fraction of total cost of H2 storage required in " & Str(i + Y_ConsStart_H2S - 1) & " year")
-                        TotalCC_Per_H2S(i) = 0
+                        TotalCC_Per_H2S(i + 1) = 0
                     End If
                 Next
             End If

@@ -211,7 +211,7 @@ Partial Public Class frmMainPage
             If System.Math.Abs(X1) < System.Math.Abs(LA1(1)) Then L = 1
             If System.Math.Abs(X1) > System.Math.Abs(LA1(1)) And System.Math.Abs(X1) < System.Math.Abs(LA1(1) + LA1(2)) Then L = 2
             If System.Math.Abs(X1) > System.Math.Abs(LA1(1) + LA1(2)) And System.Math.Abs(X1) < System.Math.Abs(LA1(1) + LA1(2) + LA1(3)) Then L = 3
-            If System.Math.Abs(X1) > System.Math.Abs(LA1(1) + LA1(2) + LA1(3)) And System.Math.Abs(X1) < System.Math.Abs(LA1(1) + LA1(2) + LA1(3) + LA1(4)) Then L = 3
+            If System.Math.Abs(X1) > System.Math.Abs(LA1(1) + LA1(2) + LA1(3)) And System.Math.Abs(X1) < System.Math.Abs(LA1(1) + LA1(2) + LA1(3) + LA1(4)) Then L = 4
 
             ' The drill-down into the finer breakdown only happens from the top level and only for
             ' the first result option.
