@@ -122,6 +122,11 @@ Public Class CostModelTests
                    Assert.True(OMC_H2S(1) >= 0.02 * 100000000.0)
                    Assert.True(NPP_OM_H2S > 0 And Dt_H2S > 0)
                    Assert.Equal(Math.Round(OM_H2S, 2), Table(Main, 3, 2))
+                   ' A click in the middle of the pie's fourth slice (storage) shows its break-up.
+                   Dim Mid = (LA1(1) + LA1(2) + LA1(3) + LA1(4) / 2) * Math.PI / 180, P = Main.PieChart
+                   Dim Click As New MouseEventArgs(MouseButtons.Left, 1, CInt(P.Width / 2 + P.Width / 4 * Math.Cos(Mid)), CInt(P.Height / 2 + P.Height / 4 * Math.Sin(Mid)), 0)
+                   GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(P, {Click})
+                   Assert.Equal("Hydrogen storage cost break-up", Main.FrameL2Legend.Text)
 
                    Main.ChkFacilities(2).Checked = False
                    Facility(2) = 0
