@@ -1,14 +1,6 @@
 ' The capital cost page's yearly shares of the cost (its cash flow), for a new case of five
 ' construction years, reached through the main window's "Go to" menu.
 Public Class CapCostTests
-    ' Types V into cell (1, Row) and ends the edit, as a user does.
-    Private Shared Sub Edit(ByVal Grid As DataGridView, ByVal Row As Integer, ByVal V As String)
-        Grid.CurrentCell = Grid(1, Row)
-        Grid.BeginEdit(True)
-        Grid.EditingControl.Text = V
-        Grid.EndEdit()
-    End Sub
-
     ' Enters a total capital cost (in the box's own editor, which a click opens once the built-in
     ' features are off) and Shares on the page Item opens, stores them, and gives what the page
     ' shows again once reopened from the main page.

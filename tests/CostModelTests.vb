@@ -31,14 +31,6 @@ Public Class CostModelTests
         Next
     End Sub
 
-    ' Types V into cell (1, Row) and ends the edit, as a user does.
-    Private Sub Edit(ByVal Grid As DataGridView, ByVal Row As Integer, ByVal V As String)
-        Grid.CurrentCell = Grid(1, Row)
-        Grid.BeginEdit(True)
-        Grid.EditingControl.Text = V
-        Grid.EndEdit()
-    End Sub
-
     Private Function Table(ByVal Main As frmMainPage, ByVal Col As Integer, ByVal Row As Integer) As Double
         Return CDbl(Main.FGFacilityCost.Item(Col, Row).Value)
     End Function

@@ -63,6 +63,14 @@ Public Module Ui
         Return If(Field Is Nothing, "", CStr(Field.GetValue(F)))
     End Function
 
+    ' Types V into cell (1, Row) of Grid and ends the edit, as a user does.
+    Public Sub Edit(ByVal Grid As DataGridView, ByVal Row As Integer, ByVal V As String)
+        Grid.CurrentCell = Grid(1, Row)
+        Grid.BeginEdit(True)
+        Grid.EditingControl.Text = V
+        Grid.EndEdit()
+    End Sub
+
     ' Answers an open or save dialog with the name already in it (for a timer's Tick).
     Public Sub ClickThroughFileDialogs()
         For Each Dlg In Application.OpenForms.Cast(Of Form).Where(Function(W) W.Text = "Save As" Or W.Text = "Open").ToList()

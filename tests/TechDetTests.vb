@@ -10,14 +10,6 @@ Public Class TechDetTests
         Return Ui.ShowPage(Global.HEEP.My.MyProject.Forms.frmTechDetHEEP)
     End Function
 
-    ' Types V into cell (1, Row) and ends the edit, as a user does.
-    Private Shared Sub Edit(ByVal G As DataGridView, ByVal Row As Integer, ByVal V As String)
-        G.CurrentCell = G(1, Row)
-        G.BeginEdit(True)
-        G.EditingControl.Text = V
-        G.EndEdit()
-    End Sub
-
     <Fact>
     Public Sub StoringNPPSetsUnitsPowerAndFlag()
         Dim Msgs = Ui.Run(Sub()

@@ -10,24 +10,16 @@ Public Class TimeScheduleTests
         Return Ui.ShowPage(Global.HEEP.My.MyProject.Forms.frmTimeSchHEEP)
     End Function
 
-    ' Types a value into a period cell as a user does, ending the edit.
-    Private Sub EditPeriod(ByVal F As frmTimeSchHEEP, ByVal Row As Integer, ByVal Text As String)
-        F.FGTP.CurrentCell = F.FGTP(1, Row)
-        F.FGTP.BeginEdit(True)
-        F.FGTP.EditingControl.Text = Text
-        F.FGTP.EndEdit()
-    End Sub
-
     <Fact>
     Public Sub StoringEditedScheduleSetsPeriodsCalendarYearsAndFacilityCopies()
         Dim Texts = Ui.Run(Sub()
                                Dim F = OpenPage()
                                ' Site closure from the stored periods: 2025 + 5 + 40 - 1 + 4 + 1 + 10 - 1.
                                Assert.Equal(2083, CInt(F.FGTS(5, 1).Value))
-                               EditPeriod(F, 0, "6")
-                               EditPeriod(F, 1, "30")
-                               EditPeriod(F, 2, "3")
-                               EditPeriod(F, 3, "8")
+                               Edit(F.FGTP, 0, "6")
+                               Edit(F.FGTP, 1, "30")
+                               Edit(F.FGTP, 2, "3")
+                               Edit(F.FGTP, 3, "8")
                                Assert.False(TSStore)
                                F.TxtNRef.Text = "2"
                                F.TxtYRef(0).Text = "2040"
@@ -76,7 +68,7 @@ Public Class TimeScheduleTests
     Public Sub ClosingWithUnstoredChangeOffersToStoreIt()
         Dim Texts = Ui.Run(Sub()
                                Dim F = OpenPage()
-                               EditPeriod(F, 1, "25")
+                               Edit(F.FGTP, 1, "25")
                                F.Close()
                                Assert.Equal(25, N_Op)
                                Assert.True(TSStore)
