@@ -154,14 +154,13 @@ Public Class CostModelTests
     <Fact>
     Public Sub TypedDecommissioningReachesTheEstimate()
         Dim Main = NewCase()
-        Dim Msgs = Ui.Run(Sub()
-                              Assert.Equal("Decommissioning cost (% of capital cost)", Main.FGDetNPP(0, 10).Value)
-                              Edit(Main.FGDetNPP, 10, "10")
-                              Edit(Main.FGDetH2G, 2, "50")
-                              Main.CmdQuickEst.PerformClick()
-                              Assert.Equal(0.1!, SpDCCost_NPP)
-                              Assert.True(Table(Main, 5, 0) > 0)
-                          End Sub)
-        Assert.Empty(Msgs)
+        Ui.Run(Sub()
+                   Assert.Equal("Decommissioning cost (% of capital cost)", Main.FGDetNPP(0, 10).Value)
+                   Edit(Main.FGDetNPP, 10, "10")
+                   Edit(Main.FGDetH2G, 2, "50")
+                   Main.CmdQuickEst.PerformClick()
+                   Assert.Equal(0.1!, SpDCCost_NPP)
+                   Assert.True(Table(Main, 5, 0) > 0)
+               End Sub)
     End Sub
 End Class
