@@ -56,7 +56,7 @@ Module Module1CapCost
                 mhccd(i - 1) = MHCCD_H2T(i)
             End If
             If ip = 4 Then
-                mhccd(i - 1) = MHCCD_H2T(i)
+                mhccd(i - 1) = MHCCD_H2S(i)
             End If
             If ip = 1 Then
                 mhcccost(i - 1) = MHCCCost_NPP(i)

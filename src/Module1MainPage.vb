@@ -190,28 +190,28 @@ Module Module1MainPage
                End If
                ' Rows 0, 3 and 6 (thermal rating, number of units, capital cost) must also be
                ' non-zero.
-               If i = 1 Or i = 4 Or i = 7 Then If .FGDetNPP.Item(1, i - 1).Value = 0 Then TableOK = False
+               If i = 1 Or i = 4 Or i = 7 Then If Val(.FGDetNPP.Item(1, i - 1).Value & "") = 0 Then TableOK = False
             Next i
          End If
          If Facility(1) = 1 Then
             For j = 1 To .FGDetH2G.RowCount - 1 Step 1
                If .FGDetH2G.Item(1, j - 1).Value & "" = "" Then TableOK = False
                ' Rows 0 and 3 (H2 generation per unit, number of units) must be non-zero.
-               If j = 1 Or j = 4 Then If .FGDetH2G.Item(1, j - 1).Value = 0 Then TableOK = False
+               If j = 1 Or j = 4 Then If Val(.FGDetH2G.Item(1, j - 1).Value & "") = 0 Then TableOK = False
             Next j
          End If
          If Facility(2) = 1 Then
             For j = 1 To .FGDetH2S.RowCount - 1 Step 1
                If .FGDetH2S.Item(1, j - 1).Value & "" = "" Then TableOK = False
                ' Row 3, the capital cost, must be non-zero.
-               If j = 4 Then If .FGDetH2S.Item(1, j - 1).Value = 0 Then TableOK = False
+               If j = 4 Then If Val(.FGDetH2S.Item(1, j - 1).Value & "") = 0 Then TableOK = False
             Next j
          End If
          If Facility(3) = 1 Then
             For j = 1 To .FGDetH2T.RowCount - 1 Step 1
                If .FGDetH2T.Item(1, j - 1).Value & "" = "" Then TableOK = False
                ' Row 1, the capital cost, must be non-zero.
-               If j = 2 Then If .FGDetH2T.Item(1, j - 1).Value = 0 Then TableOK = False
+               If j = 2 Then If Val(.FGDetH2T.Item(1, j - 1).Value & "") = 0 Then TableOK = False
             Next j
          End If
       End With

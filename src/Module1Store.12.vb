@@ -51,10 +51,11 @@ Partial Module Module1Store
             End If
             If OptOMC_H2GP = 0 Then Call Calculate_OMCost_BlockEst_H2GP(SpOMCost_H2GP, SpRfurCost_H2GP, OMECost_H2GP)
             OMCStore_H2GP = True
-            SpDCCost_H2GP = .FGDetH2G.Item(1, 7).Value / 100.0#
-            ' Decommissioning cost is recalculated on every call here, with no OptDCC check.
-            Call Calculate_DCCost_BlockEst_H2GP(SpDCCost_H2GP)
-            DCStore_H2GP = True
+            If (OptDCC_H2GP = 0) Then
+                SpDCCost_H2GP = .FGDetH2G.Item(1, 7).Value / 100.0#
+                Call Calculate_DCCost_BlockEst_H2GP(SpDCCost_H2GP)
+                DCStore_H2GP = True
+            End If
 
         End With
     End Sub

@@ -52,30 +52,30 @@ Partial Module Module1Store
                         WarnMessageA(strOpt)
                     End If
                     SpCapCost_NPP = Val(.TxtSpCapCost.Text)
+                ElseIf OptCapCost_NPP = 1 Then
+                    'major and minor heads cost
+                    If IsNothing(NMHCC_NPP) = True Then
+                        strOpt = "major and minor heads of capital cost"
+                        WarnMessageA(strOpt)
+                        NMHCC_NPP = 0
+                    End If
+                    If NMHCC_NPP > 0 Then
+                        'main and minor heads defined
+                        For i = 1 To NMHCC_NPP
+                            'minor heads defined
+                            If IsNothing(NSHCC_NPP(i)) = True Then
+                                strOpt = "minor heads for major head " + MHCCD_NPP(i)
+                                WarnMessageA(strOpt)
+                                NSHCC_NPP(i) = 0
+                            End If
+                        Next i
+                    End If
+                    Store_CCHeads()
                 End If
-            ElseIf OptCapCost_NPP = 1 Then
-                'major and minor heads cost
-                If IsNothing(NMHCC_NPP) = True Then
-                    strOpt = "major and minor heads of capital cost"
-                    WarnMessageA(strOpt)
-                    NMHCC_NPP = 0
-                End If
-                If NMHCC_NPP > 0 Then
-                    'main and minor heads defined
-                    For i = 1 To NMHCC_NPP
-                        'minor heads defined
-                        If IsNothing(NSHCC_NPP(i)) = True Then
-                            strOpt = "minor heads for major head " + MHCCD_NPP(i)
-                            WarnMessageA(strOpt)
-                            NSHCC_NPP(i) = 0
-                        End If
-                    Next i
-                End If
-                Store_CCHeads()
             End If
             ' The form's total field is the final value. Any total set above from the specific
             ' cost or from the head sums is replaced here.
-            TotalCC_NPP = .TxtTCC.Text
+            TotalCC_NPP = Val(Replace(.TxtTCC.Text, ",", ""))
             'outputs
             If NPPOthUtil(1) = 1 Then
                 TotalCC_Ele_Per = Val(frmCapCost.TxtCCFractionEle.Text)

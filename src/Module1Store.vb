@@ -155,8 +155,8 @@ Partial Module Module1Store
 
         Dim Frm As frmCapCost = frmCapCost
 
-        CapCostVal_H2S = Frm.chkCapCostCal.CheckState
-        If CapCostVal_H2S = CheckState.Checked Then
+        CapCostVal_H2GP = Frm.chkCapCostCal.CheckState
+        If CapCostVal_H2GP = CheckState.Checked Then
             NoOpt = True
             For i = 0 To Frm.OptCapCost.Count - 1
                 If Frm.OptCapCost(i).Checked Then
@@ -189,29 +189,27 @@ Partial Module Module1Store
                     WarnMessageA("specific cost of H2 generation plant")
                 End If
                 SpCapCost_H2GP = Val(Frm.TxtSpCapCost.Text)
-            End If
-        ElseIf OptCapCost_H2GP = 1 Then
-            ' An unset head count is set to 0 so the comparison below skips the minor head loop.
-            If IsNothing(NMHCC_H2GP) Then
-                WarnMessageA("major and minor heads of capital cost")
-                NMHCC_H2GP = 0
-            End If
-            If NMHCC_H2GP > 0 Then
-                For i = 1 To NMHCC_H2GP
-                    ' Minor head counts are indexed from 1 to match the major head numbering.
-                    If IsNothing(NSHCC_H2GP(i)) Then
-                        WarnMessageA("minor heads for major head " & MHCCD_H2GP(i))
-                        NSHCC_H2GP(i) = 0
-                    End If
-                Next i
-            End If
+            ElseIf OptCapCost_H2GP = 1 Then
+                ' An unset head count is set to 0 so the comparison below skips the minor head loop.
+                If IsNothing(NMHCC_H2GP) Then
+                    WarnMessageA("major and minor heads of capital cost")
+                    NMHCC_H2GP = 0
+                End If
+                If NMHCC_H2GP > 0 Then
+                    For i = 1 To NMHCC_H2GP
+                        ' Minor head counts are indexed from 1 to match the major head numbering.
+                        If IsNothing(NSHCC_H2GP(i)) Then
+                            WarnMessageA("minor heads for major head " & MHCCD_H2GP(i))
+                            NSHCC_H2GP(i) = 0
+                        End If
+                    Next i
+                End If
 
-            Store_CCHeads()
+                Store_CCHeads()
+            End If
         End If
 
-        ' CType throws InvalidCastException when TxtTCC is empty or not numeric. Val, used
-        ' elsewhere in this module, would give 0 instead.
-        TotalCC_H2GP = CType(Frm.TxtTCC.Text, Single)
+        TotalCC_H2GP = Val(Replace(Frm.TxtTCC.Text, ",", ""))
 
         ' The button caption records whether the cash flow frame is open. The grid is formatted
         ' and filled before the row check, so that check sees the freshly filled grid. Both
@@ -347,7 +345,7 @@ Partial Module Module1Store
 
         ' TotalCC_H2S is always overwritten from TxtTCC, including the value read from
         ' TxtSpCapCost just above.
-        TotalCC_H2S = CType(Frm.TxtTCC.Text, Single)
+        TotalCC_H2S = Val(Replace(Frm.TxtTCC.Text, ",", ""))
 
         If frmCapCost.cmdBCCF.Text = "Show/Edit Base cost Cash flow" Then
             frmCapCost.FrameCCMH.Visible = False
@@ -478,8 +476,7 @@ Partial Module Module1Store
             End If
         End If
 
-        ' Val gives 0 for an empty or non-numeric total, where the other plant types use CType.
-        TotalCC_H2T = Val(Frm.TxtTCC.Text)
+        TotalCC_H2T = Val(Replace(Frm.TxtTCC.Text, ",", ""))
 
         If frmCapCost.cmdBCCF.Text = "Show/Edit Base cost Cash flow" Then
             frmCapCost.FrameCCMH.Visible = False

@@ -16,7 +16,7 @@ Module Module1TechDet
         ' Both totals are in MW, so multiplying by 8760 h and by 1000 gives kWh per year, with
         ' electricity first divided by eff. The rounded figure is a percentage, and dividing by
         ' 100 makes it a fraction, e.g. 45.67 becomes 0.4567.
-        Efficiency_H2GP = System.Math.Round(3940 * H2GenCap_Rated * NU_H2GP / (H2GP_TotalEnergy_Th * 8760 * 1000 + H2GP_TotalEnergy_E * 8760 * 1000 / eff), 2) / 100
+        Efficiency_H2GP = System.Math.Round(3940 * H2GenCap_Rated / (H2GP_TotalEnergy_Th * 8760 * 1000 + H2GP_TotalEnergy_E * 8760 * 1000 / eff), 2) / 100
     End Sub
 
     Sub Calculate_H2S_TotalEnergy()

@@ -75,7 +75,7 @@ Partial Public Class frmCapCost
                 End If
                 ' Specific cost is the total divided by thermal power, rounded to 4 places. For
                 ' example, 5000 / 2000 = 2.5.
-                TxtSpCapCost.Text = Math.Round(Val(TxtTCC.Text) / Power_Th, 4)
+                TxtSpCapCost.Text = Math.Round(Val(Replace(TxtTCC.Text, ",", "")) / Power_Th, 4)
             ElseIf Iplant = 2 Then 'H2 Generation
                 cmdParam.Visible = False
                 TxtSpCapCost.Visible = True
@@ -88,7 +88,7 @@ Partial Public Class frmCapCost
                 lblCCFractionEle.Visible = False
                 ' Per unit of rated hydrogen generation capacity; same rounding as the nuclear
                 ' case.
-                TxtSpCapCost.Text = Math.Round(Val(TxtTCC.Text) / (H2GenCap_Rated), 4)
+                TxtSpCapCost.Text = Math.Round(Val(Replace(TxtTCC.Text, ",", "")) / (H2GenCap_Rated), 4)
 
             ElseIf Iplant = 3 Then 'H2 Transportation
                 cmdParam.Visible = True
@@ -316,7 +316,7 @@ Partial Public Class frmCapCost
             .Width = 34 * SFH
             .Height = 26 * SFV
             .Top = FrameDbtEqt.Height - .Height - CInt(8 * SFV)
-            .Left = 0.25 * FrameDbtEqt.Width - 0.5 * .Width
+            .Left = 0.75 * FrameDbtEqt.Width - 0.5 * .Width
             .Font = New System.Drawing.Font(.Font.Name, 12 * Math.Min(SFH, SFV), _
                 .Font.Style)
         End With
@@ -324,7 +324,7 @@ Partial Public Class frmCapCost
             .Width = TxtDbt.Width
             .Height = TxtDbt.Height
             .Top = TxtDbt.Top
-            .Left = 0.75 * FrameDbtEqt.Width - 0.5 * .Width
+            .Left = 0.25 * FrameDbtEqt.Width - 0.5 * .Width
             .Font = New System.Drawing.Font(.Font.Name, 12 * Math.Min(SFH, SFV), _
                 .Font.Style)
         End With
@@ -588,6 +588,7 @@ Partial Public Class frmCapCost
         ' The count is raised before formatting so the grid gains a new last row, which receives
         ' the description.
         nmhcc = nmhcc + 1
+        nshcc(nmhcc - 1) = 0
         Call Format_CapCostDet()
         ' Cancelling the box returns an empty string, which still creates the head, with a blank
         ' description.

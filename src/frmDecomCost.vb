@@ -473,8 +473,8 @@ Partial Public Class frmDecomCost
             ' takes the entry at index 1.
             If Iplant = 1 Then nshdc(DCYWIndex) = NSHDC_NPP(DCYWIndex + 1)
             If Iplant = 2 Then nshdc(DCYWIndex) = NSHDC_H2GP(DCYWIndex + 1)
-            If Iplant = 3 Then nshdc(DCYWIndex) = NSHDC_H2S(DCYWIndex + 1)
-            If Iplant = 4 Then nshdc(DCYWIndex) = NSHDC_H2T(DCYWIndex + 1)
+            If Iplant = 3 Then nshdc(DCYWIndex) = NSHDC_H2T(DCYWIndex + 1)
+            If Iplant = 4 Then nshdc(DCYWIndex) = NSHDC_H2S(DCYWIndex + 1)
 
             Format_DecomCostDet_Sub(DCYWIndex)
             FormatControl(FGDecomSH, FGDecomSH.Left, FGDecomSH.Width, FGDecomSH.Top, FGDecomSH.Height, "Arial", 8.5 * Math.Min(SFH, SFV), 0, 3)

@@ -496,6 +496,21 @@ Public Class frmFuelCost
         frmMainPage.Show() : Me.Close()
     End Sub
 
+    Private Sub CmdStore_FuelCost_FE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdStore_FuelCost_FE.Click
+        Call Store_FuelCost_FE()
+    End Sub
+    Private Sub CmdUpDB_FuelCost_FE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdUpDB_FuelCost_FE.Click
+        Call Store_FuelCost_FE()
+        Call Update_NPP_FCFEDB()
+    End Sub
+    Private Sub CmdStore_FuelCost_BE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdStore_FuelCost_BE.Click
+        Call Store_FuelCost_BE()
+    End Sub
+    Private Sub CmdUpDB_FuelCost_BE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdUpDB_FuelCost_BE.Click
+        Call Store_FuelCost_BE()
+        Call Update_NPP_FCBEDB()
+    End Sub
+
     Private Sub CmdHideSub_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdHideSub.Click
         ' The sub-heads are stored before the frame is hidden, or the edits would not reach the
         ' arrays.

@@ -86,10 +86,10 @@ Partial Class frmMainPage
             .Width = 25 * SFH
             .Height = 20 * SFV
             .Top = FrameDbtEqt.Height - .Height - 2 * SFV
-            ' TxtDbt is centred on the frame's first quarter and TxtEqt on its third quarter. With
-            ' SFH = 1: 0.25 × 84 − 12.5 = 8.5, which Integer conversion rounds to 8; TxtEqt gets
-            ' 63 − 12.5 = 50.5, rounded to 50.
-            .Left = 0.25 * FrameDbtEqt.Width - .Width * 0.5
+            ' TxtDbt is centred on the frame's third quarter, under "Debt", and TxtEqt on its first
+            ' quarter, under "Equity". With SFH = 1: 0.75 × 84 − 12.5 = 50.5, which Integer
+            ' conversion rounds to 50; TxtEqt gets 21 − 12.5 = 8.5, rounded to 8.
+            .Left = 0.75 * FrameDbtEqt.Width - .Width * 0.5
             .Font = New Font(.Font.Name, 8 * Math.Min(SFH, SFV), .Font.Style)
 
         End With
@@ -98,7 +98,7 @@ Partial Class frmMainPage
             .Width = TxtDbt.Width
             .Height = TxtDbt.Height
             .Top = TxtDbt.Top
-            .Left = 0.75 * FrameDbtEqt.Width - 0.5 * .Width
+            .Left = 0.25 * FrameDbtEqt.Width - 0.5 * .Width
             .Font = New Font(.Font.Name, 8 * Math.Min(SFH, SFV), .Font.Style)
         End With
 

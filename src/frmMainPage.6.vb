@@ -63,7 +63,7 @@ Partial Public Class frmMainPage
 		If OptOMC_H2GP = 0 Then
 			xlworksheet.Cells(StartRow + 2, 1) = "Constant annual O&&M Cost for all years"
 			StartRow = StartRow + 3
-			If OMECostVal_H2GP = 0 Then
+			If OMECostVal_H2GP = 1 Then
 				xlworksheet.Cells(StartRow, 1) = "User provided operating cost of energy consumption is " & OMECost_H2GP & " " & Cur
 				StartRow = StartRow + 1
 				xlworksheet.Cells(StartRow, 1) = "Cost of thermal energy drawn from grid (" & Cur & "/kWth-h) "
