@@ -646,10 +646,10 @@ Partial Public Class frmCapCost
 
         If cmdBCComp.Text = "View/Edit Base Cost Components" Then
             FrameBCCF.Visible = False
-            Call Format_CapCostDet()
-            Call FormatControl(FGCCMH, FGCCMH.Left, FGCCMH.Width, FGCCMH.Top, FGCCMH.Height, "Arial", 9.75 * Math.Min(SFH, SFV), 0, 3)
             Call Apply_CCMH(Iplant)
             Call Apply_CCSH(Iplant)
+            Call Format_CapCostDet()
+            Call FormatControl(FGCCMH, FGCCMH.Left, FGCCMH.Width, FGCCMH.Top, FGCCMH.Height, "Arial", 9.75 * Math.Min(SFH, SFV), 0, 3)
             Call Fill_CapCostDet()
             FrameCCMH.Visible = True
             cmdBCComp.Text = "Hide Base Cost Components"
