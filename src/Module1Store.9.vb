@@ -199,7 +199,7 @@ Partial Module Module1Store
                 tmpstr = "waste disposal"
 				Call WarnMessageB(tmpstr)
 			End If
-            If (.FGBEE(1, 0).Value = "") Or (.FGBEE(1, 0).Value Is System.DBNull.Value) Or (Not IsNumeric(.FGBEE(1, 0).Value)) Then
+            If (.FGBEE(1, 0).Value & "" = "") Or (.FGBEE(1, 0).Value Is System.DBNull.Value) Or (Not IsNumeric(.FGBEE(1, 0).Value)) Then
 				tmpstr = "spent fuel tranportation cost"
 				Call WarnMessageA(tmpstr)
 			End If
@@ -212,7 +212,7 @@ Partial Module Module1Store
             If BEFC = 1 Then
                 ' The reprocessing cost is required only when BEFC is 1. It is still stored below
                 ' for any option whenever the cell is numeric.
-                If (.FGBEE(1, 1).Value = "") Or (.FGBEE(1, 1).Value Is System.DBNull.Value) Or (Not IsNumeric(.FGBEE(1, 1).Value)) Then
+                If (.FGBEE(1, 1).Value & "" = "") Or (.FGBEE(1, 1).Value Is System.DBNull.Value) Or (Not IsNumeric(.FGBEE(1, 1).Value)) Then
                     tmpstr = "spent fuel reprocessing cost"
                     Call WarnMessageA(tmpstr)
                 End If
@@ -222,7 +222,7 @@ Partial Module Module1Store
                 SpFuelRepro = .FGBEE(1, 1).Value 'cost per tHM
             End If
 			
-            If (.FGBEE(1, 2).Value = "") Or (.FGBEE(1, 2).Value Is System.DBNull.Value) Or (Not IsNumeric(.FGBEE(1, 2).Value)) Then
+            If (.FGBEE(1, 2).Value & "" = "") Or (.FGBEE(1, 2).Value Is System.DBNull.Value) Or (Not IsNumeric(.FGBEE(1, 2).Value)) Then
 				tmpstr = "waste disposal cost"
 				Call WarnMessageA(tmpstr)
 			End If
@@ -233,7 +233,7 @@ Partial Module Module1Store
             'BEFC=1, reprocessing
             If BEFC = 1 Then
 				'u
-                If (.FGBER(1, 0).Value = "") Or (.FGBER(1, 0).Value Is System.DBNull.Value) Or (Not IsNumeric(.FGBER(1, 0).Value)) Then
+                If (.FGBER(1, 0).Value & "" = "") Or (.FGBER(1, 0).Value Is System.DBNull.Value) Or (Not IsNumeric(.FGBER(1, 0).Value)) Then
                     tmpstr = "cost or recovered U"
 					Call WarnMessageA(tmpstr)
 				End If
@@ -245,7 +245,7 @@ Partial Module Module1Store
 
 
                 'Pu
-                If (.FGBER(1, 1).Value = "") Or (.FGBER(1, 1).Value Is System.DBNull.Value) Or (Not IsNumeric(.FGBER(1, 1).Value)) Then
+                If (.FGBER(1, 1).Value & "" = "") Or (.FGBER(1, 1).Value Is System.DBNull.Value) Or (Not IsNumeric(.FGBER(1, 1).Value)) Then
                     tmpstr = "cost or recovered Pu"
 					Call WarnMessageA(tmpstr)
 				End If
@@ -254,7 +254,7 @@ Partial Module Module1Store
                 End If
 
                 'Th
-                If (.FGBER(1, 2).Value = "") Or (.FGBER(1, 2).Value Is System.DBNull.Value) Or (Not IsNumeric(.FGBER(1, 2).Value)) Then
+                If (.FGBER(1, 2).Value & "" = "") Or (.FGBER(1, 2).Value Is System.DBNull.Value) Or (Not IsNumeric(.FGBER(1, 2).Value)) Then
                     tmpstr = "cost or recovered Th"
 					Call WarnMessageA(tmpstr)
 				End If

@@ -1,6 +1,10 @@
 ' The capital cost page's yearly shares of the cost (its cash flow), for a new case of five
 ' construction years, reached through the main window's "Go to" menu.
 Public Class CapCostTests
+    Private Shared Sub Click(ByVal C As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(C, {EventArgs.Empty})
+    End Sub
+
     ' Enters a total capital cost (in the box's own editor, which a click opens once the built-in
     ' features are off) and Shares on the page Item opens, stores them, and gives what the page
     ' shows again once reopened from the main page.
@@ -8,7 +12,7 @@ Public Class CapCostTests
         Item.PerformClick()
         Dim F = Global.HEEP.My.MyProject.Forms.frmCapCost
         F.chkCapCostCal.Checked = False
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(F.TxtSpCapCost, {EventArgs.Empty})
+        Click(F.TxtSpCapCost)
         F.TxtEditCost.Text = "1E8"
         F.CmdTxtEditOK.PerformClick()
         F.cmdBCCF.PerformClick()
@@ -33,6 +37,89 @@ Public Class CapCostTests
                    Assert.Equal(NPP, StoreAndReopen(M.mnuCCNPP, NPP))
                    Assert.Equal({10.0!, 20, 30, 20, 20}, TotalCC_Per_NPP.Skip(1).Take(5))
                    Assert.Equal(H2S, StoreAndReopen(M.mnuCCH2S, H2S))
+               End Sub, DialogResult.No)
+    End Sub
+
+    ' Heads and minor heads entered with the heads option come back on reopening; the storage
+    ' page then shows none of them, and a head added there starts with no minor heads.
+    <Fact>
+    Public Sub HeadsComeBackOnReopeningAndStayWithTheirFacility()
+        Dim Splash = CType(Ui.StartProgram(), frmSplashHEEP)
+        Ui.Run(Sub()
+                   Splash.cmdNewCase.PerformClick()
+                   Dim M = Global.HEEP.My.MyProject.Forms.MDIMainHEEP
+                   M.mnuCCNPP.PerformClick()
+                   Dim F = Global.HEEP.My.MyProject.Forms.frmCapCost
+                   F.chkCapCostCal.Checked = True
+                   F.OptCapCost(1).Checked = True
+                   F.cmdBCComp.PerformClick()
+                   Answer(F.CmdAddMainHead, "Reactor island")
+                   ClickCell(F.FGCCMH, 2, 0)
+                   Answer(F.CmdAddSubHead, "Reactor vessel", "1.5E9")
+                   Answer(F.CmdAddSubHead, "Steam generators", "5E8")
+                   F.CmdStore_CapCost.PerformClick()
+                   F.CmdGoNext.PerformClick()
+                   M.mnuCCNPP.PerformClick()
+                   F = Global.HEEP.My.MyProject.Forms.frmCapCost
+                   F.cmdBCComp.PerformClick()
+                   Assert.Equal({"Reactor island", "2000000000"}, {CStr(F.FGCCMH(0, 0).Value), CDbl(F.FGCCMH(1, 0).Value).ToString()})
+                   ClickCell(F.FGCCMH, 2, 0)
+                   Assert.Equal({"Reactor vessel", "Steam generators"}, {CStr(F.FGCCSH(0, 0).Value), CStr(F.FGCCSH(0, 1).Value)})
+                   Assert.Equal(2000000000.0!, TotalCC_NPP)
+                   F.CmdGoNext.PerformClick()
+
+                   M.mnuCCH2S.PerformClick()
+                   F = Global.HEEP.My.MyProject.Forms.frmCapCost
+                   F.chkCapCostCal.Checked = True
+                   F.OptCapCost(1).Checked = True
+                   F.cmdBCComp.PerformClick()
+                   Assert.Equal(0, F.FGCCMH.RowCount)
+                   Answer(F.CmdAddMainHead, "Tanks")
+                   ClickCell(F.FGCCMH, 2, 0)
+                   Assert.Equal(0, F.FGCCSH.RowCount)
+                   F.CmdGoNext.PerformClick()
+               End Sub, DialogResult.No)
+    End Sub
+
+    ' A total the page shows with thousands separators reaches the estimate whole: the NPP's from
+    ' its specific cost under the built-in features, the transport's from its own formulation.
+    <Fact>
+    Public Sub TotalsShownWithSeparatorsReachTheEstimate()
+        Dim Splash = CType(Ui.StartProgram(), frmSplashHEEP)
+        Ui.Run(Sub()
+                   Splash.cmdNewCase.PerformClick()
+                   Dim Main = Global.HEEP.My.MyProject.Forms.frmMainPage
+                   For Each I In {0, 1, 3}
+                       ' As ChkFacilitiesClick sets it for the box the user clicks.
+                       Main.ChkFacilities(I).Checked = True
+                       Facility(I) = 1
+                   Next
+                   Main.OptH2GPLoc(0).Checked = True
+                   Dim Npp = {3000, 1000, 600, 1, 100000, 20000, 4000000000.0, 25, 100, 2, 0}
+                   For R = 0 To 10 : Main.FGDetNPP(1, R).Value = Npp(R) : Next
+                   Dim H2g = {50000000.0, 900, 50, 1, 1000000000.0, 0, 3, 0}
+                   For R = 0 To 7 : Main.FGDetH2G(1, R).Value = H2g(R) : Next
+                   Dim H2t = {200, 1, 0, 2, 0}
+                   For R = 0 To 4 : Main.FGDetH2T(1, R).Value = H2t(R) : Next
+                   Main.CmdQuickEst.PerformClick()
+                   Dim M = Global.HEEP.My.MyProject.Forms.MDIMainHEEP
+                   M.mnuCCNPP.PerformClick()
+                   Dim F = Global.HEEP.My.MyProject.Forms.frmCapCost
+                   Click(F.chkCapCostCal)
+                   Assert.Equal(1333333.3333, Val(F.TxtSpCapCost.Text), 3)
+                   F.CmdStore_CapCost.PerformClick()
+                   F.CmdGoNext.PerformClick()
+                   M.mnuCCH2T.PerformClick()
+                   F = Global.HEEP.My.MyProject.Forms.frmCapCost
+                   Dim Shown = F.TxtTCC.Text
+                   Assert.Contains(",", Shown)
+                   F.CmdStore_CapCost.PerformClick()
+                   F.CmdGoNext.PerformClick()
+                   Main = Global.HEEP.My.MyProject.Forms.frmMainPage
+                   Main.CmdQuickEst.PerformClick()
+                   Assert.Equal(4000000000.0!, TotalCC_NPP)
+                   Assert.Equal(1.0, TotalCC_H2T / Double.Parse(Shown, Globalization.CultureInfo.InvariantCulture), 6)
+                   Assert.Equal(TotalCC_H2T.ToString("0.00E+00"), Main.FGDetH2T(1, 1).Value)
                End Sub, DialogResult.No)
     End Sub
 End Class

@@ -163,4 +163,29 @@ Public Class CostModelTests
                    Assert.True(Table(Main, 5, 0) > 0)
                End Sub)
     End Sub
+
+    ' The box under "Equity" shows the equity a new case computes with, and a value typed there is
+    ' the equity of the estimate.
+    <Fact>
+    Public Sub BoxUnderEquityHoldsTheEquity()
+        Dim Main = NewCase()
+        Ui.Run(Sub()
+                   Dim UnderEquity = {Main.TxtEqt, Main.TxtDbt}.OrderBy(Function(B) B.Left).First()
+                   Assert.Equal("30", UnderEquity.Text)
+                   UnderEquity.Text = "60"
+                   Main.CmdQuickEst.PerformClick()
+                   Assert.Equal(0.6!, Eqt_H2GP)
+               End Sub)
+    End Sub
+
+    ' A blank cell in a row the table check also tests for zero gives the check's message.
+    <Fact>
+    Public Sub BlankUnitCountGivesTheCheckMessage()
+        Dim Main = NewCase()
+        Dim Texts = Ui.Run(Sub()
+                               Main.FGDetNPP.Item(1, 3).Value = ""
+                               Main.CmdQuickEst.PerformClick()
+                           End Sub)
+        Assert.Equal({"Please check data entered in the tables"}, Texts)
+    End Sub
 End Class

@@ -71,6 +71,31 @@ Public Module Ui
         Grid.EndEdit()
     End Sub
 
+    ' Clicks Button, answering each input box it raises (on Mono a plain form with one TextBox)
+    ' with the next of Replies.
+    Public Sub Answer(ByVal Button As Button, ByVal ParamArray Replies() As String)
+        Dim Left As New Queue(Of String)(Replies)
+        Dim T As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler T.Tick, Sub()
+                               For Each Box In Application.OpenForms.Cast(Of Form).Where(Function(B) B.Text.StartsWith("Input box") AndAlso B.Visible AndAlso B.DialogResult = DialogResult.None).ToList()
+                                   Box.Controls.OfType(Of TextBox).First().Text = Left.Dequeue()
+                                   Box.DialogResult = DialogResult.OK
+                               Next
+                           End Sub
+        T.Start()
+        Try
+            Button.PerformClick()
+        Finally
+            T.Dispose()
+        End Try
+        Assert.Empty(Left)
+    End Sub
+
+    ' Clicks the content of cell (Col, Row) of Grid, as a click on its button does.
+    Public Sub ClickCell(ByVal Grid As DataGridView, ByVal Col As Integer, ByVal Row As Integer)
+        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Col, Row)})
+    End Sub
+
     ' Answers an open or save dialog with the name already in it (for a timer's Tick).
     Public Sub ClickThroughFileDialogs()
         For Each Dlg In Application.OpenForms.Cast(Of Form).Where(Function(W) W.Text = "Save As" Or W.Text = "Open").ToList()

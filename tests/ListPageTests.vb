@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' The consumables and by-product list pages: rows entered, deleted, stored, and shown on opening.
 Public Class ListPageTests
     ' Opens the by-product page for H2GP after its stored rows are set as a case read sets them.
@@ -16,26 +14,6 @@ Public Class ListPageTests
     Private Function Column(ByVal Grid As DataGridView, ByVal C As Integer) As Object()
         Return Grid.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells(C).Value).ToArray()
     End Function
-
-    ' Clicks Button, answering each input box it raises (on Mono a plain form with one TextBox)
-    ' with the next of Replies.
-    Private Sub Answer(ByVal Button As Button, ByVal ParamArray Replies() As String)
-        Dim Left As New Queue(Of String)(Replies)
-        Dim T As New Timer With {.Interval = 50}
-        AddHandler T.Tick, Sub()
-                               For Each Box In Application.OpenForms.Cast(Of Form).Where(Function(B) B.Text.StartsWith("Input box") AndAlso B.Visible AndAlso B.DialogResult = DialogResult.None).ToList()
-                                   Box.Controls.OfType(Of TextBox).First().Text = Left.Dequeue()
-                                   Box.DialogResult = DialogResult.OK
-                               Next
-                           End Sub
-        T.Start()
-        Try
-            Button.PerformClick()
-        Finally
-            T.Dispose()
-        End Try
-        Assert.Empty(Left)
-    End Sub
 
     <Fact>
     Public Sub ByProductsEnteredOnPageAreStoredForH2GP()
@@ -59,7 +37,7 @@ Public Class ListPageTests
         Ui.Run(Sub()
                    Dim F = OpenByProd({"Oxygen", "kg", 100.0F, 0.2F}, {"Heat", "GJ", 20.0F, 3.0F}, {"Argon", "kg", 5.0F, 1.5F})
                    ' The delete button of the first row, clicked as the grid raises it.
-                   GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(F.FGBP, {New DataGridViewCellEventArgs(F.FGBP.ColumnCount - 1, 0)})
+                   ClickCell(F.FGBP, F.FGBP.ColumnCount - 1, 0)
                    Assert.Equal({"Heat", "Argon"}, Column(F.FGBP, 1))
                    Assert.Equal({1, 2}, Column(F.FGBP, 0).Select(Function(V) CInt(V)))
                    F.CmdStore_BPCost.PerformClick()

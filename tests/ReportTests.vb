@@ -58,6 +58,8 @@ Public Class ReportTests
         Dim Texts = Book.Descendants(Ss + "Data").Select(Function(D) D.Value).ToList()
         Assert.Contains("Additional inputs of Hydrogen Generation Plant", Texts)
         Assert.Contains("Electricity generating utility", Texts)
+        ' The H2 plant's energy costs as the user gave them (a new case's option).
+        Assert.Contains(Texts, Function(T) T.StartsWith("User provided operating cost of energy consumption"))
         Assert.Equal(Math.Round(L1(1), 2), Double.Parse(Cell(Book, "Results", 5, 8), CultureInfo.InvariantCulture))
         Assert.Equal(Math.Round(L1(1) + L1(2) + L1(3) + L1(4), 2), Double.Parse(Cell(Book, "Results", 9, 8), CultureInfo.InvariantCulture))
     End Sub

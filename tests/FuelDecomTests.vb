@@ -1,0 +1,76 @@
+' The fuel page's store button and the H2 plant's decommissioning entered year by year with heads,
+' each reaching the main page's estimate.
+Public Class FuelDecomTests
+    ' A new case with a 3000 MWth plant and a co-located hydrogen plant, estimated once.
+    Private Function NewCase() As frmMainPage
+        Dim Splash = CType(Ui.StartProgram(), frmSplashHEEP)
+        Dim Main As frmMainPage = Nothing
+        Ui.Run(Sub()
+                   Splash.cmdNewCase.PerformClick()
+                   Main = Global.HEEP.My.MyProject.Forms.frmMainPage
+                   For F As Integer = 0 To 3
+                       ' As ChkFacilitiesClick sets it for the box the user clicks.
+                       Main.ChkFacilities(F).Checked = F < 2
+                       Facility(F) = If(F < 2, 1, 0)
+                   Next
+                   Main.OptH2GPLoc(0).Checked = True
+                   Dim Npp = {3000, 1000, 600, 1, 100000, 20000, 4000000000.0, 25, 100, 2, 10}
+                   For R = 0 To 10 : Main.FGDetNPP(1, R).Value = Npp(R) : Next
+                   Dim H2g = {50000000.0, 900, 50, 1, 1000000000.0, 0, 3, 5}
+                   For R = 0 To 7 : Main.FGDetH2G(1, R).Value = H2g(R) : Next
+                   Main.CmdQuickEst.PerformClick()
+               End Sub)
+        Return Main
+    End Function
+
+    Private Function Table(ByVal Col As Integer, ByVal Row As Integer) As Double
+        Return CDbl(Global.HEEP.My.MyProject.Forms.frmMainPage.FGFacilityCost.Item(Col, Row).Value)
+    End Function
+
+    ' A fuel type entered on the page, with a purchase rate, reaches the estimate once "Store Front
+    ' End" is pressed: the page then closes without asking to store.
+    <Fact>
+    Public Sub StoredFrontEndReachesTheEstimate()
+        NewCase()
+        Dim Texts = Ui.Run(Sub()
+                               Global.HEEP.My.MyProject.Forms.MDIMainHEEP.mnuFEFC.PerformClick()
+                               Dim F = Global.HEEP.My.MyProject.Forms.frmFuelCost
+                               F.cmdAdd.PerformClick()
+                               Dim Row = {1, 40, 100000, 20000, 100, 0, 0, 0, 0, 90, 0, 0, 1, 0}
+                               For C = 0 To 13 : F.FGFT(C + 2, 0).Value = Row(C) : Next
+                               ClickCell(F.FGFT, 16, 0)
+                               ClickCell(F.FGFMH, 4, 0)
+                               Edit(F.FGFSH, 0, "100")
+                               F.FGFT(5, 0).Value = 40000
+                               F.CmdStore_FuelCost_FE.PerformClick()
+                               F.CmdGoNext_0.PerformClick()
+                               Global.HEEP.My.MyProject.Forms.frmMainPage.CmdQuickEst.PerformClick()
+                               Assert.True(Table(6, 0) > 0)
+                           End Sub, DialogResult.No)
+        Assert.DoesNotContain(Texts, Function(T) T.Contains("are not stored"))
+        Assert.Equal(40000.0!, FuelWtAnn(1))
+    End Sub
+
+    ' Decommissioning entered year by year with a head added to the first year reaches the
+    ' estimate, and the main page shows the cell as entered elsewhere.
+    <Fact>
+    Public Sub H2PlantDecommissioningByHeadsReachesTheEstimate()
+        NewCase()
+        Ui.Run(Sub()
+                   Dim Block = Table(5, 1)
+                   Global.HEEP.My.MyProject.Forms.MDIMainHEEP.mnuDCH2GP.PerformClick()
+                   Dim F = Global.HEEP.My.MyProject.Forms.frmDecomCost
+                   F.OptDecomC(1).Checked = True
+                   F.cmdAnnualDecom.PerformClick()
+                   ClickCell(F.FGDecomYW, F.FGDecomYW.ColumnCount - 1, 0)
+                   Answer(F.CmdAddDecomHead, "Dismantling", "2E8")
+                   F.CmdStore_DCCost.PerformClick()
+                   F.CmdGoNext.PerformClick()
+                   Dim Main = Global.HEEP.My.MyProject.Forms.frmMainPage
+                   Assert.Equal("Add.Inp", Main.FGDetH2G(1, 7).Value)
+                   Main.CmdQuickEst.PerformClick()
+                   Assert.True(Table(5, 1) > Block)
+               End Sub, DialogResult.OK)
+        Assert.Equal(1, OptDCC_H2GP)
+    End Sub
+End Class
