@@ -68,6 +68,8 @@ Public Class FuelDecomTests
                    F.CmdGoNext.PerformClick()
                    Dim Main = Global.HEEP.My.MyProject.Forms.frmMainPage
                    Assert.Equal("Add.Inp", Main.FGDetH2G(1, 7).Value)
+                   ' With no fuel type stored, the fuel cells come back blank and are typed again.
+                   Main.FGDetNPP(1, 4).Value = 100000 : Main.FGDetNPP(1, 5).Value = 20000 : Main.FGDetNPP(1, 8).Value = 100
                    Main.CmdQuickEst.PerformClick()
                    Assert.True(Table(5, 1) > Block)
                End Sub, DialogResult.OK)
