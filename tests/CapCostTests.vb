@@ -40,6 +40,16 @@ Public Class CapCostTests
                End Sub, DialogResult.No)
     End Sub
 
+    ' Opens the page Item names with its heads shown (built-in features, component level details).
+    Private Shared Function OpenHeads(ByVal Item As ToolStripMenuItem) As frmCapCost
+        Item.PerformClick()
+        Dim F = Global.HEEP.My.MyProject.Forms.frmCapCost
+        F.chkCapCostCal.Checked = True
+        F.OptCapCost(1).Checked = True
+        F.cmdBCComp.PerformClick()
+        Return F
+    End Function
+
     ' Heads and minor heads entered with the heads option come back on reopening; the storage
     ' page then shows none of them, and a head added there starts with no minor heads.
     <Fact>
@@ -48,31 +58,21 @@ Public Class CapCostTests
         Ui.Run(Sub()
                    Splash.cmdNewCase.PerformClick()
                    Dim M = Global.HEEP.My.MyProject.Forms.MDIMainHEEP
-                   M.mnuCCNPP.PerformClick()
-                   Dim F = Global.HEEP.My.MyProject.Forms.frmCapCost
-                   F.chkCapCostCal.Checked = True
-                   F.OptCapCost(1).Checked = True
-                   F.cmdBCComp.PerformClick()
+                   Dim F = OpenHeads(M.mnuCCNPP)
                    Answer(F.CmdAddMainHead, "Reactor island")
                    ClickCell(F.FGCCMH, 2, 0)
                    Answer(F.CmdAddSubHead, "Reactor vessel", "1.5E9")
                    Answer(F.CmdAddSubHead, "Steam generators", "5E8")
                    F.CmdStore_CapCost.PerformClick()
                    F.CmdGoNext.PerformClick()
-                   M.mnuCCNPP.PerformClick()
-                   F = Global.HEEP.My.MyProject.Forms.frmCapCost
-                   F.cmdBCComp.PerformClick()
+                   F = OpenHeads(M.mnuCCNPP)
                    Assert.Equal({"Reactor island", "2000000000"}, {CStr(F.FGCCMH(0, 0).Value), CDbl(F.FGCCMH(1, 0).Value).ToString()})
                    ClickCell(F.FGCCMH, 2, 0)
                    Assert.Equal({"Reactor vessel", "Steam generators"}, {CStr(F.FGCCSH(0, 0).Value), CStr(F.FGCCSH(0, 1).Value)})
                    Assert.Equal(2000000000.0!, TotalCC_NPP)
                    F.CmdGoNext.PerformClick()
 
-                   M.mnuCCH2S.PerformClick()
-                   F = Global.HEEP.My.MyProject.Forms.frmCapCost
-                   F.chkCapCostCal.Checked = True
-                   F.OptCapCost(1).Checked = True
-                   F.cmdBCComp.PerformClick()
+                   F = OpenHeads(M.mnuCCH2S)
                    Assert.Equal(0, F.FGCCMH.RowCount)
                    Answer(F.CmdAddMainHead, "Tanks")
                    ClickCell(F.FGCCMH, 2, 0)
@@ -87,18 +87,7 @@ Public Class CapCostTests
     Public Sub TotalsShownWithSeparatorsReachTheEstimate()
         Dim Splash = CType(Ui.StartProgram(), frmSplashHEEP)
         Ui.Run(Sub()
-                   Splash.cmdNewCase.PerformClick()
-                   Dim Main = Global.HEEP.My.MyProject.Forms.frmMainPage
-                   For Each I In {0, 1, 3}
-                       ' As ChkFacilitiesClick sets it for the box the user clicks.
-                       Main.ChkFacilities(I).Checked = True
-                       Facility(I) = 1
-                   Next
-                   Main.OptH2GPLoc(0).Checked = True
-                   Dim Npp = {3000, 1000, 600, 1, 100000, 20000, 4000000000.0, 25, 100, 2, 0}
-                   For R = 0 To 10 : Main.FGDetNPP(1, R).Value = Npp(R) : Next
-                   Dim H2g = {50000000.0, 900, 50, 1, 1000000000.0, 0, 3, 0}
-                   For R = 0 To 7 : Main.FGDetH2G(1, R).Value = H2g(R) : Next
+                   Dim Main = FillMainPage(Splash, {0, 1, 3}, {3000, 1000, 600, 1, 100000, 20000, 4000000000.0, 25, 100, 2, 0}, {50000000.0, 900, 50, 1, 1000000000.0, 0, 3, 0})
                    Dim H2t = {200, 1, 0, 2, 0}
                    For R = 0 To 4 : Main.FGDetH2T(1, R).Value = H2t(R) : Next
                    Main.CmdQuickEst.PerformClick()

@@ -41,19 +41,9 @@ Public Class CaseFileTests
     Private Shared Function StoreNewCase(ByVal Splash As frmSplashHEEP, ByVal Th As Double, ByVal ByProd As Single, ByVal File As String) As String()
         Dim F As frmMainPage = Nothing
         Ui.Run(Sub()
-                   If Splash IsNot Nothing Then Splash.cmdNewCase.PerformClick()
-                   F = Global.HEEP.My.MyProject.Forms.frmMainPage
-                   For I = 0 To 3
-                       F.ChkFacilities(I).Checked = I < 2
-                       Facility(I) = If(I < 2, 1, 0)
-                   Next
-                   F.OptH2GPLoc(0).Checked = True
+                   F = FillMainPage(Splash, {0, 1}, {Th, 1000, 600, 2, 100000, 20000, 4000000000.0, 50, 100, 2.5, 0}, {100000000.0, 500, 50, 2, 1000000000.0, 1000000.0, 3, 0})
                    NFT = 1
                    NByProd_H2GP = 1 : ByProdAF_H2GP(1) = ByProd : ByProdRate_H2GP(1) = 0.1
-                   Dim Npp = {Th, 1000, 600, 2, 100000, 20000, 4000000000.0, 50, 100, 2.5, 0}
-                   For R = 0 To 10 : F.FGDetNPP(1, R).Value = Npp(R) : Next
-                   Dim H2g = {100000000.0, 500, 50, 2, 1000000000.0, 1000000.0, 3, 0}
-                   For R = 0 To 7 : F.FGDetH2G(1, R).Value = H2g(R) : Next
                    F.TxtTPConst.Text = "6"
                    F.CmdQuickEst.PerformClick()
                End Sub)

@@ -11,16 +11,8 @@ Public Class CostModelTests
         Dim Main As frmMainPage = Nothing
         Ui.Run(Sub()
                    Splash.cmdNewCase.PerformClick()
-                   Main = Global.HEEP.My.MyProject.Forms.frmMainPage
                    Fill_GCData()
-                   For F As Integer = 0 To 3
-                       ' As ChkFacilitiesClick sets it for the box the user clicks.
-                       Main.ChkFacilities(F).Checked = F < 2
-                       Facility(F) = If(F < 2, 1, 0)
-                   Next
-                   Main.OptH2GPLoc(0).Checked = True
-                   Enter(Main.FGDetNPP, "3000", "1000", "600", "1", "0", "0", "3E9", "25", "0", "2")
-                   Enter(Main.FGDetH2G, "5E7", "900", "50", "1", "1E9", "0", "3")
+                   Main = FillMainPage(Nothing, {0, 1}, {"3000", "1000", "600", "1", "0", "0", "3E9", "25", "0", "2"}, {"5E7", "900", "50", "1", "1E9", "0", "3"})
                End Sub)
         Return Main
     End Function

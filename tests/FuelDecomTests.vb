@@ -6,18 +6,7 @@ Public Class FuelDecomTests
         Dim Splash = CType(Ui.StartProgram(), frmSplashHEEP)
         Dim Main As frmMainPage = Nothing
         Ui.Run(Sub()
-                   Splash.cmdNewCase.PerformClick()
-                   Main = Global.HEEP.My.MyProject.Forms.frmMainPage
-                   For F As Integer = 0 To 3
-                       ' As ChkFacilitiesClick sets it for the box the user clicks.
-                       Main.ChkFacilities(F).Checked = F < 2
-                       Facility(F) = If(F < 2, 1, 0)
-                   Next
-                   Main.OptH2GPLoc(0).Checked = True
-                   Dim Npp = {3000, 1000, 600, 1, 100000, 20000, 4000000000.0, 25, 100, 2, 10}
-                   For R = 0 To 10 : Main.FGDetNPP(1, R).Value = Npp(R) : Next
-                   Dim H2g = {50000000.0, 900, 50, 1, 1000000000.0, 0, 3, 5}
-                   For R = 0 To 7 : Main.FGDetH2G(1, R).Value = H2g(R) : Next
+                   Main = FillMainPage(Splash, {0, 1}, {3000, 1000, 600, 1, 100000, 20000, 4000000000.0, 25, 100, 2, 10}, {50000000.0, 900, 50, 1, 1000000000.0, 0, 3, 5})
                    Main.CmdQuickEst.PerformClick()
                End Sub)
         Return Main

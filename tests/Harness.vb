@@ -96,6 +96,23 @@ Public Module Ui
         GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(Col, Row)})
     End Sub
 
+    ' The splash's "Build new case" (none when Splash is Nothing: the open page), then the main
+    ' page's facilities Ticked as ChkFacilitiesClick sets them for the box the user clicks, a
+    ' co-located H2 plant, and the NPP and H2 plant grids filled from their first row. Runs on the
+    ' forms' thread.
+    Public Function FillMainPage(ByVal Splash As frmSplashHEEP, ByVal Ticked As Integer(), ByVal Npp As Array, ByVal H2g As Array) As frmMainPage
+        If Splash IsNot Nothing Then Splash.cmdNewCase.PerformClick()
+        Dim Main = Global.HEEP.My.MyProject.Forms.frmMainPage
+        For I = 0 To 3
+            Main.ChkFacilities(I).Checked = Ticked.Contains(I)
+            Facility(I) = If(Ticked.Contains(I), 1, 0)
+        Next
+        Main.OptH2GPLoc(0).Checked = True
+        For R = 0 To Npp.Length - 1 : Main.FGDetNPP(1, R).Value = Npp.GetValue(R) : Next
+        For R = 0 To H2g.Length - 1 : Main.FGDetH2G(1, R).Value = H2g.GetValue(R) : Next
+        Return Main
+    End Function
+
     ' Answers an open or save dialog with the name already in it (for a timer's Tick).
     Public Sub ClickThroughFileDialogs()
         For Each Dlg In Application.OpenForms.Cast(Of Form).Where(Function(W) W.Text = "Save As" Or W.Text = "Open").ToList()

@@ -19,22 +19,7 @@ Public Class ReportTests
         IO.File.Delete(Xls)
         Dim F As frmMainPage = Nothing
         Ui.Run(Sub()
-                   Splash.cmdNewCase.PerformClick()
-                   F = Global.HEEP.My.MyProject.Forms.frmMainPage
-                   For I = 0 To 3
-                       ' As ChkFacilitiesClick sets it for the box the user clicks.
-                       F.ChkFacilities(I).Checked = I < 2
-                       Facility(I) = If(I < 2, 1, 0)
-                   Next
-                   F.OptH2GPLoc(0).Checked = True
-                   Dim Npp = {3000, 1000, 600, 2, 100000, 20000, 4000000000.0, 50, 100, 2.5}
-                   For R = 0 To 9
-                       F.FGDetNPP(1, R).Value = Npp(R)
-                   Next
-                   Dim H2g = {100000000.0, 500, 50, 2, 1000000000.0, 1000000.0, 3}
-                   For R = 0 To 6
-                       F.FGDetH2G(1, R).Value = H2g(R)
-                   Next
+                   F = FillMainPage(Splash, {0, 1}, {3000, 1000, 600, 2, 100000, 20000, 4000000000.0, 50, 100, 2.5}, {100000000.0, 500, 50, 2, 1000000000.0, 1000000.0, 3})
                    F.TxtTPConst.Text = "6"
                    F.CmdQuickEst.PerformClick()
                End Sub)

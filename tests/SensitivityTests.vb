@@ -13,22 +13,7 @@ Public Class SensitivityTests
         Dim F As frmMainPage = Nothing
         Dim Ref As Double
         Ui.Run(Sub()
-                   Splash.cmdNewCase.PerformClick()
-                   F = Global.HEEP.My.MyProject.Forms.frmMainPage
-                   For I = 0 To 3
-                       ' As ChkFacilitiesClick sets it for the box the user clicks.
-                       F.ChkFacilities(I).Checked = I < 2
-                       Facility(I) = If(I < 2, 1, 0)
-                   Next
-                   F.OptH2GPLoc(0).Checked = True
-                   Dim Npp = {"3000", "1000", "600", "1", "0", "0", "3E9", "25", "0", "2"}
-                   For R = 0 To 9
-                       F.FGDetNPP(1, R).Value = Npp(R)
-                   Next
-                   Dim H2g = {"5E7", "900", "50", "1", "1E9", "0", "3"}
-                   For R = 0 To 6
-                       F.FGDetH2G(1, R).Value = H2g(R)
-                   Next
+                   F = FillMainPage(Splash, {0, 1}, {"3000", "1000", "600", "1", "0", "0", "3E9", "25", "0", "2"}, {"5E7", "900", "50", "1", "1E9", "0", "3"})
                    F.CmdQuickEst.PerformClick()
                    Ref = L1(1) + L1(2) + L1(3) + L1(4)
                    F.CmdSensitivity.PerformClick()
