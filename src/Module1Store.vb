@@ -227,9 +227,9 @@ Partial Module Module1Store
             frmCapCost.cmdBCComp.Text = "View/Edit Base Cost Components"
 
             ' The base cost cash flow is stored only when the grid has exactly (operation start −
-            ' construction start) + 2 rows. For example, a 5-year gap needs 7 rows. Any other row
+            ' construction start) + 1 rows. For example, a 5-year gap needs 6 rows. Any other row
             ' count leaves the earlier stored values untouched.
-            If frmCapCost.FGBCCF.RowCount = (Y_OpStart_H2GP - Y_ConsStart_H2GP) + 2 Then
+            If frmCapCost.FGBCCF.RowCount = (Y_OpStart_H2GP - Y_ConsStart_H2GP) + 1 Then
                 Store_FGBCCFDet()
             End If
 
@@ -242,7 +242,7 @@ Partial Module Module1Store
             frmCapCost.cmdBCCF.Text = "Show/Edit Base cost Cash flow"
 
         ElseIf frmCapCost.cmdBCCF.Text = "Hide Base cost Cash flow" Then
-            If frmCapCost.FGBCCF.RowCount = (Y_OpStart_H2GP - Y_ConsStart_H2GP) + 2 Then
+            If frmCapCost.FGBCCF.RowCount = (Y_OpStart_H2GP - Y_ConsStart_H2GP) + 1 Then
                 Store_FGBCCFDet()
             End If
 

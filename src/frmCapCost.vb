@@ -523,12 +523,9 @@ Partial Public Class frmCapCost
         If Iplant > 2 Then OptCapCost(0).Text = "Use in-built formulation for total base cost calculation"
         FormatControl(OptCapCost(1), 464 * SFH, 120 * SFH, 16 * SFV, 44 * SFV, "Arial", 9.75 * Math.Min(SFH, SFV), 0, 3)
         OptCapCost(1).Text = "Use component level details"
-        ' A saved main-head count replaces nmhcc only when it is positive; otherwise the current
-        ' nmhcc stays.
-        If Iplant = 1 And NMHCC_NPP > 0 Then nmhcc = NMHCC_NPP
-        If Iplant = 2 And NMHCC_H2GP > 0 Then nmhcc = NMHCC_H2GP
-        If Iplant = 3 And NMHCC_H2T > 0 Then nmhcc = NMHCC_H2T
-        If Iplant = 4 And NMHCC_H2S > 0 Then nmhcc = NMHCC_H2S
+        ' The page takes its own facility's heads, so a store without opening them keeps them.
+        Call Apply_CCMH(Iplant)
+        Call Apply_CCSH(Iplant)
         Call Fill_CapCost()
         FrameBCCF.Text = "Base Cost Cash Flow" & vbCr & "during construction"
         FrameCCMH.Visible = False
@@ -589,6 +586,7 @@ Partial Public Class frmCapCost
         ' the description.
         nmhcc = nmhcc + 1
         nshcc(nmhcc - 1) = 0
+        mhcccost(nmhcc - 1) = 0
         Call Format_CapCostDet()
         ' Cancelling the box returns an empty string, which still creates the head, with a blank
         ' description.
@@ -635,10 +633,9 @@ Partial Public Class frmCapCost
         ElseIf cmdBCCF.Text = "Hide Base cost Cash flow" Then
             FrameBCCF.Visible = False
             cmdBCCF.Text = "Show/Edit Base cost Cash flow"
-            ' The grid is stored only when it has one row per year from construction start to
-            ' operation start inclusive, plus one. For example, years 1 to 6 give 7 rows. Any
-            ' other row count is not saved.
-            If FGBCCF.RowCount = Y_OpStart_NPP - Y_ConsStart_NPP + 2 Then Call Store_FGBCCFDet()
+            ' The grid is stored only when it has the rows Format_BCCFDet gives this page's
+            ' facility, one per year from construction start to operation start inclusive.
+            If FGBCCF.RowCount = Choose(Iplant, Y_OpStart_NPP - Y_ConsStart_NPP, Y_OpStart_H2GP - Y_ConsStart_H2GP, Y_OpStart_H2T - Y_ConsStart_H2T, Y_OpStart_H2GP - Y_ConsStart_H2GP) + 1 Then Call Store_FGBCCFDet()
 
         End If
     End Sub

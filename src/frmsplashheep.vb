@@ -252,16 +252,6 @@ Partial Public Class frmSplashHEEP
             Set_CaseFileName(CaseFileinExcelSheet)
 			FileOpen(1, CMDCaseOpen.FileName, OpenMode.Input)
 			
-			'** NEW: Default data has been input into the DB Directory for all 4 possible facilities
-			'**         ... so assign default values (values can later be changed if required)
-			
-			Call Assign_Default_Values_NPP()
-			' Defaults for all four facilities are set first, so reads afterwards replace only the
-			' facilities present in the file.
-			Call Assign_Default_Values_H2GP()
-			Call Assign_Default_Values_H2S()
-			Call Assign_Default_Values_H2T()
-			
 			Dim I As Short
 			For I = 0 To 3
 				Input(1, Facility(I))
@@ -269,6 +259,14 @@ Partial Public Class frmSplashHEEP
 			Call Read_CostGen()
 			Input(1, N_Dep)
 			Call Read_TimeSchedule()
+			'** NEW: Default data has been input into the DB Directory for all 4 possible facilities
+			'**         ... so assign default values (values can later be changed if required)
+			Call Assign_Default_Values_NPP()
+			' Defaults for all four facilities are set once the general values and time schedule they copy
+			' are read, so reads afterwards replace only the facilities present in the file.
+			Call Assign_Default_Values_H2GP()
+			Call Assign_Default_Values_H2S()
+			Call Assign_Default_Values_H2T()
 			
 			If Facility(0) = 1 Then
 				Call Read_TechDet_NPP()

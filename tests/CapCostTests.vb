@@ -6,9 +6,9 @@ Public Class CapCostTests
     End Sub
 
     ' Enters a total capital cost (in the box's own editor, which a click opens once the built-in
-    ' features are off) and Shares on the page Item opens, stores them, and gives what the page
-    ' shows again once reopened from the main page.
-    Private Shared Function StoreAndReopen(ByVal Item As ToolStripMenuItem, ByVal Shares As String()) As IEnumerable(Of String)
+    ' features are off) and Shares on the page Item opens, stores them (after hiding them, with
+    ' Hide), and gives what the page shows again once reopened from the main page.
+    Private Shared Function StoreAndReopen(ByVal Item As ToolStripMenuItem, ByVal Shares As String(), Optional ByVal Hide As Boolean = False) As IEnumerable(Of String)
         Item.PerformClick()
         Dim F = Global.HEEP.My.MyProject.Forms.frmCapCost
         F.chkCapCostCal.Checked = False
@@ -17,6 +17,7 @@ Public Class CapCostTests
         F.CmdTxtEditOK.PerformClick()
         F.cmdBCCF.PerformClick()
         For R = 0 To 4 : Edit(F.FGBCCF, R, Shares(R)) : Next
+        If Hide Then F.cmdBCCF.PerformClick()
         F.CmdStore_CapCost.PerformClick()
         F.CmdGoNext.PerformClick()
         Item.PerformClick()
@@ -33,15 +34,16 @@ Public Class CapCostTests
         Ui.Run(Sub()
                    Splash.cmdNewCase.PerformClick()
                    Dim M = Global.HEEP.My.MyProject.Forms.MDIMainHEEP
-                   Dim NPP = {"10", "20", "30", "20", "20"}, H2S = {"40", "30", "10", "10", "10"}
+                   Dim NPP = {"10", "20", "30", "20", "20"}, H2G = {"15", "25", "30", "20", "10"}, H2S = {"40", "30", "10", "10", "10"}
                    Assert.Equal(NPP, StoreAndReopen(M.mnuCCNPP, NPP))
                    Assert.Equal({10.0!, 20, 30, 20, 20}, TotalCC_Per_NPP.Skip(1).Take(5))
-                   Assert.Equal(H2S, StoreAndReopen(M.mnuCCH2S, H2S))
+                   Assert.Equal(H2G, StoreAndReopen(M.mnuCCH2GP, H2G))
+                   Assert.Equal(H2S, StoreAndReopen(M.mnuCCH2S, H2S, True))
                End Sub, DialogResult.No)
     End Sub
 
     ' Opens the page Item names with its heads shown (built-in features, component level details).
-    Private Shared Function OpenHeads(ByVal Item As ToolStripMenuItem) As frmCapCost
+    Friend Shared Function OpenHeads(ByVal Item As ToolStripMenuItem) As frmCapCost
         Item.PerformClick()
         Dim F = Global.HEEP.My.MyProject.Forms.frmCapCost
         F.chkCapCostCal.Checked = True
@@ -109,6 +111,45 @@ Public Class CapCostTests
                    Assert.Equal(4000000000.0!, TotalCC_NPP)
                    Assert.Equal(1.0, TotalCC_H2T / Double.Parse(Shown, Globalization.CultureInfo.InvariantCulture), 6)
                    Assert.Equal(TotalCC_H2T.ToString("0.00E+00"), Main.FGDetH2T(1, 1).Value)
+               End Sub, DialogResult.No)
+    End Sub
+End Class
+
+' Capital cost heads of two facilities' pages, in a start of their own: the heads stay in the
+' program's memory for the rest of its run.
+Public Class CapCostHeadsTests
+    Private Shared Function OpenHeads(ByVal Item As ToolStripMenuItem) As frmCapCost
+        Return CapCostTests.OpenHeads(Item)
+    End Function
+
+    ' A page stored without showing its heads keeps its own heads and takes none of the page shown
+    ' before it; a major head added after another page's heads starts with no cost.
+    <Fact>
+    Public Sub PageStoredWithoutItsHeadsKeepsEachFacilitysHeads()
+        Dim Splash = CType(Ui.StartProgram(), frmSplashHEEP)
+        Ui.Run(Sub()
+                   Splash.cmdNewCase.PerformClick()
+                   Dim M = Global.HEEP.My.MyProject.Forms.MDIMainHEEP
+                   Dim F = OpenHeads(M.mnuCCH2GP)
+                   Answer(F.CmdAddMainHead, "Utilities")
+                   ClickCell(F.FGCCMH, 2, 0)
+                   Answer(F.CmdAddSubHead, "Cooling", "4E8")
+                   F.CmdStore_CapCost.PerformClick()
+                   F.CmdGoNext.PerformClick()
+                   F = OpenHeads(M.mnuCCH2S)
+                   Answer(F.CmdAddMainHead, "Tanks")
+                   F.cmdBCComp.PerformClick()
+                   F.CmdStore_CapCost.PerformClick()
+                   F.CmdGoNext.PerformClick()
+                   For Each Item In {M.mnuCCH2S, M.mnuCCH2GP}
+                       Item.PerformClick()
+                       F = Global.HEEP.My.MyProject.Forms.frmCapCost
+                       F.CmdStore_CapCost.PerformClick()
+                       F.CmdGoNext.PerformClick()
+                   Next
+                   Assert.Equal({"Tanks", "0"}, {MHCCD_H2S(1), CDbl(MHCCCost_H2S(1)).ToString()})
+                   Assert.Equal({"Utilities", "400000000"}, {MHCCD_H2GP(1), CDbl(MHCCCost_H2GP(1)).ToString()})
+                   Assert.Equal({1, 1}, {NMHCC_H2S, NMHCC_H2GP})
                End Sub, DialogResult.No)
     End Sub
 End Class

@@ -58,9 +58,16 @@ Public Class CaseFileTests
         Dim Cas = IO.Path.Combine(IO.Path.GetTempPath(), "HEEPCaseRead.cas")
         Dim Stored = StoreNewCase(CType(Ui.StartProgram(), frmSplashHEEP), 3000, 800000000.0, Cas)
         Assert.Contains("Total H2 Cost=  1.83", Stored(1))
+        ' As on a fresh start, no equity is held before the read.
+        Ui.Run(Sub() Eqt = 0)
         Dim Splash = Restart()
         Click(Splash.cmdReadCase, Splash.CMDCaseOpen, Cas)
         Assert.Equal(Stored(0), Page(False))
+        Ui.Run(Sub()
+                   Global.HEEP.My.MyProject.Forms.MDIMainHEEP.mnuCCH2GP.PerformClick()
+                   Assert.Equal("30", Global.HEEP.My.MyProject.Forms.frmCapCost.TxtEqt.Text)
+                   Global.HEEP.My.MyProject.Forms.frmCapCost.CmdGoNext.PerformClick()
+               End Sub, DialogResult.No)
         Ui.Run(Sub() Global.HEEP.My.MyProject.Forms.frmMainPage.CmdQuickEst.PerformClick())
         Assert.Equal(Stored(1), Page(True))
     End Sub
