@@ -100,10 +100,10 @@ Module Module1FuelCost
         Dim nor, row As Short
         Dim fm As frmFuelCost = frmFuelCost
 
-        row = fm.FGFSH.RowCount - 1
+        row = fm.FGFSH.RowCount
         temp = 0
-        ' This sums rows 0 to RowCount - 2 of column 1, so the last row is left out of the sum. A
-        ' non-numeric cell throws InvalidCastException on conversion to Single.
+        ' This sums every row of column 1. A non-numeric cell throws InvalidCastException on
+        ' conversion to Single.
         For cl = 1 To row
             Tempannual = fm.FGFSH(1, cl - 1).Value
             temp = temp + Tempannual
@@ -114,7 +114,7 @@ Module Module1FuelCost
         fm.FGFMH(1, afm - 1).Value = temp
 
         Annual = 0
-        nor = fm.FGFMH.RowCount - 1
+        nor = fm.FGFMH.RowCount
         For cl = 1 To nor
             temp = fm.FGFMH(1, cl - 1).Value
             Annual = Annual + temp

@@ -435,11 +435,12 @@ Module Module1HEEP
             DCe(nC + w) = DCC_Ele(w)
         Next w
 
-        ' Each fuel type is bought for its years of use, the initial core in the first. Its back
-        ' end is paid when it leaves spent-fuel cooling and its waste disposal after HLW cooling.
+        ' Each fuel type is bought for its years of use, the initial core in the first, for the
+        ' front-end processes ticked on the fuel page. Its back end is paid when it leaves
+        ' spent-fuel cooling and its waste disposal after HLW cooling.
         ' Reprocessing (BEFC_UEC 1) adds its charge less the value of the recovered U, Pu and Th.
         For f = 1 To NFT
-            Front = PurCost(f) + ConvCost(f) + EnrichmentCost(f) + FuelFabCost(f)
+            Front = PurCost(f) * FCProcess(f, 0) + ConvCost(f) * FCProcess(f, 1) + EnrichmentCost(f) * FCProcess(f, 2) + FuelFabCost(f) * FCProcess(f, 3)
             Back = SpFuelTransport
             If BEFC_UEC = 1 Then Back = Back + SpFuelRepro - NatOrLEU_Spent(f) * ReU_Rate - Pu_Spent(f) * RePu_Rate - Th_Spent(f) * ReTh_Rate
             t0 = nC + Math.Max(Periodfrom(f), 1)

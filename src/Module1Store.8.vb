@@ -82,9 +82,8 @@ Partial Module Module1Store
             End If
 
             'Raw material and Feedstock cost for both grades of HEEP
-            NMHFTC(af + 1) = .FGFMH.RowCount - 1
-            ' Process checkbox i is checked against grid row i - 1. The last grid row is never
-            ' read.
+            NMHFTC(af + 1) = .FGFMH.RowCount
+            ' Process checkbox i is checked against grid row i - 1.
             For i = 1 To NMHFTC(af + 1)
                 'Hydrogen for Moist Air Heating
                 If FCProcess(af + 1, i) = 1 AndAlso (.FGFMH.Item(1, i - 1).Value Is DBNull.Value Or Not IsNumeric(.FGFMH.Item(1, i - 1).Value)) Then

@@ -14,9 +14,8 @@ Partial Module Module1Store
 			Dim tmpstr As String
 			If afm + 1 = 1 Then
 				
-				' Row 0 of the grid is not counted, so one data row gives a count of 1. Only this
-				' purchase step warns when the count is 0.
-				NSHFTC(af + 1, afm + 1) = .FGFSH.RowCount - 1
+				' Every row of the grid is counted. Only this purchase step warns when the count is 0.
+				NSHFTC(af + 1, afm + 1) = .FGFSH.RowCount
 				If NSHFTC(af + 1, afm + 1) = 0 Then
 					tmpstr = "number of sub process"
 					Call WarnMessageA(tmpstr)
@@ -69,7 +68,7 @@ Partial Module Module1Store
 				
 			ElseIf afm + 1 = 2 Then 
 				
-				NSHFTC(af + 1, afm + 1) = .FGFSH.RowCount - 1
+				NSHFTC(af + 1, afm + 1) = .FGFSH.RowCount
 				If (FCProcess(af + 1, afm + 1) = 1) AndAlso ((.FGFSH(1, 0).Value Is System.DBNull.Value) Or (Not IsNumeric(.FGFSH(1, 0).Value))) Then
 					tmpstr = "conversion rate of NatU or LEU"
 					Call WarnMessageA(tmpstr)
@@ -112,7 +111,7 @@ Partial Module Module1Store
 				
 			ElseIf afm + 1 = 3 Then 
 				
-				NSHFTC(af + 1, afm + 1) = .FGFSH.RowCount - 1
+				NSHFTC(af + 1, afm + 1) = .FGFSH.RowCount
 				If (FCProcess(af + 1, afm + 1) = 1) AndAlso ((.FGFSH(1, 0).Value Is System.DBNull.Value) Or (Not IsNumeric(.FGFSH(1, 0).Value))) Then
 					tmpstr = "feed concentration"
 					Call WarnMessageA(tmpstr)
@@ -159,7 +158,7 @@ Partial Module Module1Store
 				
 			ElseIf afm + 1 = 4 Then 
 				' The fabrication step reads only one rate, so only column 0 is checked.
-				NSHFTC(af + 1, afm + 1) = .FGFSH.RowCount - 1
+				NSHFTC(af + 1, afm + 1) = .FGFSH.RowCount
 				If (FCProcess(af + 1, afm + 1) = 1) AndAlso ((.FGFSH(1, 0).Value Is System.DBNull.Value) Or (Not IsNumeric(.FGFSH(1, 0).Value))) Then
 					tmpstr = "rate fuel fabrication"
 					Call WarnMessageA(tmpstr)

@@ -113,8 +113,8 @@ Public Class frmFuelCost
             CmdStore_FuelCost_BE.Left = 8 * SFH
             CmdUpDB_FuelCost_BE.Left = CmdStore_FuelCost_BE.Left + CmdStore_FuelCost_BE.Width + CInt(8 * SFH)
             FrameProceed.Left = CmdUpDB_FuelCost_BE.Left + CmdUpDB_FuelCost_BE.Width + CInt(8 * SFH)
-            ' Checking direct disposal fills the back-end grids through OptBEFCClick.
-            OptBEFC(0).Checked = True
+            ' Checking the stored option fills the back-end grids through OptBEFCClick.
+            OptBEFC(BEFC).Checked = True
 
         End If
         FrameProceed.Visible = True

@@ -2,7 +2,7 @@
 ' splash in a new start of the program.
 Public Class CaseFileTests
     ' Clicks Button, giving its dialog File and answering message boxes "No".
-    Private Shared Sub Click(ByVal Button As Button, ByVal Dialog As FileDialog, ByVal File As String)
+    Friend Shared Sub Click(ByVal Button As Button, ByVal Dialog As FileDialog, ByVal File As String)
         Ui.Run(Sub()
                    Dim T As New Timer With {.Interval = 50}
                    AddHandler T.Tick, AddressOf Ui.ClickThroughFileDialogs
@@ -14,7 +14,7 @@ Public Class CaseFileTests
     End Sub
 
     ' Closes the main window and starts the program again.
-    Private Shared Function Restart() As frmSplashHEEP
+    Friend Shared Function Restart() As frmSplashHEEP
         Ui.Run(Sub() Global.HEEP.My.MyProject.Forms.MDIMainHEEP.Close(), DialogResult.No)
         Return CType(Ui.StartProgram(), frmSplashHEEP)
     End Function

@@ -40,6 +40,65 @@ Public Class FuelDecomTests
         Assert.Equal(40000.0!, FuelWtAnn(1))
     End Sub
 
+    ' On the fuel page a fuel type with purchase 100 and fabrication (ticked) 1000 USD/kg,
+    ' stored; gives the NPP's fuel part of the estimate, unrounded.
+    Private Function StoreFuel() As Single
+        Dim Part As Single
+        Ui.Run(Sub()
+                   Global.HEEP.My.MyProject.Forms.MDIMainHEEP.mnuFEFC.PerformClick()
+                   Dim F = Global.HEEP.My.MyProject.Forms.frmFuelCost
+                   F.cmdAdd.PerformClick()
+                   Dim Row = {1, 40, 100000, 20000, 100, 0, 0, 0, 0, 90, 0, 0, 1, 0}
+                   For C = 0 To 13 : F.FGFT(C + 2, 0).Value = Row(C) : Next
+                   ClickCell(F.FGFT, 16, 0)
+                   F.ChkFCProcess(3).Checked = True
+                   ClickCell(F.FGFMH, 4, 0)
+                   Edit(F.FGFSH, 0, "100")
+                   ClickCell(F.FGFMH, 4, 3)
+                   Edit(F.FGFSH, 0, "1000")
+                   F.CmdStore_FuelCost_FE.PerformClick()
+                   F.CmdGoNext_0.PerformClick()
+                   Global.HEEP.My.MyProject.Forms.frmMainPage.CmdQuickEst.PerformClick()
+                   Part = L2(1, 6)
+               End Sub, DialogResult.No)
+        Return Part
+    End Function
+
+    ' The fabrication rate is kept in the stored case: read back in a new start, the case gives
+    ' the same fuel part.
+    <Fact>
+    Public Sub FabricationRateSurvivesTheStoredCase()
+        Dim Main = NewCase()
+        Dim Part = StoreFuel()
+        Dim Cas = IO.Path.Combine(IO.Path.GetTempPath(), "HEEPFuelCase.cas")
+        IO.File.Delete(Cas)
+        CaseFileTests.Click(Main.CmdStoreCase, Main.CMDCaseSave, Cas)
+        Dim Splash = CaseFileTests.Restart()
+        CaseFileTests.Click(Splash.cmdReadCase, Splash.CMDCaseOpen, Cas)
+        Ui.Run(Sub()
+                   Global.HEEP.My.MyProject.Forms.frmMainPage.CmdQuickEst.PerformClick()
+                   Assert.Equal(Part, L2(1, 6))
+               End Sub)
+        Assert.Equal(1000.0!, FuelFabCost(1))
+    End Sub
+
+    ' Unticking fabrication on the fuel page takes its cost out of the estimate.
+    <Fact>
+    Public Sub UntickedProcessLeavesTheEstimate()
+        NewCase()
+        Dim Part = StoreFuel()
+        Ui.Run(Sub()
+                   Global.HEEP.My.MyProject.Forms.MDIMainHEEP.mnuFEFC.PerformClick()
+                   Dim F = Global.HEEP.My.MyProject.Forms.frmFuelCost
+                   ClickCell(F.FGFT, 16, 0)
+                   F.ChkFCProcess(3).Checked = False
+                   F.CmdStore_FuelCost_FE.PerformClick()
+                   F.CmdGoNext_0.PerformClick()
+                   Global.HEEP.My.MyProject.Forms.frmMainPage.CmdQuickEst.PerformClick()
+                   Assert.True(L2(1, 6) < Part)
+               End Sub, DialogResult.No)
+    End Sub
+
     ' Decommissioning entered year by year with a head added to the first year reaches the
     ' estimate, and the main page shows the cell as entered elsewhere.
     <Fact>
