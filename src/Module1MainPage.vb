@@ -182,8 +182,8 @@ Module Module1MainPage
 
       With frmMainPage
          If Facility(0) = 1 Then
-            ' Cells are read at i - 1, so rows 0 to RowCount - 2 are tested.
-            For i = 1 To .FGDetNPP.RowCount - 1 Step 1
+            ' Cells are read at i - 1, so every row, 0 to RowCount - 1, is tested.
+            For i = 1 To .FGDetNPP.RowCount Step 1
                If .FGDetNPP.Item(1, i - 1).Value & "" = "" Then
                   TableOK = False
                   .TextBox1.Text = .FGDetNPP.Item(1, i - 1).Value
@@ -194,21 +194,21 @@ Module Module1MainPage
             Next i
          End If
          If Facility(1) = 1 Then
-            For j = 1 To .FGDetH2G.RowCount - 1 Step 1
+            For j = 1 To .FGDetH2G.RowCount Step 1
                If .FGDetH2G.Item(1, j - 1).Value & "" = "" Then TableOK = False
                ' Rows 0 and 3 (H2 generation per unit, number of units) must be non-zero.
                If j = 1 Or j = 4 Then If Val(.FGDetH2G.Item(1, j - 1).Value & "") = 0 Then TableOK = False
             Next j
          End If
          If Facility(2) = 1 Then
-            For j = 1 To .FGDetH2S.RowCount - 1 Step 1
+            For j = 1 To .FGDetH2S.RowCount Step 1
                If .FGDetH2S.Item(1, j - 1).Value & "" = "" Then TableOK = False
                ' Row 3, the capital cost, must be non-zero.
                If j = 4 Then If Val(.FGDetH2S.Item(1, j - 1).Value & "") = 0 Then TableOK = False
             Next j
          End If
          If Facility(3) = 1 Then
-            For j = 1 To .FGDetH2T.RowCount - 1 Step 1
+            For j = 1 To .FGDetH2T.RowCount Step 1
                If .FGDetH2T.Item(1, j - 1).Value & "" = "" Then TableOK = False
                ' Row 1, the capital cost, must be non-zero.
                If j = 2 Then If Val(.FGDetH2T.Item(1, j - 1).Value & "") = 0 Then TableOK = False

@@ -82,8 +82,8 @@ Partial Module Module1Store
 
 #Region "OperationMaintenanceCosts"
     ''' <summary>
-    ''' The cells are copied as they stand. Unlike the Param routines, this routine makes no numeric
-    ''' check and gives no warning.
+    ''' The cells are copied as they stand and summed. Unlike the Param routines, this routine makes
+    ''' no numeric check and gives no warning.
     ''' </summary>
     Public Sub Store_FGOMH2GC()
         '---------------------------------------------------------------------------------------------------------------
@@ -99,6 +99,7 @@ Partial Module Module1Store
             'Other O&M costs for all types
             H2GOMTheCost = .FGOMH2C(1, 0).Value
             H2GOMEleCost = .FGOMH2C(1, 1).Value
+            OMECost_H2GP = H2GOMTheCost + H2GOMEleCost
         End With
 
     End Sub

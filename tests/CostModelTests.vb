@@ -5,14 +5,15 @@ Public Class CostModelTests
 
     ' A new case as the splash's "Build new case" makes it (shipped fiscal and schedule defaults),
     ' with a 3000 MWth plant (1000 MWth to hydrogen, 600 MWe, 3E9, 25 % electric share, 2 % O&M)
-    ' and a co-located hydrogen plant (5E7 kg/yr, 900 MWth, 50 MWe, 1E9, 3 % O&M), storage off.
-    Private Function NewCase() As frmMainPage
+    ' and a co-located hydrogen plant (5E7 kg/yr, 900 MWth, 50 MWe, 1E9, 3 % O&M), storage off,
+    ' neither with decommissioning.
+    Friend Shared Function NewCase() As frmMainPage
         Dim Splash = CType(Ui.StartProgram(), frmSplashHEEP)
         Dim Main As frmMainPage = Nothing
         Ui.Run(Sub()
                    Splash.cmdNewCase.PerformClick()
                    Fill_GCData()
-                   Main = FillMainPage(Nothing, {0, 1}, {"3000", "1000", "600", "1", "0", "0", "3E9", "25", "0", "2"}, {"5E7", "900", "50", "1", "1E9", "0", "3"})
+                   Main = FillMainPage(Nothing, {0, 1}, {"3000", "1000", "600", "1", "0", "0", "3E9", "25", "0", "2", "0"}, {"5E7", "900", "50", "1", "1E9", "0", "3", "0"})
                End Sub)
         Return Main
     End Function
@@ -99,7 +100,7 @@ Public Class CostModelTests
                    Main.ChkFacilities(2).Checked = True
                    Facility(2) = 1
                    Main.OptH2StoreMethod(0).Checked = True
-                   Enter(Main.FGDetH2S, "1E5", "0", "2000", "1E8", "0", "2")
+                   Enter(Main.FGDetH2S, "1E5", "0", "2000", "1E8", "0", "2", "0")
                    Main.CmdQuickEst.PerformClick()
                    ' Its O&M (2 % of capital plus its energy sub-heads) is the same every year.
                    Assert.Equal(OMC_H2S(1) / H2Yr, OM_H2S, 6)
@@ -170,14 +171,45 @@ Public Class CostModelTests
                End Sub)
     End Sub
 
-    ' A blank cell in a row the table check also tests for zero gives the check's message.
+    ' A blank cell in a row the table check also tests for zero, or in a grid's last row (the
+    ' decommissioning), gives the check's message.
     <Fact>
-    Public Sub BlankUnitCountGivesTheCheckMessage()
+    Public Sub BlankCheckedCellGivesTheCheckMessage()
         Dim Main = NewCase()
         Dim Texts = Ui.Run(Sub()
-                               Main.FGDetNPP.Item(1, 3).Value = ""
-                               Main.CmdQuickEst.PerformClick()
+                               For Each Cell In {Main.FGDetNPP.Item(1, 3), Main.FGDetNPP.Rows(Main.FGDetNPP.RowCount - 1).Cells(1), Main.FGDetH2G.Rows(Main.FGDetH2G.RowCount - 1).Cells(1)}
+                                   Dim Typed = Cell.Value
+                                   Cell.Value = ""
+                                   Main.CmdQuickEst.PerformClick()
+                                   Cell.Value = Typed
+                               Next
                            End Sub)
-        Assert.Equal({"Please check data entered in the tables"}, Texts)
+        Assert.Equal(Enumerable.Repeat("Please check data entered in the tables", 3), Texts)
+    End Sub
+End Class
+
+' The H2 plant's O&M page, in a start of its own: its energy costs stay in the program's memory.
+Public Class OMCostTests
+    ' The energy costs of a stand-alone H2 plant entered directly on its O&M page show on the main
+    ' page as their sum.
+    <Fact>
+    Public Sub DirectlyEnteredEnergyCostsShowAsTheirSum()
+        Dim Main = CostModelTests.NewCase()
+        Ui.Run(Sub()
+                   Main.OptH2GPLoc(1).Checked = True : H2GPLoc = 1
+                   Global.HEEP.My.MyProject.Forms.MDIMainHEEP.mnuOMCH2GP.PerformClick()
+                   Dim F = Global.HEEP.My.MyProject.Forms.frmOMCost
+                   F.chkOMECost.Checked = True
+                   F.OptECost(1).Checked = True
+                   ' The cost cells open for typing once the option is stored and the grid shown again.
+                   F.CmdStore_OMCost.PerformClick()
+                   F.cmdOMH2Param.PerformClick()
+                   F.cmdOMH2Param.PerformClick()
+                   Edit(F.FGOMH2C, 0, "1.2E7")
+                   Edit(F.FGOMH2C, 1, "2.5E7")
+                   F.CmdStore_OMCost.PerformClick()
+                   F.CmdGoNext.PerformClick()
+                   Assert.Equal("3.70E+07", Global.HEEP.My.MyProject.Forms.frmMainPage.FGDetH2G(1, 5).Value)
+               End Sub, DialogResult.No)
     End Sub
 End Class

@@ -19,7 +19,7 @@ Public Class ReportTests
         IO.File.Delete(Xls)
         Dim F As frmMainPage = Nothing
         Ui.Run(Sub()
-                   F = FillMainPage(Splash, {0, 1}, {3000, 1000, 600, 2, 100000, 20000, 4000000000.0, 50, 100, 2.5}, {100000000.0, 500, 50, 2, 1000000000.0, 1000000.0, 3})
+                   F = FillMainPage(Splash, {0, 1}, {3000, 1000, 600, 2, 100000, 20000, 4000000000.0, 50, 100, 2.5, 0}, {100000000.0, 500, 50, 2, 1000000000.0, 1000000.0, 3, 0})
                    F.TxtTPConst.Text = "6"
                    F.CmdQuickEst.PerformClick()
                End Sub)

@@ -13,7 +13,7 @@ Public Class SensitivityTests
         Dim F As frmMainPage = Nothing
         Dim Ref As Double
         Ui.Run(Sub()
-                   F = FillMainPage(Splash, {0, 1}, {"3000", "1000", "600", "1", "0", "0", "3E9", "25", "0", "2"}, {"5E7", "900", "50", "1", "1E9", "0", "3"})
+                   F = FillMainPage(Splash, {0, 1}, {"3000", "1000", "600", "1", "0", "0", "3E9", "25", "0", "2", "0"}, {"5E7", "900", "50", "1", "1E9", "0", "3", "0"})
                    F.CmdQuickEst.PerformClick()
                    Ref = L1(1) + L1(2) + L1(3) + L1(4)
                    F.CmdSensitivity.PerformClick()
