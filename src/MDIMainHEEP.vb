@@ -39,6 +39,17 @@ Public Class MDIMainHEEP
             End If
         Next
     End Sub
+    ''' <summary>
+    ''' The modules read some pages through their default instances without showing them, which
+    ''' leaves them hidden among the window's pages. Windows raises no close events on such a page
+    ''' when the window closes; Mono does, so its store prompt would ask again about a page
+    ''' already closed. They are disposed first, with no events, as on Windows.
+    ''' </summary>
+    Private Sub MDIMainHEEP_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        For Each Page As System.Windows.Forms.Form In Me.MdiChildren
+            If Not Page.IsHandleCreated Then Page.Dispose()
+        Next
+    End Sub
     Private Sub mnuCCNPP_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuCCNPP.Click
         Go_To_Plant(1)
         frmCapCost.Show()

@@ -29,4 +29,19 @@ Public Class MDIMainTests
         Assert.Single(Texts)
         Assert.Contains("O&M cost details for H2S are not stored", Texts(0))
     End Sub
+
+    ' "Go Back" on the main page closes the main window with no second store prompt for a page
+    ' already closed by its Proceed button (with storage and transport ticked, the main page reads
+    ' that page again without showing it).
+    <Fact>
+    Public Sub GoBackAsksNothingAboutAPageClosedByProceed()
+        Dim Splash = CType(Ui.StartProgram(), frmSplashHEEP)
+        Dim Texts = Ui.Run(Sub()
+                               FillMainPage(Splash, {0, 1, 2, 3}, {3000, 1000, 600, 1, 100000, 20000, 4000000000.0, 25, 100, 2, 10}, {50000000.0, 900, 50, 1, 1000000000.0, 0, 3, 5})
+                               Global.HEEP.My.MyProject.Forms.MDIMainHEEP.mnuOMCH2GP.PerformClick()
+                               Global.HEEP.My.MyProject.Forms.frmOMCost.CmdGoNext.PerformClick()
+                               Global.HEEP.My.MyProject.Forms.frmMainPage.CmdGoPrevious.PerformClick()
+                           End Sub, DialogResult.No)
+        Assert.Single(Texts.Where(Function(T) T.Contains("O&M cost details for H2GP are not stored")))
+    End Sub
 End Class
