@@ -118,10 +118,6 @@ End Class
 ' Capital cost heads of two facilities' pages, in a start of their own: the heads stay in the
 ' program's memory for the rest of its run.
 Public Class CapCostHeadsTests
-    Private Shared Function OpenHeads(ByVal Item As ToolStripMenuItem) As frmCapCost
-        Return CapCostTests.OpenHeads(Item)
-    End Function
-
     ' A page stored without showing its heads keeps its own heads and takes none of the page shown
     ' before it; a major head added after another page's heads starts with no cost.
     <Fact>
@@ -130,13 +126,13 @@ Public Class CapCostHeadsTests
         Ui.Run(Sub()
                    Splash.cmdNewCase.PerformClick()
                    Dim M = Global.HEEP.My.MyProject.Forms.MDIMainHEEP
-                   Dim F = OpenHeads(M.mnuCCH2GP)
+                   Dim F = CapCostTests.OpenHeads(M.mnuCCH2GP)
                    Answer(F.CmdAddMainHead, "Utilities")
                    ClickCell(F.FGCCMH, 2, 0)
                    Answer(F.CmdAddSubHead, "Cooling", "4E8")
                    F.CmdStore_CapCost.PerformClick()
                    F.CmdGoNext.PerformClick()
-                   F = OpenHeads(M.mnuCCH2S)
+                   F = CapCostTests.OpenHeads(M.mnuCCH2S)
                    Answer(F.CmdAddMainHead, "Tanks")
                    F.cmdBCComp.PerformClick()
                    F.CmdStore_CapCost.PerformClick()

@@ -16,18 +16,24 @@ Public Class FuelDecomTests
         Return CDbl(Global.HEEP.My.MyProject.Forms.frmMainPage.FGFacilityCost.Item(Col, Row).Value)
     End Function
 
+    ' Opens the fuel page from the main window, adds a fuel type and shows its cost heads.
+    Private Function AddFuelType() As frmFuelCost
+        Global.HEEP.My.MyProject.Forms.MDIMainHEEP.mnuFEFC.PerformClick()
+        Dim F = Global.HEEP.My.MyProject.Forms.frmFuelCost
+        F.cmdAdd.PerformClick()
+        Dim Row = {1, 40, 100000, 20000, 100, 0, 0, 0, 0, 90, 0, 0, 1, 0}
+        For C = 0 To 13 : F.FGFT(C + 2, 0).Value = Row(C) : Next
+        ClickCell(F.FGFT, 16, 0)
+        Return F
+    End Function
+
     ' A fuel type entered on the page, with a purchase rate, reaches the estimate once "Store Front
     ' End" is pressed: the page then closes without asking to store.
     <Fact>
     Public Sub StoredFrontEndReachesTheEstimate()
         NewCase()
         Dim Texts = Ui.Run(Sub()
-                               Global.HEEP.My.MyProject.Forms.MDIMainHEEP.mnuFEFC.PerformClick()
-                               Dim F = Global.HEEP.My.MyProject.Forms.frmFuelCost
-                               F.cmdAdd.PerformClick()
-                               Dim Row = {1, 40, 100000, 20000, 100, 0, 0, 0, 0, 90, 0, 0, 1, 0}
-                               For C = 0 To 13 : F.FGFT(C + 2, 0).Value = Row(C) : Next
-                               ClickCell(F.FGFT, 16, 0)
+                               Dim F = AddFuelType()
                                ClickCell(F.FGFMH, 4, 0)
                                Edit(F.FGFSH, 0, "100")
                                F.FGFT(5, 0).Value = 40000
@@ -45,12 +51,7 @@ Public Class FuelDecomTests
     Private Function StoreFuel() As Single
         Dim Part As Single
         Ui.Run(Sub()
-                   Global.HEEP.My.MyProject.Forms.MDIMainHEEP.mnuFEFC.PerformClick()
-                   Dim F = Global.HEEP.My.MyProject.Forms.frmFuelCost
-                   F.cmdAdd.PerformClick()
-                   Dim Row = {1, 40, 100000, 20000, 100, 0, 0, 0, 0, 90, 0, 0, 1, 0}
-                   For C = 0 To 13 : F.FGFT(C + 2, 0).Value = Row(C) : Next
-                   ClickCell(F.FGFT, 16, 0)
+                   Dim F = AddFuelType()
                    F.ChkFCProcess(3).Checked = True
                    ClickCell(F.FGFMH, 4, 0)
                    Edit(F.FGFSH, 0, "100")
