@@ -28,9 +28,9 @@ Partial Module Module1Store
                 If Facility(2) = 1 Then Calculate_Fill_StorageParameters()
                 If Facility(3) = 1 Then Calculate_Fill_TransportParameters()
             End If
-            PowerTh_H2GP = .FGDetH2G.Item(1, 1).Value
-            PowerEforH2Gen = .FGDetH2G.Item(1, 2).Value
-            NU_H2GP = .FGDetH2G.Item(1, 3).Value
+            PowerTh_H2GP = Val(.FGDetH2G.Item(1, 1).Value & "")
+            PowerEforH2Gen = Val(.FGDetH2G.Item(1, 2).Value & "")
+            NU_H2GP = Val(.FGDetH2G.Item(1, 3).Value & "")
             ' Must run after the three inputs above are stored.
             Call Calculate_H2GP_TotalEnergy()
             TDStore_H2GP = True
@@ -47,12 +47,12 @@ Partial Module Module1Store
             End If
             If OptOMC_H2GP = 0 Then
                 ' A percent entry becomes a fraction, so 5 becomes 0.05.
-                SpOMCost_H2GP = .FGDetH2G.Item(1, 6).Value / 100.0#
+                SpOMCost_H2GP = Val(.FGDetH2G.Item(1, 6).Value & "") / 100.0#
             End If
             If OptOMC_H2GP = 0 Then Call Calculate_OMCost_BlockEst_H2GP(SpOMCost_H2GP, SpRfurCost_H2GP, OMECost_H2GP)
             OMCStore_H2GP = True
             If (OptDCC_H2GP = 0) Then
-                SpDCCost_H2GP = .FGDetH2G.Item(1, 7).Value / 100.0#
+                SpDCCost_H2GP = Val(.FGDetH2G.Item(1, 7).Value & "") / 100.0#
                 Call Calculate_DCCost_BlockEst_H2GP(SpDCCost_H2GP)
                 DCStore_H2GP = True
             End If
@@ -110,12 +110,12 @@ Partial Module Module1Store
                 End If
             End If
             If OptOMC_H2S = 0 Then
-                SpOMCost_H2S = .FGDetH2S.Item(1, 5).Value / 100.0#
+                SpOMCost_H2S = Val(.FGDetH2S.Item(1, 5).Value & "") / 100.0#
             End If
             If OptOMC_H2S = 0 Then Call Calculate_OMCost_BlockEst_H2S(SpOMCost_H2S, SpRfurCost_H2S, OMECost_H2S)
             OMCStore_H2S = True
             If (OptDCC_H2S = 0) Then
-                SpDCCost_H2S = .FGDetH2S.Item(1, 6).Value / 100.0#
+                SpDCCost_H2S = Val(.FGDetH2S.Item(1, 6).Value & "") / 100.0#
                 Call Calculate_DCCost_BlockEst_H2S(SpDCCost_H2S)
                 DCStore_H2S = True
             End If
@@ -136,7 +136,7 @@ Partial Module Module1Store
             If NoOpt = True Then WarnMessageB("H2 transportation method")
             ' The grid distance is multiplied by 1000, so an entry of 5 is stored as 5000; the
             ' call below divides it back to 5.
-            H2TransDist = .FGDetH2T.Item(1, 0).Value * 1000.0#
+            H2TransDist = Val(.FGDetH2T.Item(1, 0).Value & "") * 1000.0#
 
             If H2TTy = 0 And H2PTData = 0 Then
                 ' Pressure and power are recalculated only for transport type 0 when H2PTData is
@@ -157,12 +157,12 @@ Partial Module Module1Store
             End If
 
             If OptOMC_H2T = 0 Then
-                SpOMCost_H2T = .FGDetH2T.Item(1, 3).Value / 100
+                SpOMCost_H2T = Val(.FGDetH2T.Item(1, 3).Value & "") / 100
             End If
             If OptOMC_H2T = 0 Then Calculate_OMCost_BlockEst_H2T(SpOMCost_H2T, SpRfurCost_H2T, OMECost_H2T)
             OMCStore_H2T = True
             If OptDCC_H2T = 0 Then
-                SpDCCost_H2T = .FGDetH2T.Item(1, 4).Value / 100
+                SpDCCost_H2T = Val(.FGDetH2T.Item(1, 4).Value & "") / 100
                 Calculate_DCCost_BlockEst_H2T(SpDCCost_H2T)
                 DCStore_H2T = True
             End If

@@ -171,17 +171,17 @@ Public Class CostModelTests
                End Sub)
     End Sub
 
-    ' A blank cell in a row the table check also tests for zero, or in a grid's last row (the
+    ' A cell cleared in a row the table check also tests for zero, or in a grid's last row (the
     ' decommissioning), gives the check's message.
     <Fact>
     Public Sub BlankCheckedCellGivesTheCheckMessage()
         Dim Main = NewCase()
         Dim Texts = Ui.Run(Sub()
-                               For Each Cell In {Main.FGDetNPP.Item(1, 3), Main.FGDetNPP.Rows(Main.FGDetNPP.RowCount - 1).Cells(1), Main.FGDetH2G.Rows(Main.FGDetH2G.RowCount - 1).Cells(1)}
-                                   Dim Typed = Cell.Value
-                                   Cell.Value = ""
+                               For Each Cell In {(Main.FGDetNPP, 3), (Main.FGDetNPP, 10), (Main.FGDetH2G, 7)}
+                                   Dim Typed = CStr(Cell.Item1(1, Cell.Item2).Value)
+                                   Edit(Cell.Item1, Cell.Item2, "")
                                    Main.CmdQuickEst.PerformClick()
-                                   Cell.Value = Typed
+                                   Edit(Cell.Item1, Cell.Item2, Typed)
                                Next
                            End Sub)
         Assert.Equal(Enumerable.Repeat("Please check data entered in the tables", 3), Texts)
