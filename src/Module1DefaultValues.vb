@@ -92,13 +92,16 @@ Module Module1DefaultValues
     End Sub
 
     Sub Default_CapCost_NPP() ' Set default capital cost data for nuclear power plants
-        ' The financing values copy the common Eqt, Dbt, ROE and BorrowInt, and the payback period
-        ' is taken as N_Op years. Those must already hold values when the defaults are assigned.
+        ' The financing values copy the common Eqt, Dbt, ROE, BorrowInt, TaxR and N_Dep, and the
+        ' payback period is taken as N_Op years. Those must already hold values when the defaults
+        ' are assigned.
         Eqt_NPP = Eqt ' Equity portion, percent
         Dbt_NPP = Dbt ' Debt portion, percent
         ROE_NPP = ROE ' Rate of return on equity, percent
         BorrowInt_NPP = BorrowInt ' Interest rate on borrowed capital, percent
         BorrowretYrs_NPP = N_Op ' Payback period, yr
+        TaxR_NPP = TaxR ' Tax rate
+        N_Dep_NPP = N_Dep ' Depreciation period, yr
         BCRefYr_NPP = 0 ' Base capital cost reference year
         BCEscal_NPP = 0 ' Annual escalation rate, %
 
@@ -421,6 +424,8 @@ Module Module1DefaultValues
         ROE_H2GP = ROE ' Rate of return on equity, percent
         BorrowInt_H2GP = BorrowInt ' Interest rate on borrowed capital, percent
         BorrowretYrs_H2GP = N_Op ' Payback period, yr
+        TaxR_H2GP = TaxR ' Tax rate
+        N_Dep_H2GP = N_Dep ' Depreciation period, yr
         BCRefYr_H2GP = 0 ' Base capital cost reference year
         BCEscal_H2GP = 0 ' Annual escalation rate, %
 
@@ -563,6 +568,8 @@ Module Module1DefaultValues
         ROE_H2S = ROE ' Rate of return on equity, percent
         BorrowInt_H2S = BorrowInt ' Interest rate on borrowed capital, percent
         BorrowretYrs_H2S = N_Op ' Payback period, yr
+        TaxR_H2S = TaxR ' Tax rate
+        N_Dep_H2S = N_Dep ' Depreciation period, yr
         BCRefYr_H2S = 0 ' Base capital cost reference year
         BCEscal_H2S = 0 ' Annual escalation rate, %
 
@@ -701,6 +708,8 @@ Module Module1DefaultValues
         ROE_H2T = ROE ' Rate of return on equity, percent
         BorrowInt_H2T = BorrowInt ' Interest rate on borrowed capital, percent
         BorrowretYrs_H2T = N_Op ' Payback period, yr
+        TaxR_H2T = TaxR ' Tax rate
+        N_Dep_H2T = N_Dep ' Depreciation period, yr
         BCRefYr_H2T = 0 ' Base capital cost reference year
         BCEscal_H2T = 0 ' Annual escalation rate, %
 

@@ -58,15 +58,19 @@ Public Class CaseFileTests
         Dim Cas = IO.Path.Combine(IO.Path.GetTempPath(), "HEEPCaseRead.cas")
         Dim Stored = StoreNewCase(CType(Ui.StartProgram(), frmSplashHEEP), 3000, 800000000.0, Cas)
         Assert.Contains("Total H2 Cost=  1.83", Stored(1))
-        ' As on a fresh start, no equity is held before the read.
-        Ui.Run(Sub() Eqt = 0)
+        ' As on a fresh start, no equity or H2 plant tax rate is held before the read.
+        Ui.Run(Sub()
+                   Eqt = 0
+                   TaxR_H2GP = 0
+               End Sub)
         Dim Splash = Restart()
         Click(Splash.cmdReadCase, Splash.CMDCaseOpen, Cas)
         Assert.Equal(Stored(0), Page(False))
         Ui.Run(Sub()
                    Global.HEEP.My.MyProject.Forms.MDIMainHEEP.mnuCCH2GP.PerformClick()
-                   Assert.Equal("30", Global.HEEP.My.MyProject.Forms.frmCapCost.TxtEqt.Text)
-                   Global.HEEP.My.MyProject.Forms.frmCapCost.CmdGoNext.PerformClick()
+                   Dim F = Global.HEEP.My.MyProject.Forms.frmCapCost
+                   Assert.Equal({"30", "30"}, {F.TxtEqt.Text, F.TxtTaxRate.Text})
+                   F.CmdGoNext.PerformClick()
                End Sub, DialogResult.No)
         Ui.Run(Sub() Global.HEEP.My.MyProject.Forms.frmMainPage.CmdQuickEst.PerformClick())
         Assert.Equal(Stored(1), Page(True))
