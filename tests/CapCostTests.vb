@@ -52,6 +52,17 @@ Public Class CapCostTests
         Return F
     End Function
 
+    ' On the page Item names, with its heads shown, adds the major head Head with the minor heads
+    ' Subs (description, cost, ...), stores the page and goes back to the main page.
+    Friend Shared Sub StoreHead(ByVal Item As ToolStripMenuItem, ByVal Head As String, ByVal ParamArray Subs() As String)
+        Dim F = OpenHeads(Item)
+        Answer(F.CmdAddMainHead, Head)
+        ClickCell(F.FGCCMH, 2, 0)
+        For I = 0 To Subs.Length - 1 Step 2 : Answer(F.CmdAddSubHead, Subs(I), Subs(I + 1)) : Next
+        F.CmdStore_CapCost.PerformClick()
+        F.CmdGoNext.PerformClick()
+    End Sub
+
     ' Heads and minor heads entered with the heads option come back on reopening; the storage
     ' page then shows none of them, and a head added there starts with no minor heads.
     <Fact>
@@ -60,14 +71,8 @@ Public Class CapCostTests
         Ui.Run(Sub()
                    Splash.cmdNewCase.PerformClick()
                    Dim M = Global.HEEP.My.MyProject.Forms.MDIMainHEEP
+                   StoreHead(M.mnuCCNPP, "Reactor island", "Reactor vessel", "1.5E9", "Steam generators", "5E8")
                    Dim F = OpenHeads(M.mnuCCNPP)
-                   Answer(F.CmdAddMainHead, "Reactor island")
-                   ClickCell(F.FGCCMH, 2, 0)
-                   Answer(F.CmdAddSubHead, "Reactor vessel", "1.5E9")
-                   Answer(F.CmdAddSubHead, "Steam generators", "5E8")
-                   F.CmdStore_CapCost.PerformClick()
-                   F.CmdGoNext.PerformClick()
-                   F = OpenHeads(M.mnuCCNPP)
                    Assert.Equal({"Reactor island", "2000000000"}, {CStr(F.FGCCMH(0, 0).Value), CDbl(F.FGCCMH(1, 0).Value).ToString()})
                    ClickCell(F.FGCCMH, 2, 0)
                    Assert.Equal({"Reactor vessel", "Steam generators"}, {CStr(F.FGCCSH(0, 0).Value), CStr(F.FGCCSH(0, 1).Value)})
@@ -126,13 +131,8 @@ Public Class CapCostHeadsTests
         Ui.Run(Sub()
                    Splash.cmdNewCase.PerformClick()
                    Dim M = Global.HEEP.My.MyProject.Forms.MDIMainHEEP
-                   Dim F = CapCostTests.OpenHeads(M.mnuCCH2GP)
-                   Answer(F.CmdAddMainHead, "Utilities")
-                   ClickCell(F.FGCCMH, 2, 0)
-                   Answer(F.CmdAddSubHead, "Cooling", "4E8")
-                   F.CmdStore_CapCost.PerformClick()
-                   F.CmdGoNext.PerformClick()
-                   F = CapCostTests.OpenHeads(M.mnuCCH2S)
+                   CapCostTests.StoreHead(M.mnuCCH2GP, "Utilities", "Cooling", "4E8")
+                   Dim F = CapCostTests.OpenHeads(M.mnuCCH2S)
                    Answer(F.CmdAddMainHead, "Tanks")
                    F.cmdBCComp.PerformClick()
                    F.CmdStore_CapCost.PerformClick()
