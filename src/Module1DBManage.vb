@@ -572,6 +572,11 @@ L0:
             If OptECostCal_H2GP = 0 Then
                 Input(1, H2GOMThER)
                 Input(1, H2GOMEleR)
+                ' The two costs the block estimate takes are worked out from the rates; the sum
+                ' keeps the value stored with them.
+                Dim Sum As Single = OMECost_H2GP
+                If OMECostVal_H2GP = 1 Then Calculate_OM_H2GCost()
+                OMECost_H2GP = Sum
             ElseIf OptECostCal_H2GP = 1 Then
                 Input(1, H2GOMTheCost)
                 Input(1, H2GOMEleCost)

@@ -20,7 +20,7 @@ Public Class CaseFileTests
     End Function
 
     ' The main page's facilities, construction years and both detail grids; then its results.
-    Private Shared Function Page(ByVal Results As Boolean) As String
+    Friend Shared Function Page(ByVal Results As Boolean) As String
         Dim Text As New List(Of String)
         Ui.Run(Sub()
                    Dim F = Global.HEEP.My.MyProject.Forms.frmMainPage
@@ -36,12 +36,16 @@ Public Class CaseFileTests
     End Function
 
     ' A new case from Splash (or the open page): an NPP of Th MWth with one fuel type (as the fuel
-    ' page adds it), a co-located H2 plant selling ByProd kg/yr of oxygen at 0.1; estimated and
-    ' stored as File. Gives its inputs and results.
-    Private Shared Function StoreNewCase(ByVal Splash As frmSplashHEEP, ByVal Th As Double, ByVal ByProd As Single, ByVal File As String) As String()
+    ' page adds it), a co-located H2 plant (or one Away from the NPP, its electricity typed) selling
+    ' ByProd kg/yr of oxygen at 0.1; estimated and stored as File. Gives its inputs and results.
+    Friend Shared Function StoreNewCase(ByVal Splash As frmSplashHEEP, ByVal Th As Double, ByVal ByProd As Single, ByVal File As String, Optional ByVal Away As Boolean = False) As String()
         Dim F As frmMainPage = Nothing
         Ui.Run(Sub()
                    F = FillMainPage(Splash, {0, 1}, {Th, 1000, 600, 2, 100000, 20000, 4000000000.0, 50, 100, 2.5, 0}, {100000000.0, 500, 50, 2, 1000000000.0, 1000000.0, 3, 0})
+                   If Away Then
+                       F.OptH2GPLoc(1).Checked = True : H2GPLoc = 1
+                       Edit(F.FGDetH2G, 2, "50")
+                   End If
                    NFT = 1
                    NByProd_H2GP = 1 : ByProdAF_H2GP(1) = ByProd : ByProdRate_H2GP(1) = 0.1
                    F.TxtTPConst.Text = "6"

@@ -188,7 +188,7 @@ Public Class CostModelTests
     End Sub
 End Class
 
-' The H2 plant's O&M page, in a start of its own: its energy costs stay in the program's memory.
+' The H2 plant's O&M energy costs, in a start of their own: they stay in the program's memory.
 Public Class OMCostTests
     ' The energy costs of a stand-alone H2 plant entered directly on its O&M page show on the main
     ' page as their sum.
@@ -211,5 +211,18 @@ Public Class OMCostTests
                    F.CmdGoNext.PerformClick()
                    Assert.Equal("3.70E+07", Global.HEEP.My.MyProject.Forms.frmMainPage.FGDetH2G(1, 5).Value)
                End Sub, DialogResult.No)
+    End Sub
+
+    ' A stored case whose H2 plant, away from the NPP, buys its energy at the built-in rates reads
+    ' back with the same estimate.
+    <Fact>
+    Public Sub AwayH2PlantReadsBackWithItsEnergyCost()
+        Dim Cas = IO.Path.Combine(IO.Path.GetTempPath(), "HEEPCaseAway.cas")
+        Dim Stored = CaseFileTests.StoreNewCase(CType(Ui.StartProgram(), frmSplashHEEP), 3000, 0, Cas, True)(1)
+        Ui.Run(Sub() H2GOMEleCost = 0)
+        Dim Splash = CaseFileTests.Restart()
+        CaseFileTests.Click(Splash.cmdReadCase, Splash.CMDCaseOpen, Cas)
+        Ui.Run(Sub() Global.HEEP.My.MyProject.Forms.frmMainPage.CmdQuickEst.PerformClick())
+        Assert.Equal(Stored, CaseFileTests.Page(True))
     End Sub
 End Class
