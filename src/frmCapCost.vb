@@ -593,6 +593,7 @@ Partial Public Class frmCapCost
         pstring = InputBox("Enter description of major head", _
             "Input box to enter major head description")
         FGCCMH.Item(0, FGCCMH.RowCount - 1).Value = pstring
+        mhccd(nmhcc - 1) = pstring
         FGCCMH.ClearSelection()
     End Sub
     Private Sub CmdAddSubHead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdAddSubHead.Click

@@ -124,7 +124,8 @@ End Class
 ' program's memory for the rest of its run.
 Public Class CapCostHeadsTests
     ' A page stored without showing its heads keeps its own heads and takes none of the page shown
-    ' before it; a major head added after another page's heads starts with no cost.
+    ' before it; a major head added after another page's heads starts with no cost, and is stored
+    ' under its own name before it has minor heads.
     <Fact>
     Public Sub PageStoredWithoutItsHeadsKeepsEachFacilitysHeads()
         Dim Splash = CType(Ui.StartProgram(), frmSplashHEEP)
@@ -134,8 +135,8 @@ Public Class CapCostHeadsTests
                    CapCostTests.StoreHead(M.mnuCCH2GP, "Utilities", "Cooling", "4E8")
                    Dim F = CapCostTests.OpenHeads(M.mnuCCH2S)
                    Answer(F.CmdAddMainHead, "Tanks")
-                   F.cmdBCComp.PerformClick()
                    F.CmdStore_CapCost.PerformClick()
+                   Assert.Equal("Tanks", MHCCD_H2S(1))
                    F.CmdGoNext.PerformClick()
                    For Each Item In {M.mnuCCH2S, M.mnuCCH2GP}
                        Item.PerformClick()
