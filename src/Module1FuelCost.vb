@@ -212,8 +212,9 @@ Module Module1FuelCost
 
         For cl = 1 To fm.FGFSH.RowCount
             ' Row cl - 1 shows SHFTC entry cl of process afm + 1, and afm is also the zero-based
-            ' index of the check box named in the frame title.
-            fm.FGFSH(1, cl - 1).Value = SHFTC(af + 1, afm + 1, cl)
+            ' index of the check box named in the frame title. Shown as text, like the losses, so
+            ' a rate cleared in the cell is stored as blank and warned of.
+            fm.FGFSH(1, cl - 1).Value = CStr(SHFTC(af + 1, afm + 1, cl))
         Next
 
         fm.FrameFSH.Text = "Cost Break-up for " & fm.ChkFCProcess(afm).Text & " of " & FuelTy(af + 1)

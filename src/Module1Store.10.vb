@@ -98,16 +98,16 @@ Partial Module Module1Store
                 Call Store_FMH(FTIndex)
                 .FrameFMH.Visible = False
             End If
-            ' For each fuel type the main frame is filled, formatted, then each sub row is filled,
-            ' formatted and stored before the main frame itself is stored.
+            ' For each fuel type the main frame is filled, formatted, then each sub row is
+            ' formatted, filled and stored before the main frame itself is stored.
             For NFC = 1 To NFT
                 .FrameFMH.Visible = True
                 Call Fill_FuelCostDet(NFC - 1)
                 Call Format_FuelCostDet()
                 For J = 0 To NMHFTC(NFC) - 1
                     .FrameFSH.Visible = True
-                    Call Fill_FuelCostDet_Sub(J, NFC - 1)
                     Call Format_FuelCostDet_Sub(J)
+                    Call Fill_FuelCostDet_Sub(J, NFC - 1)
                     Call Store_FSH(J, NFC - 1)
                     .FrameFSH.Visible = False
                 Next J

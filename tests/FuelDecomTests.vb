@@ -100,6 +100,30 @@ Public Class FuelDecomTests
                End Sub, DialogResult.No)
     End Sub
 
+    ' With Conversion ticked and every purchase rate filled, a second "Store Front End" warns of
+    ' no purchase rate; once a rate is cleared, it does.
+    <Fact>
+    Public Sub RepeatedStoreWarnsOnlyOfAClearedRate()
+        NewCase()
+        Dim F As frmFuelCost = Nothing
+        Dim Texts = Ui.Run(Sub()
+                               F = AddFuelType()
+                               F.ChkFCProcess(1).Checked = True
+                               ClickCell(F.FGFMH, 4, 0)
+                               For R = 0 To 4 : Edit(F.FGFSH, R, CStr(100 + R)) : Next
+                               F.CmdStore_FuelCost_FE.PerformClick()
+                               F.CmdStore_FuelCost_FE.PerformClick()
+                           End Sub)
+        Assert.DoesNotContain(Texts, Function(T) T.Contains("purchace"))
+        Texts = Ui.Run(Sub()
+                           ClickCell(F.FGFT, 16, 0)
+                           ClickCell(F.FGFMH, 4, 0)
+                           Edit(F.FGFSH, 1, "")
+                           F.CmdStore_FuelCost_FE.PerformClick()
+                       End Sub)
+        Assert.Contains(Texts, Function(T) T.Contains("purchace rate of U233"))
+    End Sub
+
     ' Decommissioning entered year by year with a head added to the first year reaches the
     ' estimate, and the main page shows the cell as entered elsewhere.
     <Fact>
