@@ -150,10 +150,9 @@ Module Module1
                 End If
                 If .chkCapCostCal.CheckState = CheckState.Unchecked Then
                     .TxtSpCapCost.Text = TotalCC_H2GP.ToString("0.##E+00")
-                    ' The total is parsed back from the three-significant-digit scientific text,
-                    ' so it is rounded, e.g. 1234567 shows as "1.23E+06" and then as "1,230,000".
-                    ' The NPP branch formats TotalCC_NPP directly instead.
-                    .TxtTCC.Text = Val(.TxtSpCapCost.Text).ToString("#,#.####")
+                    ' The total is formatted directly from TotalCC_H2GP, as the NPP branch does
+                    ' with TotalCC_NPP.
+                    .TxtTCC.Text = TotalCC_H2GP.ToString("#,#.####")
                 End If
 
                 If .chkCapCostCal.CheckState = CheckState.Checked Then
