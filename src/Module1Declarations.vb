@@ -463,7 +463,8 @@ Module Module1Declarations
     Public SHOMCost_H2GP(100, 10) As Single
     Public OMC_H2GP(100) As Single
     Public RefurC_H2GP(100) As Single
-    Public DCRefYr_H2GP, DCEscal_H2GP, OptDCC_H2GP As Integer
+    Public DCRefYr_H2GP, OptDCC_H2GP As Integer
+    Public DCEscal_H2GP As Single
     Public SpDCCost_H2GP As Single
     Public NMHDC_H2GP As Integer
     Public TotalDC_H2GP As Single
