@@ -134,7 +134,7 @@ Module Module1DecomCost
         If Iplant = 1 Then
             ' Grid row J1 shows array index J1 + 1.
             For J1 = 0 To frmDecomCost_definst.FGDecomYW.RowCount - 1
-                frmDecomCost_definst.FGDecomYW(0, J1).Value = Y_DecomStart_NPP + J1 - 1
+                frmDecomCost_definst.FGDecomYW(0, J1).Value = Y_DecomStart_NPP + J1
                 frmDecomCost_definst.FGDecomYW(1, J1).Value = Math.Round(MHDCCost_NPP(J1 + 1), 2)
                 frmDecomCost_definst.FGDecomYW(2, J1).Value = Math.Round(MHDCCost_NPP_Ele(J1 + 1), 2)
                 frmDecomCost_definst.FGDecomYW(3, J1).Value = Math.Round(MHDCCost_NPP_Desal(J1 + 1), 2)
@@ -321,16 +321,16 @@ Module Module1DecomCost
             If Iplant = 1 Then .ColumnCount = 6
             If Iplant <> 1 Then .ColumnCount = 2
             If Iplant = 1 Then
-                .Columns(0).Name = "Decommissioning cost details for the year " & Str(Y_DecomStart_NPP + rowind - 1)
+                .Columns(0).Name = "Decommissioning cost details for the year " & Str(Y_DecomStart_NPP + rowind)
                 .Columns(1).Name = "Total Cost" & " (" & Cur & ")"
                 .Columns(2).Name = "Cost for electricity generation" & " (" & Cur & ")"
                 .Columns(3).Name = "Cost for Desalination" & " (" & Cur & ")"
                 .Columns(4).Name = "Cost for District Heating" & " (" & Cur & ")"
                 .Columns(5).Name = "Cost for Industrial Heating" & " (" & Cur & ")"
             End If
-            If Iplant = 2 Then .Columns(0).Name = "Decommissioning cost details for the year " & Str(Y_DecomStart_H2GP + rowind - 1)
-            If Iplant = 3 Then .Columns(0).Name = "Decommissioning cost details for the year " & Str(Y_DecomStart_H2T + rowind - 1)
-            If Iplant = 4 Then .Columns(0).Name = "Decommissioning cost details for the year " & Str(Y_DecomStart_H2S + rowind - 1)
+            If Iplant = 2 Then .Columns(0).Name = "Decommissioning cost details for the year " & Str(Y_DecomStart_H2GP + rowind)
+            If Iplant = 3 Then .Columns(0).Name = "Decommissioning cost details for the year " & Str(Y_DecomStart_H2T + rowind)
+            If Iplant = 4 Then .Columns(0).Name = "Decommissioning cost details for the year " & Str(Y_DecomStart_H2S + rowind)
             Dim colDet As New DataGridViewButtonColumn()
             .Columns.Add(colDet)
             colDet.UseColumnTextForButtonValue = False
@@ -486,6 +486,10 @@ Module Module1DecomCost
         Dim J1 As Short
         nshdc(DCYWIndex) = frmDecomCost.FGDecomSH.RowCount
         sum_dcsh(DCYWIndex) = 0
+        sum_dcsh_ele(DCYWIndex) = 0
+        sum_dcsh_desal(DCYWIndex) = 0
+        sum_dcsh_dh(DCYWIndex) = 0
+        sum_dcsh_ih(DCYWIndex) = 0
         For J1 = 0 To nshdc(DCYWIndex) - 1
             shdcd(DCYWIndex, J1) = frmDecomCost.FGDecomSH(0, J1).Value
 
