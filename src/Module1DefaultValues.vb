@@ -801,7 +801,7 @@ Module Module1DefaultValues
 
         SpOMCost_H2T = 0 ' Specified O&M cost, $ per kWhr (sum of fixed and variable)
         SpRfurCost_H2T = 0  ' specificied refurbishing cost, $/kW yr
-        OMECost_H2S = 0 ' OM cost only for electricity
+        OMECost_H2T = 0 ' OM cost only for electricity
 
         H2TM = 0
         H2TOMEleR = 0.06
