@@ -205,7 +205,7 @@ Module Module1Initialise
         H2HydStoreCost = 0.0!
         H2HydStoreCost = 0.0!
 
-        TotalCC_H2GP = 0.0!
+        TotalCC_H2S = 0.0!
         OptIDC_H2S = 0
         CCStore_H2S = False
     End Sub
@@ -613,7 +613,7 @@ Module Module1Initialise
                 xt(H) = 0.0!
                 Enrichment(H) = 0.0!
                 SWU(H) = 0.0!
-                SWU_Rate(H) = SHFTC(H, I, 5)
+                SWU_Rate(H) = 0.0!
                 FuelFabRate(H) = 0.0!
             Next H
         End If
