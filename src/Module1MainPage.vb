@@ -395,6 +395,7 @@ Module Module1MainPage
          ' an earlier call is lifted once its flag has cleared.
          For j = 0 To .FGDetH2G.RowCount - 1
             .FGDetH2G.Item(1, j).ReadOnly = False
+            .FGDetH2G.Item(1, j).Style.BackColor = System.Drawing.Color.Empty
          Next j
 
          .FGDetH2G.Item(0, 0).Value = "H2 generation per unit (kg/yr)"
@@ -503,6 +504,7 @@ Module Module1MainPage
 
          For j = 0 To .FGDetH2S.RowCount - 1
             .FGDetH2S.Item(1, j).ReadOnly = False
+            .FGDetH2S.Item(1, j).Style.BackColor = System.Drawing.Color.Empty
          Next j
 
          .FGDetH2S.Item(0, 0).Value = "Storage capacity (kg)"
@@ -587,7 +589,7 @@ Module Module1MainPage
             .Columns(1).Width = (54 * SFH)
             .Columns(2).Width = (30 * SFH)
 
-            .Width = (3)
+            .Width = (3 * SFH)
             For j = 0 To .ColumnCount - 1
                .Width = .Width + .Columns(j).Width
             Next j
@@ -608,6 +610,7 @@ Module Module1MainPage
 
          For j = 0 To .FGDetH2T.RowCount - 1
             .FGDetH2T.Item(1, j).ReadOnly = False
+            .FGDetH2T.Item(1, j).Style.BackColor = System.Drawing.Color.Empty
          Next j
 
          .FGDetH2T.Item(0, 0).Value = "Distance for transport (km)"
@@ -637,11 +640,11 @@ Module Module1MainPage
             .FGDetH2T.Item(1, 4).Style.BackColor = System.Drawing.SystemColors.ButtonFace
          End If
 
-         ' The label follows the radio buttons as they stand when this runs. In
-         ' Calculate_Fill_TransportParameters, Fill_FGDetH2T sets them from H2TTy only afterwards.
-         If frmMainPage.OptH2TTy(0).Checked = True Then
+         ' The label follows H2TTy, the same value that Fill_FGDetH2T later uses to set the radio
+         ' buttons in Calculate_Fill_TransportParameters.
+         If H2TTy = 0 Then
             .FGDetH2T.Item(0, 2).Value = "Electricity charges  (" + Cur + ")"
-         ElseIf frmMainPage.OptH2TTy(1).Checked = True Then
+         ElseIf H2TTy = 1 Then
             .FGDetH2T.Item(0, 2).Value = "Fuel cost & driver's pay (" + Cur + ")"
          End If
 
@@ -701,6 +704,7 @@ Module Module1MainPage
 
          For j = 0 To .FGDetNPP.RowCount - 1
             .FGDetNPP.Item(1, j).ReadOnly = False
+            .FGDetNPP.Item(1, j).Style.BackColor = System.Drawing.Color.Empty
          Next j
 
          .FGDetNPP.Item(0, 0).Value = "Thermal rating (MWth/unit)"
