@@ -22,7 +22,7 @@ Module Module1OMCost
     Public homcost(20) As Single   'Temp cost array
     Public homd(20) As String
     Public sum_ommh As Single     'Total OM cost
-    Public sum_omsh(20) As Single  'Total OM cost corresponding to a sub head
+    Public sum_omsh(100) As Single  'Total OM cost corresponding to a sub head
     Public OMYWIndex As Short 'Element of main head grid for which the corresponding sub head is to be accessed
     Public OMYWIndexDel As Short
 
@@ -205,7 +205,7 @@ Module Module1OMCost
         ' To calc. yearly OM&R cost of hydrogen storage for the block of years
         Dim I, j As Short
         For I = 1 To Y_OpEnd_H2S - Y_OpStart_H2S + 1
-            ' Each year is built only for method 0, 2 or 3; for any other value, that year's
+            ' Each year is built only for method 0, 1 or 2; for any other value, that year's
             ' count, texts and total are not written.
             If H2StoreMethod = 0 Then
                 If OMECostVal_H2S = 1 Then
@@ -243,7 +243,7 @@ Module Module1OMCost
                 ElseIf OMECostVal_H2S = 0 Then
                     MHOMCost_H2S(I) = SHOMCost_H2S(I, 1) + SHOMCost_H2S(I, 2) + SHOMCost_H2S(I, 3)
                 End If
-            ElseIf H2StoreMethod = 2 Then
+            ElseIf H2StoreMethod = 1 Then
                 If OMECostVal_H2S = 1 Then
                     NSHOM_H2S(I) = 5
                 ElseIf OMECostVal_H2S = 0 Then
@@ -279,7 +279,7 @@ Module Module1OMCost
                 ElseIf OMECostVal_H2S = 0 Then
                     MHOMCost_H2S(I) = SHOMCost_H2S(I, 1) + SHOMCost_H2S(I, 2) + SHOMCost_H2S(I, 3)
                 End If
-            ElseIf H2StoreMethod = 3 Then
+            ElseIf H2StoreMethod = 2 Then
                 ' This branch takes the hydride heating and cooling costs, so it has two energy
                 ' sub-heads instead of three.
                 If OMECostVal_H2S = 1 Then
@@ -467,7 +467,7 @@ Module Module1OMCost
             End If
         End If
         If H2GPLoc = 1 Then
-            H2GOMEleCost = H2GP_TotalEnergy_E * 1000 * 8760 * H2GOMEleR
+            H2GOMEleCost = H2GP_TotalEnergy_E * NU_H2GP * 1000 * 8760 * H2GOMEleR
         End If
         ' This sum is the energy cost used as the single energy sub-head when OMECostVal_H2GP is
         ' 0.
@@ -507,7 +507,7 @@ Module Module1OMCost
                 End If
             End If
             If H2SLoc = 1 Then
-                H2SOMEleCost = H2GP_TotalEnergy_E * 1000 * 8760 * H2SOMEleR
+                H2SOMEleCost = H2S_TotalEnergy_E * 1000 * 8760 * H2SOMEleR
             End If
             ' The cooling-water cost is kept as its own sub-head and is not part of OMECost_H2S.
             H2SOMCWCost = H2CoolWater * 8760 * H2SOMCWR / 100
@@ -533,13 +533,13 @@ Module Module1OMCost
                 End If
             End If
             If H2SLoc = 1 Then
-                H2SOMEleCost = H2GP_TotalEnergy_E * 1000 * 8760 * H2SOMEleR
+                H2SOMEleCost = H2S_TotalEnergy_E * 1000 * 8760 * H2SOMEleR
             End If
             H2SOMCWCost = H2CoolWater * 8760 * H2SOMCWR / 100
             OMECost_H2S = H2SOMTheCost + H2SOMEleCost
         ElseIf H2StoreMethod = 2 Then
             If H2SLoc = 0 Then
-                H2SOMTheCost = 0
+                H2SHydHeatCost = 0
             End If
             If H2SLoc = 1 Then
                 H2SHydHeatCost = H2S_TotalEnergy_Th * 1000 * 8760 * H2HydHeatR
@@ -2107,6 +2107,10 @@ done2_3:
         ' The total is rebuilt from zero on each call. It is written into FGOMYW before
         ' Memorise_OMMHeads runs, so mhomcost picks up the new total.
         sum_omsh(OMYWIndex) = 0
+        sum_omsh_ele(OMYWIndex) = 0
+        sum_omsh_desal(OMYWIndex) = 0
+        sum_omsh_dh(OMYWIndex) = 0
+        sum_omsh_ih(OMYWIndex) = 0
         ' Put the contents of the Sub Head table with the index OMYWIndex in the summary table
         Dim I As Short
         For I = 0 To nshom(OMYWIndex) - 1
@@ -2156,7 +2160,7 @@ done2_3:
         ' also update the main head table from the memorised summary table
         Memorise_OMMHeads()
     End Sub
-    Public Sub Set_OptECostCal(ByRef val As Short, ByVal OptECostCal As Short)
+    Public Sub Set_OptECostCal(ByRef val As Short, ByRef OptECostCal As Short)
         OptECostCal = val
     End Sub
     ''' <summary>
