@@ -109,9 +109,9 @@ Module Module1Post
 
         For L = 1 To NL1
             ' When a single facility holds the whole total its slice is set to exactly 360 rather
-            ' than computed. This branch also takes the zero-total case, since every L1 then
-            ' equals Total.
-            If L1(L) <> Total Then
+            ' than computed. A zero total takes the computed branch, so every slice then gets
+            ' LA1(0).
+            If L1(L) <> Total Or Total = 0 Then
                 If Total <> 0 Then
                     LA1(L) = 360 * L1(L) / Total
                 Else
@@ -179,10 +179,12 @@ Module Module1Post
         position = 0
         For k = 0 To 3
             slice = percents(k + 1)
-            graphics.FillPie( _
-                New SolidBrush(colors(k)), _
-                New Rectangle(location, piesize), _
-                position, slice)
+            Using brush As New SolidBrush(colors(k))
+                graphics.FillPie( _
+                    brush, _
+                    New Rectangle(location, piesize), _
+                    position, slice)
+            End Using
             position = position + slice
         Next k
     End Sub
@@ -197,10 +199,12 @@ Module Module1Post
         For k = 0 To 3
             slice = percents(k + 1)
 
-            graphics.FillPie( _
-                New SolidBrush(colors(k)), _
-                New Rectangle(location, piesize), _
-                position, slice)
+            Using brush As New SolidBrush(colors(k))
+                graphics.FillPie( _
+                    brush, _
+                    New Rectangle(location, piesize), _
+                    position, slice)
+            End Using
             position = position + slice
 
         Next k
@@ -557,7 +561,7 @@ Module Module1Post
         ' Sums the per-facility NPP_* values, so Initialise_Output_H2GP_0, _H2S_0 and _H2T_0 must
         ' all run before this.
         Dt_NPP = NPP_Dt_H2GP + NPP_Dt_H2S + NPP_Dt_H2T
-        Eq_NPP = NPP_Eq_H2GP + NPP_Con_H2GP + NPP_Eq_H2S + NPP_Eq_H2T
+        Eq_NPP = NPP_Eq_H2GP + NPP_Eq_H2S + NPP_Eq_H2T
         OM_NPP = NPP_OM_H2GP + NPP_OM_H2S + NPP_OM_H2T
         DC_NPP = NPP_DC_H2GP + NPP_DC_H2S + NPP_DC_H2T
         Fuel_NPP = NPP_Fuel_H2GP + NPP_Fuel_H2S + NPP_Fuel_H2T
