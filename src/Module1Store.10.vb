@@ -24,7 +24,7 @@ Partial Module Module1Store
             For NFC = 1 To NFT
                 ' A blank description is replaced in the grid as well, so FuelTy is never empty
                 ' when it is used in the cost warning below.
-                If .FGFT.Item(1, NFC - 1).Value = "" Or .FGFT.Item(1, NFC - 1).Value Is DBNull.Value Then
+                If .FGFT.Item(1, NFC - 1).Value Is DBNull.Value OrElse .FGFT.Item(1, NFC - 1).Value = "" Then
                     WarnMessageA("description fuel type " & Str(NFC))
                     .FGFT.Item(1, NFC - 1).Value = "Fuel Type_" & Str(NFC)
                 End If
