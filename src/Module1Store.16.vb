@@ -381,8 +381,8 @@ Partial Module Module1Store
         End If
 
         If H2GPLoc = 0 Then
-            ' Transport heat is rating x 1000 x 8760 with no capacity or availability factor.
-            ThEFromNPP_H2T = H2T_TotalEnergy_Th * 1000 * 365 * 24 'MWth
+            ' Transport heat is rating x 1000 x 8760 x capacity % x availability %.
+            ThEFromNPP_H2T = H2T_TotalEnergy_Th * 1000 * 365 * 24 * CapFactor_H2GP * AvailFactor_H2GP * 0.01 * 0.01 'MWth
         End If
 
         If H2GPLoc = 1 Then
