@@ -23,7 +23,7 @@ Partial Module Module1Store
         Barray(4) = N_Decom_NPP
         Barray(5) = N_SpFuelCool_NPP
         Barray(6) = N_HLWCool_NPP
-        Barray(7) = N_Dep
+        Barray(7) = N_Dep_NPP
 
         ' If RealRates is neither 0 nor 1, RateArray keeps its earlier contents.
         If RealRates = 1 Then
