@@ -23,7 +23,7 @@ Partial Module Module1Store
                     ElseIf IsNothing(.FGBCCF(1, i).Value) _
                         Or IsDBNull(.FGBCCF(1, i).Value) _
                         Or Not IsNumeric(.FGBCCF(1, i).Value) Then
-                        WarnMessageA("fraction of total cost of NPP required in " & Str(i + Y_ConsStart_NPP - 1) & " year")
+                        WarnMessageA("fraction of total cost of NPP required in " & Str(i + Y_ConsStart_NPP) & " year")
                         TotalCC_Per_NPP(i + 1) = 0
                     End If
                 Next
@@ -39,7 +39,7 @@ Partial Module Module1Store
                         ElseIf IsNothing(.FGBCCF(2, i).Value) _
                            Or IsDBNull(.FGBCCF(2, i).Value) _
                            Or Not IsNumeric(.FGBCCF(2, i).Value) Then
-                            WarnMessageA("fraction of total cost of electricity generating unit required in " & Str(i + Y_ConsStart_NPP - 1) & " year")
+                            WarnMessageA("fraction of total cost of electricity generating unit required in " & Str(i + Y_ConsStart_NPP) & " year")
                             CC_Ele_Per(i + 1) = 0
                         End If
                     ElseIf NPPOthUtil(1) = 0 Then
@@ -63,7 +63,7 @@ Partial Module Module1Store
                         ElseIf IsNothing(.FGBCCF(3, i).Value) _
                            Or IsDBNull(.FGBCCF(3, i).Value) _
                            Or Not IsNumeric(.FGBCCF(3, i).Value) Then
-                            WarnMessageA("fraction of total cost of desalination unit required in " & Str(i + Y_ConsStart_NPP - 1) & " year")
+                            WarnMessageA("fraction of total cost of desalination unit required in " & Str(i + Y_ConsStart_NPP) & " year")
                             CC_Desal_Per(i + 1) = 0
                         End If
                     ElseIf NPPOthUtil(2) = 0 Then
@@ -81,7 +81,7 @@ Partial Module Module1Store
                         ElseIf IsNothing(.FGBCCF(4, i).Value) _
                            Or IsDBNull(.FGBCCF(4, i).Value) _
                            Or Not IsNumeric(.FGBCCF(4, i).Value) Then
-                            WarnMessageA("fraction of total cost of district heating unit required in " & Str(i + Y_ConsStart_NPP - 1) & " year")
+                            WarnMessageA("fraction of total cost of district heating unit required in " & Str(i + Y_ConsStart_NPP) & " year")
                             CC_DH_Per(i + 1) = 0
                         End If
                     ElseIf NPPOthUtil(3) = 0 Then
@@ -99,7 +99,7 @@ Partial Module Module1Store
                         ElseIf IsNothing(.FGBCCF(5, i).Value) _
                            Or IsDBNull(.FGBCCF(5, i).Value) _
                            Or Not IsNumeric(.FGBCCF(5, i).Value) Then
-                            WarnMessageA("fraction of total cost of ind. heating unit required in " & Str(i + Y_ConsStart_NPP - 1) & " year")
+                            WarnMessageA("fraction of total cost of ind. heating unit required in " & Str(i + Y_ConsStart_NPP) & " year")
                             CC_IH_Per(i + 1) = 0
                         End If
                     ElseIf NPPOthUtil(4) = 0 Then
@@ -122,7 +122,7 @@ Partial Module Module1Store
                     ElseIf IsNothing(.FGBCCF(1, i).Value) _
                         Or IsDBNull(.FGBCCF(1, i).Value) _
                         Or Not IsNumeric(.FGBCCF(1, i).Value) Then
-                        WarnMessageA("fraction of total cost of H2GP required in " & Str(i + Y_ConsStart_H2GP - 1) & " year")
+                        WarnMessageA("fraction of total cost of H2GP required in " & Str(i + Y_ConsStart_H2GP) & " year")
                         TotalCC_Per_H2GP(i + 1) = 0
                     End If
                 Next
@@ -138,7 +138,7 @@ Partial Module Module1Store
                     ElseIf IsNothing(.FGBCCF(1, i).Value) _
                         Or IsDBNull(.FGBCCF(1, i).Value) _
                         Or Not IsNumeric(.FGBCCF(1, i).Value) Then
-                        WarnMessageA("fraction of total cost of H2 transportation required in " & Str(i + Y_ConsStart_H2T - 1) & " year")
+                        WarnMessageA("fraction of total cost of H2 transportation required in " & Str(i + Y_ConsStart_H2T) & " year")
                         TotalCC_Per_H2T(i + 1) = 0
                     End If
                 Next
@@ -154,7 +154,7 @@ Partial Module Module1Store
                     ElseIf IsNothing(.FGBCCF(1, i).Value) _
                         Or IsDBNull(.FGBCCF(1, i).Value) _
                         Or Not IsNumeric(.FGBCCF(1, i).Value) Then
-                        WarnMessageA("fraction of total cost of H2 storage required in " & Str(i + Y_ConsStart_H2S - 1) & " year")
+                        WarnMessageA("fraction of total cost of H2 storage required in " & Str(i + Y_ConsStart_H2S) & " year")
                         TotalCC_Per_H2S(i + 1) = 0
                     End If
                 Next
