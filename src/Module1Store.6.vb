@@ -42,9 +42,9 @@ Partial Module Module1Store
             ' pass.
             If NPPOthUtil(2) = 1 Then
                 'Specific Decommissioning Cost of NPP /m3 of desalinated water produced
-                If IsNumeric(.FGDCOU(1, 0).Value) Then
-                    SpDCCost_NPP_Desal = .FGDCOU(1, 0).Value / 100
-                ElseIf IsNothing(.FGDCOU(1, 0).Value) Or (IsDBNull(.FGDCOU(1, 0).Value)) Or Not IsNumeric(.FGDCOU(1, 0).Value) Then
+                If IsNumeric(.FGDCOU(1, 1).Value) Then
+                    SpDCCost_NPP_Desal = .FGDCOU(1, 1).Value / 100
+                ElseIf IsNothing(.FGDCOU(1, 1).Value) Or (IsDBNull(.FGDCOU(1, 1).Value)) Or Not IsNumeric(.FGDCOU(1, 1).Value) Then
                     Message = "specific O&M cost for desalination utility"
                     WarnMessageA(Message)
                     SpDCCost_NPP_Desal = 0
@@ -54,9 +54,9 @@ Partial Module Module1Store
 
             If NPPOthUtil(3) = 1 Then
                 'Specific Decommissioning Cost of NPP /GJ = 0.0036 /kWh(th) produced
-                If IsNumeric(.FGDCOU(1, 0).Value) Then
-                    SpDCCost_NPP_DH = .FGDCOU(1, 0).Value / 100
-                ElseIf IsNothing(.FGDCOU(1, 0).Value) Or (IsDBNull(.FGDCOU(1, 0).Value)) Or Not IsNumeric(.FGDCOU(1, 0).Value) Then
+                If IsNumeric(.FGDCOU(1, 2).Value) Then
+                    SpDCCost_NPP_DH = .FGDCOU(1, 2).Value / 100
+                ElseIf IsNothing(.FGDCOU(1, 2).Value) Or (IsDBNull(.FGDCOU(1, 2).Value)) Or Not IsNumeric(.FGDCOU(1, 2).Value) Then
                     Message = "specific O&M cost for district heating utility"
                     WarnMessageA(Message)
                     SpDCCost_NPP_DH = 0
@@ -66,9 +66,9 @@ Partial Module Module1Store
 
             If NPPOthUtil(4) = 1 Then
                 'Specific Decommissioning Cost of NPP /GJ = 0.0036 /kWh(th) produced
-                If IsNumeric(.FGDCOU(1, 0).Value) Then
-                    SpDCCost_NPP_IH = .FGDCOU(1, 0).Value / 100
-                ElseIf IsNothing(.FGDCOU(1, 0).Value) Or (IsDBNull(.FGDCOU(1, 0).Value)) Or Not IsNumeric(.FGDCOU(1, 0).Value) Then
+                If IsNumeric(.FGDCOU(1, 3).Value) Then
+                    SpDCCost_NPP_IH = .FGDCOU(1, 3).Value / 100
+                ElseIf IsNothing(.FGDCOU(1, 3).Value) Or (IsDBNull(.FGDCOU(1, 3).Value)) Or Not IsNumeric(.FGDCOU(1, 3).Value) Then
                     Message = "specific O&M cost for industrial heating utility"
                     WarnMessageA(Message)
                     SpDCCost_NPP_IH = 0
