@@ -3,10 +3,9 @@ Namespace My
     Partial Friend Class MyApplication
 
         Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
-            ' WorkingArea excludes the taskbar, so a 1024x768 screen with a taskbar still triggers
-            ' the height warning.
-            ResWidth = Screen.PrimaryScreen.WorkingArea.Width
-            ResHeight = Screen.PrimaryScreen.WorkingArea.Height
+            ' Bounds gives the full screen resolution, including the area covered by the taskbar.
+            ResWidth = Screen.PrimaryScreen.Bounds.Width
+            ResHeight = Screen.PrimaryScreen.Bounds.Height
             Dim resolution As Object = ResWidth & "x" & ResHeight
             If ResWidth < 1024 Then
                 MsgBox("Screen resolution is " + resolution + ControlChars.Cr + ControlChars.Cr + "To get better display, please change resolution to 1024 x 768 or better.", MsgBoxStyle.OkOnly)
