@@ -107,7 +107,7 @@ Public Class frmFuelCost
             CmdGoNextSymbol_1.Parent = FrameProceed
             CmdGoNextSymbol_1.Top = 4 * SFV
             CmdGoNextSymbol_1.Height = CmdGoNext_1.Height
-            CmdGoNextSymbol_1.Left = CmdGoNext_0.Left + CmdGoNext_0.Width
+            CmdGoNextSymbol_1.Left = CmdGoNext_1.Left + CmdGoNext_1.Width
             CmdGoNext_0.Parent = Framehide
             CmdGoNextSymbol_0.Parent = Framehide
             CmdStore_FuelCost_BE.Left = 8 * SFH
@@ -315,6 +315,7 @@ Public Class frmFuelCost
 
     End Sub
     Private Sub FGFMH_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGFMH.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         ' Only column 4 opens the sub-head breakdown for the clicked process row.
         If e.ColumnIndex <> 4 Then Exit Sub
 
@@ -381,6 +382,7 @@ Public Class frmFuelCost
 
     Private Sub FGFT_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGFT.CellContentClick
         Dim i, j, jj, k As Short
+        If e.RowIndex < 0 Then Exit Sub
 
         If (FrameFSH.Visible = True) Then
             Store_FSH(FTPIndex, FTIndex)
