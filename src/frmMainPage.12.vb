@@ -182,6 +182,7 @@ Partial Public Class frmMainPage
             DiffValue(i) = cost(i + 1) - RefCost
             If Math.Abs(DiffValue(i)) > LenRefLine Then LenRefLine = Math.Abs(DiffValue(i))
         Next
+        If LenRefLine = 0 Then LenRefLine = 1
         For i = 0 To FGSensitivityResults.RowCount - 1
             Dim x1 As Single = 0.5 * SensitivityChart.Width
             Dim x2 As Single = 0.5 * SensitivityChart.Width + (DiffValue(i)) * Width_Chart / LenRefLine
@@ -215,10 +216,12 @@ Partial Public Class frmMainPage
                 e.Graphics.DrawLine(Pen, x3, y3, x4, y4)
             End If
         Next
+        Pen1.Dispose()
+        Pen.Dispose()
 
     End Sub
 
-    Private Sub SetDB(ByVal DBF As String, ByVal ic As Int16)
+    Private Sub SetDB(ByRef DBF As String, ByVal ic As Int16)
         DBF = LstDBList(ic).Text
     End Sub
 
