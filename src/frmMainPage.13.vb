@@ -20,11 +20,15 @@ Partial Public Class frmMainPage
 			PicRepGraph.FillRectangle(New SolidBrush(System.Drawing.Color.Gray),StartPoint_X + CInt(0.25 * H2TBlock_W),CInt(Startpoint_Y),CInt(0.4 * H2TBlock_W),CInt(0.25 * H2TBlock_H))
 			
 			Dim LabH2TEnergyBlock As New System.Windows.Forms.Label
+            If Me.Controls.ContainsKey("LabH2TEnergyBlock") Then Me.Controls("LabH2TEnergyBlock").Dispose()
+            LabH2TEnergyBlock.Name = "LabH2TEnergyBlock"
             Me.Controls.Add(LabH2TEnergyBlock)
             Format_Lable(LabH2TEnergyBlock, "Electricity Demand (MWe)", StartPoint_X - 0.15 * H2TBlock_W, Startpoint_Y + 1.1 * H2TBlock_H, 0.6 * H2TBlock_W, 48, System.Drawing.Color.DeepSkyBlue)
 
 			
 			Dim TxtH2TEnergyBlock As New System.Windows.Forms.TextBox
+            If Me.Controls.ContainsKey("TxtH2TEnergyBlock") Then Me.Controls("TxtH2TEnergyBlock").Dispose()
+            TxtH2TEnergyBlock.Name = "TxtH2TEnergyBlock"
             Me.Controls.Add(TxtH2TEnergyBlock)
             ' Dividing by 1000 matches the MWe label. The box sits right of the label: label left
             ' plus label width (0.6 W) plus a 4 px gap.
@@ -211,7 +215,7 @@ Partial Public Class frmMainPage
 			If H2TTy = 0 Then
 				If H2GPLoc = 0 Then
 					If ((PowerEforH2Gen + PowerE_NonProcess) * NU_H2GP + VarH2T + H2TranPower/1000.0 > (Power_E * NU_NPP)) Then
-						If (H2GP_TotalEnergy_E * NU_NPP + VarH2T > (Power_E * NU_NPP)) Then
+						If ((PowerEforH2Gen + PowerE_NonProcess) * NU_H2GP + VarH2T > (Power_E * NU_NPP)) Then
 							Show_ElectricityLines2H2T(BlockX, BlockY, BlockDX, BlockDY)
 						end if
 						If ((PowerEforH2Gen + PowerE_NonProcess) * NU_H2GP + VarH2T <= (Power_E * NU_NPP)) Then
