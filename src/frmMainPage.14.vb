@@ -366,8 +366,8 @@ Partial Class frmMainPage
     Public Sub StoreCase()
         Dim i As Short
 
-        ' Any runtime error jumps to Err1, which ends the sub without a message, so the later
-        ' update steps are skipped.
+        ' Any runtime error jumps to Err1, which closes the case file and reports the error, so
+        ' the later update steps are skipped.
         On Error GoTo Err1
 
         With CMDCaseSave
@@ -441,6 +441,8 @@ Partial Class frmMainPage
 
         Exit Sub
 Err1:
+        FileClose(1)
+        MsgBox("The case could not be saved completely: " & Err.Description, MsgBoxStyle.Exclamation)
 
     End Sub
 
