@@ -195,7 +195,7 @@ Partial Public Class frmMainPage
         Next I
         FormatControl(OptH2TTy(0), CInt(8 * SFH), CInt(112 * SFH), CInt(24 * SFV), CInt(18 * SFV), "Arial", 8, 0, 3)
         OptH2TTy(0).Text = "Pipe"
-        FormatControl(OptH2TTy(1), CInt(124 * SFH), CInt(112 * SFV), CInt(24 * SFV), CInt(18 * SFV), "Arial", 8, 0, 3)
+        FormatControl(OptH2TTy(1), CInt(124 * SFH), CInt(112 * SFH), CInt(24 * SFV), CInt(18 * SFV), "Arial", 8, 0, 3)
         OptH2TTy(1).Text = "Vehicle"
 
         FGDetNPP.Parent = FrameDetails(0)
