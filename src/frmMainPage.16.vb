@@ -31,9 +31,12 @@ Partial Public Class frmMainPage
             ' Percentages are turned into degrees by multiplying by 3.6. For 20, 15, 20 and 45 the
             ' slices start at 0, 72, 126 and 198 degrees and sweep 72, 54, 72 and 162. The values
             ' must add up to 100 to close the circle.
-            MyGraph.FillPie(New System.Drawing.SolidBrush(ColorArray(i)), New Rectangle(PieLoc, PieSize), CSng(TempStart * 360 / 100), CSng(PercArray(i) * 360 / 100))
+            Using PieBrush As New System.Drawing.SolidBrush(ColorArray(i))
+                MyGraph.FillPie(PieBrush, New Rectangle(PieLoc, PieSize), CSng(TempStart * 360 / 100), CSng(PercArray(i) * 360 / 100))
+            End Using
             TempStart = TempStart + PercArray(i)
         Next i
+        MyGraph.Dispose()
     End Sub
     Private Sub CmdAdvIP_TP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdAdvIP_TP.Click
         ' Page values are stored before the form closes so that the next form can use them.
@@ -69,9 +72,11 @@ Partial Public Class frmMainPage
         If PicRep IsNot Nothing Then
             If PicRep.Visible = True Then
                 'Remove Picture box from screen and declare its memory free
-                BMP = New Drawing.Bitmap(CInt(1024 * SFH), CInt(768 * SFV))
-                PicRep.Image = BMP
+                PicRep.Image = Nothing
                 Me.Controls.Remove(PicRep)
+                PicRep.Dispose()
+                PicRepGraph.Dispose()
+                BMP.Dispose()
                 PicRep = Nothing
                 CmdPicRep.Text = "View Pictorial Representation"
             Else
@@ -119,7 +124,7 @@ Partial Public Class frmMainPage
                                 "Programme will reset construction period to 10 years only.", , "Warning message .....")
                     .TxtTPConst.Text = "10"
                 End If
-                If CDbl(.TxtTPOp.Text) > 100 Then
+                If CDbl(.TxtTPOp.Text) > 100 - N_Cool - N_Decom Then
                     ' The value shown and the reset value are 100 minus N_Cool and N_Decom. For
                     ' example, 5 and 10 give 85. Str adds a leading space for positive numbers,
                     ' and CDbl accepts that space on the next read.
@@ -162,12 +167,12 @@ Partial Public Class frmMainPage
             'Following line will allow user to get the name of the Res file 
             'with the same name as that of CAse file name
 
-            Dim CaseFileNameWithExt As String = Microsoft.VisualBasic.Right(CMDCaseSave.FileName, Len(CMDCaseSave.FileName) - Len(My.Application.Info.DirectoryPath) - Len("\CaseFile\"))
-            ' The report name is cut from the case path by dropping the application folder plus
-            ' "\CaseFile\" and the 4-character ".cas" ending. For example,
+            Dim CaseFileNameWithExt As String = System.IO.Path.GetFileName(CMDCaseSave.FileName)
+            ' The report name is the case file name without its folder and its ".cas" ending.
+            ' For example,
             ' "<app>\CaseFile\Run1.cas" gives "Run1", so the report is "<app>\ResFile\Run1.xlsx".
-            ' This only holds when StoreCase saved under that folder.
-            Dim CaseFileNameWOExt As String = Microsoft.VisualBasic.Left(CaseFileNameWithExt, Len(CaseFileNameWithExt) - Len(".cas"))
+            ' The same holds for a case stored in any other folder.
+            Dim CaseFileNameWOExt As String = System.IO.Path.GetFileNameWithoutExtension(CaseFileNameWithExt)
             ResFileExcelName = My.Application.Info.DirectoryPath & "\ResFile\" & CaseFileNameWOExt & ".xlsx"
 
             CaseFileInExcelSheet = CMDCaseSave.FileName
@@ -203,6 +208,7 @@ Partial Public Class frmMainPage
 ' Normal completion also falls through to this label, so Quit and the flag reset run on both
 ' paths.
 Error1:
+        If Err.Number <> 0 Then MsgBox("Report could not be generated." + Chr(13) + Err.Description, MsgBoxStyle.Critical, "Error message")
         xlApp.Quit()
 
         XlLoaded = False
@@ -213,9 +219,10 @@ Error1:
         ' below and at the end of this block exactly.
         If CmdSensitivity.Text = "Show Reference Case" Then
             CmdSensitivity.Text = "Study parameter sensitivity"
-            ' The panel is only removed here. The next toggle builds a fresh panel with new
+            ' The panel is removed and disposed here. The next toggle builds a fresh panel with new
             ' controls.
             Me.Controls.Remove(FrameSensitivityParameters)
+            FrameSensitivityParameters.Dispose()
         ElseIf CmdSensitivity.Text = "Study parameter sensitivity" Then
             FrameSensitivityParameters = New System.Windows.Forms.GroupBox
             Me.Controls.Add(FrameSensitivityParameters)
