@@ -51,12 +51,12 @@ Partial Public Class frmMainPage
     Private Sub ChkDbUtilClick()
         Dim I As Short, ChkI As Short
         ChkI = -1
-        ' The four box arrays share index order 0 to 3; the highest-numbered box that is focused
-        ' or checked is the one handled below.
+        ' The four box arrays share index order 0 to 3; the focused box is the one handled below,
+        ' else the highest-numbered checked box.
         For I = 0 To 3
             If ChkDbUtil(I).Focused Or ChkDbUtil(I).Checked Then
                 ChkI = I
-                ChkI = I
+                If ChkDbUtil(I).Focused Then Exit For
             End If
         Next I
         If ChkI = 0 Then DBUtil_NPP = ChkDbUtil(ChkI).CheckState
@@ -111,18 +111,23 @@ Partial Public Class frmMainPage
         If Not PicRep Is Nothing Then
             If PicRep.Visible() = True Then
                 ' First, have to erase the picture.
+                Dim OldBMP As System.Drawing.Image = BMP
                 BMP = New System.Drawing.Bitmap(1024, 768)
                 PicRep.Image = BMP
+                If Not OldBMP Is Nothing Then OldBMP.Dispose()
                 ' Now, delete the pic rep, itself because otherwise too many Leave events are called
                 ' which messes with the focus on the frames in DisableAllFields etc.
 
                 Controls.Remove(PicRep)
+                PicRep.Dispose()
                 PicRep = Nothing
                 PicRep = New PictureBox
                 Controls.Add(PicRep)
                 PicRep.BringToFront()
                 ' Don't let the size be larger than 1024*768 because the bitmaps have been set at that size
+                BMP.Dispose()
                 BMP = New System.Drawing.Bitmap(1024, 768)
+                If Not PicRepGraph Is Nothing Then PicRepGraph.Dispose()
                 PicRepGraph = System.Drawing.Graphics.FromImage(BMP)
 
                 PicRep.Left = 0
