@@ -26,10 +26,10 @@ Partial Public Class frmMainPage
 				xlworksheet.Cells(StartRow + 3, 4) = "Sub head Cost"
 				StartRow = StartRow + 3
 				For j = 1 To NMHCC_H2GP
-					StartRow = StartRow + j
+					StartRow = StartRow + 1
 					xlworksheet.Cells(StartRow, 1) = MHCCD_H2GP(j)
 					For k = 1 To NSHCC_H2GP(j)
-						StartRow = StartRow + k
+						StartRow = StartRow + 1
 						xlworksheet.Cells(StartRow, 3) = SHCCD_H2GP(j, k)
 						xlworksheet.Cells(StartRow, 4) = SHCCCost_H2GP(j, k)
 					Next k
@@ -51,7 +51,7 @@ Partial Public Class frmMainPage
 			Next j
 			StartRow = StartRow + 1
 			For j = 1 To NConsum_H2GP
-				StartRow = StartRow + j
+				StartRow = StartRow + 1
 				xlworksheet.Cells(StartRow, 1) = ConsumTy_H2GP(j)
 				xlworksheet.Cells(StartRow, 2) = ConsumUnit_H2GP(j)
 				xlworksheet.Cells(StartRow, 3) = ConsumIQ_H2GP(j)
@@ -102,7 +102,7 @@ Partial Public Class frmMainPage
 				If H2GPLoc = 1 Then
 					' No NPP output is subtracted here, so the whole H2GP_TotalEnergy_E is
 					' converted at 1000 × 8760.
-					xlworksheet.Cells(StartRow + 4, 2) = H2GP_TotalEnergy_E * 1000 * 8760
+					xlworksheet.Cells(StartRow + 4, 2) = H2GP_TotalEnergy_E * NU_H2GP * 1000 * 8760
 				End If
 				xlworksheet.Cells(StartRow + 5, 1) = "Cost of thermal energy drawn from grid (" & Cur & "/kWth-h) "
 				xlworksheet.Cells(StartRow + 6, 1) = "Cost of electricity drawn from grid (" & Cur & "/kWe-h)"
@@ -117,8 +117,8 @@ Partial Public Class frmMainPage
 				xlworksheet.Cells(StartRow, 2) = "Routine O&M cost as % of capital cost"
 				xlworksheet.Cells(StartRow, 3) = "Refurbishment cost as % of capital cost"
 				xlworksheet.Cells(StartRow + 1, 1) = "Entire Hydrogen Plant"
-				xlworksheet.Cells(StartRow + 1, 2) = SpOMCost_H2GP
-				xlworksheet.Cells(StartRow + 1, 3) = SpRfurCost_H2GP
+				xlworksheet.Cells(StartRow + 1, 2) = SpOMCost_H2GP * 100
+				xlworksheet.Cells(StartRow + 1, 3) = SpRfurCost_H2GP * 100
 			End If
 		ElseIf OptOMC_H2GP = 1 Then
 			xlworksheet.Cells(StartRow + 2, 1) = "Varying  O&&M Cost for different years"
@@ -128,8 +128,8 @@ Partial Public Class frmMainPage
 			' MHOMCost_H2GP needs one entry per operating year. For example, 2025 to 2064 gives 40
 			' entries.
 			For j = 1 To Y_OpEnd_H2GP - Y_OpStart_H2GP + 1
-				StartRow = StartRow + j
-				xlworksheet.Cells(StartRow, 1).Value = Y_OpStart_H2GP + j
+				StartRow = StartRow + 1
+				xlworksheet.Cells(StartRow, 1).Value = Y_OpStart_H2GP + j - 1
 				xlworksheet.Cells(StartRow, 2).Value = Math.Round(MHOMCost_H2GP(j), 2)
 			Next j
 		End If
@@ -140,7 +140,7 @@ Partial Public Class frmMainPage
 			' Runs two more times than the year gap, so 2030 to 2035 writes 7 rows. MHDCCost_H2GP
 			' must hold that many entries. The first row is labelled Y_DecomStart_H2GP itself.
 			For j = 1 To Y_SiteClose_H2GP - Y_DecomStart_H2GP + 1 + 1
-				StartRow = StartRow + j
+				StartRow = StartRow + 1
 				xlworksheet.Cells(StartRow, 1).Value = Y_DecomStart_H2GP + j - 1
 				xlworksheet.Cells(StartRow, 2).Value = Math.Round(MHDCCost_H2GP(j), 2)
 			Next j
