@@ -247,8 +247,8 @@ Partial Public Class frmMainPage
 				xlworksheet.Cells(StartRow, 2) = "Routine O&M cost as % of capital cost"
 				xlworksheet.Cells(StartRow, 3) = "Refurbishment cost as % of capital cost"
 				xlworksheet.Cells(StartRow + 1, 1) = "Entire Hydrogen Plant"
-				xlworksheet.Cells(StartRow + 1, 2) = SpOMCost_H2S
-				xlworksheet.Cells(StartRow + 1, 3) = SpRfurCost_H2S
+				xlworksheet.Cells(StartRow + 1, 2) = SpOMCost_H2S * 100
+				xlworksheet.Cells(StartRow + 1, 3) = SpRfurCost_H2S * 100
 			End If
 		ElseIf OptOMC_H2S = 1 Then 
 			xlworksheet.Cells(StartRow + 2, 1) = "Varying  O&&M Cost for different years"
@@ -256,10 +256,10 @@ Partial Public Class frmMainPage
 			xlworksheet.Cells(StartRow, 1) = "Year"
 			xlworksheet.Cells(StartRow, 2) = "Total O&M cost of one unit of h2s"
 			' The row count is the inclusive span of operating years. Row j is labelled
-			' Y_OpStart_H2S + j, so the labels begin one year after Y_OpStart_H2S.
+			' Y_OpStart_H2S + j - 1, so the labels begin at Y_OpStart_H2S.
 			For j = 1 To (Y_OpEnd_H2S - Y_OpStart_H2S + 1)
 				StartRow = StartRow + 1
-				xlworksheet.Cells(StartRow, 1).Value = Y_OpStart_H2S + j
+				xlworksheet.Cells(StartRow, 1).Value = Y_OpStart_H2S + j - 1
 				' Rounding to 2 decimals affects only the written cell, not MHOMCost_H2S.
 				xlworksheet.Cells(StartRow, 2).Value = Math.Round(MHOMCost_H2S(j), 2)
 			Next 
