@@ -111,10 +111,10 @@ Partial Public Class frmMainPage
                 ' The arrays are read from index 1, so NMHCC_H2T and each NSHCC_H2T(i) must not
                 ' exceed their bounds.
                 For i = 1 To NMHCC_H2T
-                    StartRow = StartRow + i
+                    StartRow = StartRow + 1
                     xlworksheet.Cells(StartRow, 1) = MHCCD_H2T(i)
                     For j = 1 To NSHCC_H2T(i)
-                        StartRow = StartRow + j
+                        StartRow = StartRow + 1
                         xlworksheet.Cells(StartRow, 3) = SHCCD_H2T(i, j)
                         xlworksheet.Cells(StartRow, 4) = SHCCCost_H2T(i, j)
                     Next
@@ -141,7 +141,7 @@ Partial Public Class frmMainPage
 
             StartRow = StartRow + 1
             For i = 1 To NConsum_H2T
-                StartRow = StartRow + i
+                StartRow = StartRow + 1
                 xlworksheet.Cells(StartRow, 1) = ConsumTy_H2T(i)
                 xlworksheet.Cells(StartRow, 2) = ConsumUnit_H2T(i)
                 xlworksheet.Cells(StartRow, 3) = ConsumIQ_H2T(i)
@@ -176,7 +176,7 @@ Partial Public Class frmMainPage
                         ' grid purchase is only the part of total demand that the plant's output
                         ' cannot cover.
                         If (H2GP_TotalEnergy_E * NU_H2GP + H2S_TotalEnergy_E + H2T_TotalEnergy_E) > (Power_E * NU_NPP) Then
-                            If (H2GP_TotalEnergy_E * NU_NPP + H2S_TotalEnergy_E) > (Power_E * NU_NPP) Then
+                            If (H2GP_TotalEnergy_E * NU_H2GP + H2S_TotalEnergy_E) > (Power_E * NU_NPP) Then
                                 xlworksheet.Cells(StartRow + 2, 2) = (H2T_TotalEnergy_E * 1000 * 8760)
                             End If
                             If (H2GP_TotalEnergy_E * NU_H2GP + H2S_TotalEnergy_E) <= (Power_E * NU_NPP) Then
@@ -206,6 +206,7 @@ Partial Public Class frmMainPage
             ' Driver wages and fuel cost apply only to vehicle transport; two rows are reserved
             ' whichever branch writes them.
             If H2TTy = 1 Then
+                StartRow = StartRow + 1
                 If OMECostVal_H2T = 1 Then
                     xlworksheet.Cells(StartRow, 1) = "Driver's wages are " & TransVehDriverCost & " " & Cur
                     xlworksheet.Cells(StartRow + 1, 1) = "Fuel cost is " & TransVehFuelCost & " " & Cur
@@ -225,8 +226,8 @@ Partial Public Class frmMainPage
                 xlworksheet.Cells(StartRow, 2) = ("Routine O&M cost as % of capital cost")
                 xlworksheet.Cells(StartRow, 3) = ("Refurbishment cost as % of capital cost")
                 xlworksheet.Cells(StartRow + 1, 1) = ("Entire Hydrogen Plant")
-                xlworksheet.Cells(StartRow + 1, 2) = (SpOMCost_H2T)
-                xlworksheet.Cells(StartRow + 1, 3) = (SpRfurCost_H2T)
+                xlworksheet.Cells(StartRow + 1, 2) = (SpOMCost_H2T * 100)
+                xlworksheet.Cells(StartRow + 1, 3) = (SpRfurCost_H2T * 100)
             End If
         ElseIf OptOMC_H2S = 1 Then   'Year wise
             xlworksheet.Cells(StartRow + 2, 1) = ("Varying  O&&M Cost for different years")
@@ -235,7 +236,7 @@ Partial Public Class frmMainPage
             xlworksheet.Cells(StartRow, 2) = ("Total O&M cost of one unit of h2s")
             ' Both the start and end years are included, so 2020 to 2024 gives five rows.
             For i = 1 To (Y_OpEnd_H2S - Y_OpStart_H2S + 1)
-                StartRow = StartRow + i
+                StartRow = StartRow + 1
                 ' The year is rebuilt from the loop index, so entry 1 of MHOMCost_H2S is the start
                 ' year.
                 xlworksheet.Cells(StartRow, 1).Value = (Y_OpStart_H2S + i - 1)
@@ -252,7 +253,7 @@ Partial Public Class frmMainPage
             ' The loop runs one past the inclusive year count, so for 2030 to 2032 it writes four
             ' rows, 2030 to 2033, and MHDCCost_H2T must hold that many entries.
             For i = 1 To ((Y_SiteClose_H2T - Y_DecomStart_H2T + 1) + 1)
-                StartRow = StartRow + i
+                StartRow = StartRow + 1
                 xlworksheet.Cells(StartRow, 1).Value = (Y_DecomStart_H2T + i - 1)
                 xlworksheet.Cells(StartRow, 2).Value = System.Math.Round(MHDCCost_H2T(i), 2)
             Next
