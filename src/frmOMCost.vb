@@ -167,15 +167,15 @@ Public Class frmOMCost
                 End If
                 If Iplant = 2 Then
                     cmdOMH2Param.Visible = True
-                    cmdOMH2Param.Text = "Enter/Edit parameters affecting operating cost of H2 Generation"
+                    cmdOMH2Param.Text = If(FrameOMH2.Visible, "Hide parameters affecting operating cost due to energy consumption", "Enter/Edit parameters affecting operating cost due to energy consumption")
                 End If
                 If Iplant = 3 Then
                     cmdOMH2Param.Visible = True
-                    cmdOMH2Param.Text = "Enter/Edit parameters affecting operating cost of H2 Transport"
+                    cmdOMH2Param.Text = If(FrameOMH2.Visible, "Hide parameters affecting operating cost due to energy consumption", "Enter/Edit parameters affecting operating cost due to energy consumption")
                 End If
                 If Iplant = 4 Then
                     cmdOMH2Param.Visible = True
-                    cmdOMH2Param.Text = "Enter/Edit parameters affecting operating cost of H2 Storage"
+                    cmdOMH2Param.Text = If(FrameOMH2.Visible, "Hide parameters affecting operating cost due to energy consumption", "Enter/Edit parameters affecting operating cost due to energy consumption")
                 End If
             Case OptOMC(1).Checked
                 FrameBlockEst.Visible = False
@@ -270,9 +270,9 @@ Public Class frmOMCost
         With cmdOMH2Param
             .Font = New System.Drawing.Font(.Font.Name, 8.0! * Math.Min(SFH, SFV), .Font.Style)
             .Left = TxtOMEcost.Left + TxtOMEcost.Width + CInt(4 * SFH)
-            .Top = CInt(0.5 * (FrameOMECost.Height - .Height))
             .Width = CInt(148 * SFH)
             .Height = CInt(56 * SFV)
+            .Top = CInt(0.5 * (FrameOMECost.Height - .Height))
         End With
         With cmdAnnualOM
             .Font = New System.Drawing.Font(.Font.Name, 12.0! * Math.Min(SFH, SFV), .Font.Style)
@@ -461,26 +461,26 @@ Public Class frmOMCost
         subhead = InputBox("Enter description of sub-head", "Input box to enter sub-head description")
         FGOMSH.Item(0, FGOMSH.RowCount - 1).Value = subhead
         ' The reply is converted from String to Single. Cancel returns an empty string, and an
-        ' empty or non-numeric reply fails that conversion.
-        CostH = InputBox("Enter cost of sub-head for the facility", "Input box to enter sub-head cost")
+        ' empty or non-numeric reply is taken as 0.
+        If Not Single.TryParse(InputBox("Enter cost of sub-head for the facility", "Input box to enter sub-head cost"), CostH) Then CostH = 0
         FGOMSH.Item(1, FGOMSH.RowCount - 1).Value = CostH
         ' Columns 2 to 5 carry electricity, desalination, district heating and industrial heating.
         ' Each is asked for only for the nuclear plant, and only when the matching
         ' NPPOthUtil(1..4) is 1.
         If Iplant = 1 And NPPOthUtil(1) = 1 Then
-            CostHE = InputBox("Enter cost of sub-head for Electricity Generation", "Input box to enter sub-head cost")
+            If Not Single.TryParse(InputBox("Enter cost of sub-head for Electricity Generation", "Input box to enter sub-head cost"), CostHE) Then CostHE = 0
             FGOMSH.Item(2, FGOMSH.RowCount - 1).Value = CostHE
         End If
         If Iplant = 1 And NPPOthUtil(2) = 1 Then
-            CostHD = InputBox("Enter cost of sub-head for Desalination", "Input box to enter sub-head cost")
+            If Not Single.TryParse(InputBox("Enter cost of sub-head for Desalination", "Input box to enter sub-head cost"), CostHD) Then CostHD = 0
             FGOMSH.Item(3, FGOMSH.RowCount - 1).Value = CostHD
         End If
         If Iplant = 1 And NPPOthUtil(3) = 1 Then
-            CostHDH = InputBox("Enter cost of sub-head for District Heating", "Input box to enter sub-head cost")
+            If Not Single.TryParse(InputBox("Enter cost of sub-head for District Heating", "Input box to enter sub-head cost"), CostHDH) Then CostHDH = 0
             FGOMSH.Item(4, FGOMSH.RowCount - 1).Value = CostHDH
         End If
         If Iplant = 1 And NPPOthUtil(4) = 1 Then
-            CostHIH = InputBox("Enter cost of sub-head for Industrical Heating", "Input box to enter sub-head cost")
+            If Not Single.TryParse(InputBox("Enter cost of sub-head for Industrical Heating", "Input box to enter sub-head cost"), CostHIH) Then CostHIH = 0
             FGOMSH.Item(5, FGOMSH.RowCount - 1).Value = CostHIH
         End If
         ' Memorised after every cell is filled so the arrays take the whole new row.
@@ -699,6 +699,7 @@ Public Class frmOMCost
         OMCStore_NPP = False
 	End Sub
 	Private Sub FGOMSH_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGOMSH.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         ' The last column acts as the delete control for its sub-head row.
         ' Memorise_OMHeads_Post_SHDel runs while nshom still holds the old count; then the count
         ' drops by one and the grid is rebuilt.
@@ -717,6 +718,7 @@ Public Class frmOMCost
 
     End Sub
 	Private Sub FGOMYW_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGOMYW.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = FGOMYW.ColumnCount - 1 Then
             ' The open year's sub-heads are memorised before OMYWIndex changes, so they are kept
             ' under the year they were edited for.
