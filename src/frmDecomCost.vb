@@ -260,26 +260,26 @@ Partial Public Class frmDecomCost
 
         SDHeadDes = InputBox("Enter description of sub-head", "Input box to enter sub-head description")
         FGDecomSH(0, FGDecomSH.RowCount() - 1).Value = SDHeadDes
-        ' With Option Strict Off the string reply is converted to Single here. An empty reply, as
-        ' from Cancel, or non-numeric text raises an InvalidCastException.
-        shdccost = InputBox("Enter cost of sub-head for facility", "Input box to enter sub-head cost")
+        ' The string reply is converted to Single here. An empty reply, as from Cancel, or
+        ' non-numeric text is taken as 0.
+        If Not Single.TryParse(InputBox("Enter cost of sub-head for facility", "Input box to enter sub-head cost"), shdccost) Then shdccost = 0
         FGDecomSH(1, FGDecomSH.RowCount() - 1).Value = shdccost
         ' Co-product columns 2 to 5 match NPPOthUtil(1) to NPPOthUtil(4), so each column is the
         ' flag index + 1. They are only asked for plant 1.
         If Iplant = 1 And NPPOthUtil(1) = 1 Then
-            shdccostele = InputBox("Enter cost of sub-head for Electricity Generation", "Input box to enter sub-head cost")
+            If Not Single.TryParse(InputBox("Enter cost of sub-head for Electricity Generation", "Input box to enter sub-head cost"), shdccostele) Then shdccostele = 0
             FGDecomSH(2, FGDecomSH.RowCount() - 1).Value = shdccostele
         End If
         If Iplant = 1 And NPPOthUtil(2) = 1 Then
-            shdccostdesal = InputBox("Enter cost of sub-head for Desalination", "Input box to enter sub-head cost")
+            If Not Single.TryParse(InputBox("Enter cost of sub-head for Desalination", "Input box to enter sub-head cost"), shdccostdesal) Then shdccostdesal = 0
             FGDecomSH(3, FGDecomSH.RowCount() - 1).Value = shdccostdesal
         End If
         If Iplant = 1 And NPPOthUtil(3) = 1 Then
-            shdccostdh = InputBox("Enter cost of sub-head for District Heating", "Input box to enter sub-head cost")
+            If Not Single.TryParse(InputBox("Enter cost of sub-head for District Heating", "Input box to enter sub-head cost"), shdccostdh) Then shdccostdh = 0
             FGDecomSH(4, FGDecomSH.RowCount() - 1).Value = shdccostdh
         End If
         If Iplant = 1 And NPPOthUtil(4) = 1 Then
-            shdccostih = InputBox("Enter cost of sub-head for Industrial Heating", "Input box to enter sub-head cost")
+            If Not Single.TryParse(InputBox("Enter cost of sub-head for Industrial Heating", "Input box to enter sub-head cost"), shdccostih) Then shdccostih = 0
             FGDecomSH(5, FGDecomSH.RowCount() - 1).Value = shdccostih
         End If
         Memorise_DCSHeads(DCYWIndex)
@@ -438,6 +438,7 @@ Partial Public Class frmDecomCost
 
 
     Private Sub FGDecomSH_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGDecomSH.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         ' Only the last column acts as the delete control. The stored heads are adjusted for the
         ' clicked row before the count drops by one, then the grid is rebuilt and refilled from
         ' the shorter list.
@@ -461,6 +462,7 @@ Partial Public Class frmDecomCost
     End Sub
 
     Private Sub FGDecomYW_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGDecomYW.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = FGDecomYW.ColumnCount - 1 Then
             ' The open year's sub-heads must be memorised before DCYWIndex is overwritten below,
             ' or they would be saved under the newly clicked year.
