@@ -607,10 +607,10 @@ Partial Public Class frmCapCost
             "Input box to enter sub-head description")
         Call Format_CapCostDet_Sub(MHIndex)
         FGCCSH(0, FGCCSH.RowCount - 1).Value = pstring
-        ' The returned string converts implicitly to Single. A blank entry, including Cancel, or a
-        ' non-numeric entry raises InvalidCastException here.
-        pPrice = InputBox("Enter cost of sub-head", "Input box to enter " & _
-            "sub-head cost")
+        ' The returned string converts to Single. A blank entry, including Cancel, or a
+        ' non-numeric entry is taken as 0.
+        If Not Single.TryParse(InputBox("Enter cost of sub-head", "Input box to enter " & _
+            "sub-head cost"), pPrice) Then pPrice = 0
         FGCCSH(1, FGCCSH.RowCount - 1).Value = pPrice
         ' Saved at once so the new row survives switching main heads.
         Call Memorise_CCSHeads(MHIndex)
@@ -850,6 +850,7 @@ Partial Public Class frmCapCost
     End Sub
 
     Private Sub FGCCMH_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGCCMH.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = 3 Then
             ' Before a main head is deleted, the open sub-head grid is saved under the old
             ' MHIndex. Otherwise its edits would be lost when the heads are renumbered.
@@ -887,6 +888,7 @@ Partial Public Class frmCapCost
     End Sub
 
     Private Sub FGCCSH_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGCCSH.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = 2 Then
             SHIndexDel = e.RowIndex
             Call Memorise_CCHeads_Post_SHDel(MHIndex, SHIndexDel)
