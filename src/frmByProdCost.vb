@@ -32,7 +32,7 @@ Public Class frmByProdCost
                 If Reply = MsgBoxResult.No Then
                     Dim ByProdQ As Single
                     ' The reply is converted to Single, so it must be numeric text.
-                    ByProdQ = InputBox("Enter annual By-Product prouction", "Input box to enter sub-head cost")
+                    If Not Single.TryParse(InputBox("Enter annual By-Product prouction", "Input box to enter sub-head cost"), ByProdQ) Then ByProdQ = 0
                     FGBP.Item(3, FGBP.RowCount - 1).Value = ByProdQ
                 ElseIf Reply = MsgBoxResult.Yes Then
                     Dim ByProdQ As Single
@@ -41,7 +41,7 @@ Public Class frmByProdCost
                 End If
             Else
                 Dim ByProdQ As Single
-                ByProdQ = InputBox("Enter annual By-Product prouction", "Input box to enter sub-head cost")
+                If Not Single.TryParse(InputBox("Enter annual By-Product prouction", "Input box to enter sub-head cost"), ByProdQ) Then ByProdQ = 0
                 FGBP.Item(3, FGBP.RowCount - 1).Value = ByProdQ
             End If
 
@@ -85,6 +85,7 @@ Public Class frmByProdCost
     End Sub
 
     Private Sub FGBP_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGBP.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         ' The last column acts as the delete control. The deleted row index is passed before the
         ' count is reduced, then the grid is rebuilt and re-memorised.
         If e.ColumnIndex = FGBP.ColumnCount - 1 Then
