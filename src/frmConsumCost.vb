@@ -226,6 +226,7 @@ Partial Public Class frmConsumCost
 	End Sub
 
     Private Sub FGCT_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGCT.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = FGCT.ColumnCount - 1 Then
             ' Called before nconsum is reduced, while the row index still matches the current
             ' grid.
