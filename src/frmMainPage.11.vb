@@ -222,31 +222,31 @@ Partial Public Class frmMainPage
                 If NPPOthUtil(4) = 1 Then
                     xlworksheet.Cells(StartRow + 5, 1) = "Industrial heating utility"
                 End If
-                xlworksheet.Cells(StartRow + 1, 2) = SpOMCost_NPP
-                xlworksheet.Cells(StartRow + 1, 3) = SpRfurCost_NPP
+                xlworksheet.Cells(StartRow + 1, 2) = SpOMCost_NPP * 100
+                xlworksheet.Cells(StartRow + 1, 3) = SpRfurCost_NPP * 100
                 If NPPOthUtil(1) = 1 Then
-                    xlworksheet.Cells(StartRow + 2, 2) = SpOMCost_NPP_Ele
+                    xlworksheet.Cells(StartRow + 2, 2) = SpOMCost_NPP_Ele * 100
                 End If
                 If NPPOthUtil(1) = 1 Then
-                    xlworksheet.Cells(StartRow + 2, 3) = SpRfurCost_NPP_Ele
+                    xlworksheet.Cells(StartRow + 2, 3) = SpRfurCost_NPP_Ele * 100
                 End If
                 If NPPOthUtil(2) = 1 Then
-                    xlworksheet.Cells(StartRow + 3, 2) = SpOMCost_NPP_Desal
+                    xlworksheet.Cells(StartRow + 3, 2) = SpOMCost_NPP_Desal * 100
                 End If
                 If NPPOthUtil(2) = 1 Then
-                    xlworksheet.Cells(StartRow + 3, 3) = SpRfurCost_NPP_Desal
+                    xlworksheet.Cells(StartRow + 3, 3) = SpRfurCost_NPP_Desal * 100
                 End If
                 If NPPOthUtil(3) = 1 Then
-                    xlworksheet.Cells(StartRow + 4, 2) = SpOMCost_NPP_DH
+                    xlworksheet.Cells(StartRow + 4, 2) = SpOMCost_NPP_DH * 100
                 End If
                 If NPPOthUtil(3) = 1 Then
-                    xlworksheet.Cells(StartRow + 4, 3) = SpRfurCost_NPP_DH
+                    xlworksheet.Cells(StartRow + 4, 3) = SpRfurCost_NPP_DH * 100
                 End If
                 If NPPOthUtil(4) = 1 Then
-                    xlworksheet.Cells(StartRow + 5, 2) = SpOMCost_NPP_IH
+                    xlworksheet.Cells(StartRow + 5, 2) = SpOMCost_NPP_IH * 100
                 End If
                 If NPPOthUtil(4) = 1 Then
-                    xlworksheet.Cells(StartRow + 5, 3) = SpRfurCost_NPP_IH
+                    xlworksheet.Cells(StartRow + 5, 3) = SpRfurCost_NPP_IH * 100
                 End If
                 StartRow = StartRow + 5
             End If
