@@ -6,6 +6,7 @@ Partial Public Class frmMainPage
 
 #Region "Events on CellContentClick"
     Private Sub FGDetH2T_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGDetH2T.CellContentClick
+        If e.RowIndex < 0 Then Exit Sub
         ' Column 2 holds the links. Main-page values are stored before the detail form opens so
         ' that it sees the latest edits, and then this page closes.
         If e.ColumnIndex = 2 Then
