@@ -112,6 +112,11 @@ Public Class CostModelTests
                    Dim Click As New MouseEventArgs(MouseButtons.Left, 1, CInt(P.Width / 2 + P.Width / 4 * Math.Cos(Mid)), CInt(P.Height / 2 + P.Height / 4 * Math.Sin(Mid)), 0)
                    GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(P, {Click})
                    Assert.Equal("Hydrogen storage cost break-up", Main.FrameL2Legend.Text)
+                   ' Liquid storage costing twice as much has twice the share of capital in its O&M.
+                   Main.OptH2StoreMethod(1).Checked = True
+                   Enter(Main.FGDetH2S, "1E5", "0", "2000", "2E8", "0", "2", "0")
+                   Main.CmdQuickEst.PerformClick()
+                   Assert.Equal(0.02 * 200000000.0, SHOMCost_H2S(1, 2), 0)
 
                    Main.ChkFacilities(2).Checked = False
                    Facility(2) = 0
@@ -199,6 +204,10 @@ Public Class OMCostTests
                    Main.OptH2GPLoc(1).Checked = True : H2GPLoc = 1
                    Global.HEEP.My.MyProject.Forms.MDIMainHEEP.mnuOMCH2GP.PerformClick()
                    Dim F = Global.HEEP.My.MyProject.Forms.frmOMCost
+                   ' Once the constant cost is chosen again, the button still hides and shows the energy parameters.
+                   F.OptOMC(1).Checked = True : F.OptOMC(0).Checked = True
+                   F.cmdOMH2Param.PerformClick() : Assert.False(F.FrameOMH2.Visible)
+                   F.cmdOMH2Param.PerformClick() : Assert.True(F.FrameOMH2.Visible)
                    F.chkOMECost.Checked = True
                    F.OptECost(1).Checked = True
                    ' The cost cells open for typing once the option is stored and the grid shown again.

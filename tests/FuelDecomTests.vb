@@ -137,6 +137,11 @@ Public Class FuelDecomTests
                    F.cmdAnnualDecom.PerformClick()
                    ClickCell(F.FGDecomYW, F.FGDecomYW.ColumnCount - 1, 0)
                    Answer(F.CmdAddDecomHead, "Dismantling", "2E8")
+                   ' A cost left empty in the next year, as Cancel leaves it, is 0.
+                   ClickCell(F.FGDecomYW, F.FGDecomYW.ColumnCount - 1, 1)
+                   Answer(F.CmdAddDecomHead, "Survey", "")
+                   Dim Last = F.FGDecomSH.RowCount - 1
+                   Assert.Equal({"Survey", "0"}, {F.FGDecomSH(0, Last).Value, CStr(F.FGDecomSH(1, Last).Value)})
                    F.CmdStore_DCCost.PerformClick()
                    F.CmdGoNext.PerformClick()
                    Dim Main = Global.HEEP.My.MyProject.Forms.frmMainPage
