@@ -8,7 +8,6 @@ Module Module1FuelCost
     Sub Calculate_Enrichment_Details(ByVal af As Short)
 
         Dim StWtIn, StWtOut, Tail As Single
-        Dim fm As frmFuelCost = frmFuelCost
         ' RR is feed per kg of product, (Enrichment - xt) / (xf - xt). Example: Enrichment 0.03,
         ' xf 0.00711 and xt 0.002 give 0.028 / 0.00511 = about 5.479.
         RR(af + 1) = (Enrichment(af + 1) - xt(af + 1)) / (xf(af + 1) - xt(af + 1))
@@ -22,7 +21,6 @@ Module Module1FuelCost
         ' - 2x) ln((1 - x)/x). With the numbers above, V is about 3.268, 6.188 and 4.869, giving
         ' 3.268 + 4.479 * 6.188 - 5.479 * 4.869, which is about 4.31.
         SWU(af + 1) = Math.Round(((RR(af + 1) - 1) * Tail) + StWtOut - (RR(af + 1) * StWtIn), 2)
-        fm = Nothing
 
     End Sub
 

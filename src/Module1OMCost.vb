@@ -443,7 +443,6 @@ Module Module1OMCost
     ''' OMECost_H2GP, which feeds the block estimate.
     ''' </summary>
     Public Sub Calculate_OM_H2GCost()
-        Dim frm As frmOMCost = frmOMCost
         ' Only H2GPLoc values 0 and 1 are handled; any other value leaves the previous costs in
         ' place.
         If H2GPLoc = 0 Then
@@ -472,14 +471,12 @@ Module Module1OMCost
         ' This sum is the energy cost used as the single energy sub-head when OMECostVal_H2GP is
         ' 0.
         OMECost_H2GP = H2GOMTheCost + H2GOMEleCost
-        frm = Nothing
     End Sub
     ''' <summary>
     ''' Works out the yearly thermal, electricity and cooling-water cost of hydrogen storage for the
     ''' method in H2StoreMethod and sets OMECost_H2S.
     ''' </summary>
     Public Sub Calculate_OM_H2SCost()
-        Dim frm As frmOMCost = frmOMCost
         ' Storage methods 0 and 1 are costed the same way, while method 2 uses the hydride heating
         ' and cooling rates instead.
         If H2StoreMethod = 0 Then
@@ -549,7 +546,6 @@ Module Module1OMCost
             ' cost is shown separately.
             OMECost_H2S = H2SHydHeatCost
         End If
-        frm = Nothing
     End Sub
 
     ''' <summary>
@@ -557,7 +553,6 @@ Module Module1OMCost
     ''' H2TTy 0 this is pump electricity; for H2TTy 1 it is vehicle fuel plus driver wages.
     ''' </summary>
     Public Sub Calculate_OM_H2TCost()
-        Dim frm As frmOMCost = frmOMCost
         If H2TTy = 0 Then
 
 
@@ -637,7 +632,6 @@ Module Module1OMCost
             OMC_H2TVeh_Cal = True
             OMECost_H2T = TransVehFuelCost + TransVehDriverCost
         End If
-        frm = Nothing
     End Sub
     '*************************
     ' Display Routines which simply fill the value of parameters entered
