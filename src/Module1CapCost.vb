@@ -208,10 +208,10 @@ Module Module1CapCost
         End If
 
         Dim m1 As Single
-        ' When H2BOR×H2StoreTime is not negative, this factor lies between 1 and 2. It grows the
-        ' throughput to cover boil-off loss over the storage time; for example, BOR×time = 0.1
-        ' gives 1 + (1 - e^-0.1) ≈ 1.095.
-        m1 = (1 + (1 - Math.Exp(-H2BOR * H2StoreTime)))
+        ' H2BOR is per day and H2StoreTime in hours, hence the 24. When the product is not
+        ' negative, this factor lies between 1 and 2. It grows the throughput to cover boil-off
+        ' loss over the storage time; for example, BOR×time = 0.1 gives 1 + (1 - e^-0.1) ≈ 1.095.
+        m1 = (1 + (1 - Math.Exp(-H2BOR / 24 * H2StoreTime)))
         Dim m2 As Single
         ' Dividing by 8760 hours turns the annual rated output into an hourly rate, which matches
         ' the kg/hr reference capacity.
@@ -355,9 +355,9 @@ Module Module1CapCost
         VehTransTime = VehNo * VehDayTransTime
         VehDayLoadTime = VehNo * TransVehLoadTime
         VehTotTime = VehTransTime + VehDayLoadTime
-        ' Int truncates toward zero, so fewer than 8760 total hours gives 0 vehicles and a vehicle
-        ' cost of 0. For example, 1000 loads × (2 h trip + 1 h load) = 3000 h gives Int(0.34) = 0.
-        VehYr = Int(VehTotTime / 8760)
+        ' Any part of a year's hours needs a whole vehicle. For example, 1000 loads × (2 h trip +
+        ' 1 h load) = 3000 h gives Ceiling(0.34) = 1.
+        VehYr = Math.Ceiling(VehTotTime / 8760)
 
         TransVehCost = CSng(Math.Round((TransVehPrice * VehYr), 0))
 
@@ -522,10 +522,10 @@ Module Module1CapCost
             Call Reset_TotalCC_per_H2GP()
         End If
         If Iplant = 3 Then
-            Call Reset_TotalCC_per_H2S()
+            Call Reset_TotalCC_per_H2T()
         End If
         If Iplant = 4 Then
-            Call Reset_TotalCC_per_H2T()
+            Call Reset_TotalCC_per_H2S()
         End If
 
         Dim i As Short
@@ -1360,7 +1360,7 @@ Module Module1CapCost
 
         tot_cc = 0
         'change numbers to fraction
-        For i = 1 To CShort(N_Const_NPP)
+        For i = 1 To CShort(N_Const_H2GP)
             tot_cc = tot_cc + TotalCC_Per_H2GP(i)
             TotalCC_Per_H2GP_LCHG(i) = TotalCC_Per_H2GP(i) / 100
         Next
@@ -1390,7 +1390,7 @@ Module Module1CapCost
 
         tot_cc = 0
         'change numbers to fraction
-        For i = 1 To CShort(N_Const_NPP)
+        For i = 1 To CShort(N_Const_H2S)
             tot_cc = tot_cc + TotalCC_Per_H2S(i)
             TotalCC_Per_H2S_LCHG(i) = TotalCC_Per_H2S(i) / 100
         Next
@@ -1420,13 +1420,13 @@ Module Module1CapCost
         Dim tot_cc As Single
         Dim FF As Single
 
-        For i = 1 To CShort(N_Const_NPP)
+        For i = 1 To CShort(N_Const_H2T)
             TotalCC_Per_H2T_LCHG(i) = TotalCC_Per_H2T(i) / 100
         Next i
 
         tot_cc = 0
         'change numbers to fraction
-        For i = 1 To CShort(N_Const_NPP)
+        For i = 1 To CShort(N_Const_H2T)
             tot_cc = tot_cc + TotalCC_Per_H2T(i)
             TotalCC_Per_H2T_LCHG(i) = TotalCC_Per_H2T(i) / 100
         Next

@@ -255,9 +255,9 @@ Module Module1TechDet
             H2StoreCap = System.Math.Round(H2rate * H2StoreTime, 2)
             H2CoolWater = System.Math.Round(H2ComPower * 50 / 2.2, 2)
         ElseIf H2StoreMethod = 1 Then
-            ' H2BOR enters the exponent as stored, with no division by 2400, unlike the grid-based
+            ' H2BOR is stored per day, so dividing by 24 gives the per-hour rate of the grid-based
             ' routine.
-            FactorT0 = 1 + (1 - Math.Exp(-H2BOR * H2StoreTime))
+            FactorT0 = 1 + (1 - Math.Exp(-H2BOR / 24 * H2StoreTime))
             H2StoreCap = System.Math.Round(H2rate * H2StoreTime * FactorT0, 2)
             H2LiqPower = System.Math.Round(H2LiqEnergy * H2rate * FactorT0, 2)
             H2CoolWater = System.Math.Round(H2CoolWaterR * H2rate * FactorT0, 2)
@@ -344,14 +344,11 @@ Module Module1TechDet
             .FGPLDet(1, 1).Value = H2PipeDia
             .FGPLDet(1, 2).Value = H2FricFact
             .FGPLDet(1, 3).Value = H2TransTemp
-            ' Under option 0, rows 4–6 keep their current value and are only greyed. Otherwise
-            ' they show the stored results, with pressures converted from Pa to MPa.
-            If .OptPTData(0).Checked Then
-                .FGPLDet(1, 4).Style.BackColor = System.Drawing.SystemColors.ButtonFace
-            Else
-                .FGPLDet(1, 4).Value = H2TransPrDel / 1000000.0!
-                .FGPLDet(1, 4).Style.BackColor = System.Drawing.SystemColors.HighlightText
-            End If
+            ' The delivery pressure is an input under both options. Under option 0, rows 5 and 6
+            ' keep their current value and are only greyed. Otherwise they show the stored
+            ' results, with pressures converted from Pa to MPa.
+            .FGPLDet(1, 4).Value = H2TransPrDel / 1000000.0!
+            .FGPLDet(1, 4).Style.BackColor = System.Drawing.SystemColors.HighlightText
             If .OptPTData(0).Checked Then
                 .FGPLDet(1, 5).Style.BackColor = System.Drawing.SystemColors.ButtonFace
             Else

@@ -116,6 +116,8 @@ Public Class CapCostTests
                    Assert.Equal(4000000000.0!, TotalCC_NPP)
                    Assert.Equal(1.0, TotalCC_H2T / Double.Parse(Shown, Globalization.CultureInfo.InvariantCulture), 6)
                    Assert.Equal(TotalCC_H2T.ToString("0.00E+00"), Main.FGDetH2T(1, 1).Value)
+                   ' Transport's yearly shares that do not add up to 100 are shown as an even split.
+                   Assert.Equal({"20", "20", "20", "20", "20"}, StoreAndReopen(M.mnuCCH2T, {"10", "10", "10", "10", "10"}))
                End Sub, DialogResult.No)
     End Sub
 End Class

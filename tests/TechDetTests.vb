@@ -58,6 +58,16 @@ Public Class TechDetTests
                               Assert.Equal(168.0!, H2StoreTime)
                               Assert.Equal(CSng(F.FGH2StoreDet(1, 5).Value), HydHeatPower)
                               Assert.True(TDStore_H2S)
+                              ' Liquid storage with 0.1 %/day boil-off: a case read and the
+                              ' liquefier's cost size it as the page does.
+                              F.OptH2StoreMethod(1).Checked = True
+                              F.CmdStore_TechDet.PerformClick()
+                              Dim Cap = H2StoreCap
+                              Calculate_H2Store_Parameter_AfterRead(1)
+                              Assert.Equal(Cap, H2StoreCap, 0)
+                              H2SRefLiqSize = 454 : H2SRefLiqCost = 44100 : H2SLiqSizeExp = 0.65
+                              Calculate_CapCost_H2StoreLiq()
+                              Assert.Equal(454 * 44100 * (Cap / 168 / 454) ^ 0.65, H2LiquifierCost, 10.0)
                               F.Close()
                           End Sub)
         Assert.Empty(Msgs)
@@ -92,6 +102,11 @@ Public Class TechDetTests
                               Assert.Equal(1, H2TTy)
                               Assert.Equal(50000.0!, H2TransDist)
                               Assert.Equal(181.0!, TransVehCap)
+                              ' 48,398 loads of 181 kg, each 100 km at 40 km/h and 2 h loading,
+                              ' take 24.9 vehicle-years: 25 vehicles are bought.
+                              TransVehPrice = 100000
+                              Calculate_CapCost_H2TVeh()
+                              Assert.Equal(2500000.0!, TransVehCost)
                               F.Close()
                           End Sub)
         Assert.Empty(Msgs)
@@ -129,6 +144,9 @@ Public Class TechDetTests
     Public Sub EditingPipelineGridRecalculatesPowerUnderBuiltInOption()
         Ui.Run(Sub()
                    Dim F = Open(3)
+                   ' Back from vehicle, the delivery pressure is an input again, not a result.
+                   F.OptH2TTy(1).Checked = True : F.OptH2TTy(0).Checked = True
+                   Assert.Equal(Drawing.SystemColors.HighlightText, F.FGPLDet(1, 4).Style.BackColor)
                    Dim Before = CDbl(F.FGPLDet(1, 6).Value)
                    Edit(F.FGPLDet, 1, "0.1")
                    Assert.NotEqual(Before, CDbl(F.FGPLDet(1, 6).Value))
