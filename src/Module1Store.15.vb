@@ -108,9 +108,9 @@ Partial Module Module1Store
                         & " Programme will set refurbishment years")
                     'Save data
                     If IsNumeric(.TxtYRef(r - 1).Text) Then Y_RefurYrs(r) = Val(.TxtYRef(r - 1).Text)
-                    ' Spreads the defaults evenly across the operating life using N_Refur.
-                    ' Example: Y_OpStart 2029, N_Op 40, N_Refur 1 gives 2029 + 1 * 40 / 2 = 2049.
-                    If Not IsNumeric(.TxtYRef(r - 1).Text) Then Y_RefurYrs(r) = (Y_OpStart + r * N_Op / (N_Refur + 1))
+                    ' Spreads the defaults evenly across the operating life using N_RefurYrs.
+                    ' Example: Y_OpStart 2029, N_Op 40, N_RefurYrs 1 gives 2029 + 1 * 40 / 2 = 2049.
+                    If Not IsNumeric(.TxtYRef(r - 1).Text) Then Y_RefurYrs(r) = (Y_OpStart + r * N_Op / (N_RefurYrs + 1))
                 Next r
             ' With any other check state, N_RefurYrs and Y_RefurYrs keep their earlier values and
             ' are still copied below.

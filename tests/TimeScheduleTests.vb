@@ -55,6 +55,10 @@ Public Class TimeScheduleTests
     Public Sub RefurbishmentEveryYearSetsOneAfterEachOperatingYear()
         Ui.Run(Sub()
                    Dim F = OpenPage()
+                   ' Three refurbishments with no years given are spread over the 40 years.
+                   F.TxtNRef.Text = "3"
+                   F.CmdStore_TS.PerformClick()
+                   Assert.Equal({2040, 2050, 2060}, Y_RefurYrs_NPP.Skip(1).Take(3))
                    F.TxtNRef.Text = "1"
                    F.ChkRefurAllYr.CheckState = CheckState.Checked
                    F.CmdStore_TS.PerformClick()
