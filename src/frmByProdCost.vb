@@ -95,6 +95,7 @@ Public Class frmByProdCost
             Call Format_ByProdCost()
             Call Fill_ByProdCost()
             Call Memorise_ByProdDet()
+            If Iplant = 2 Then BPCStore_H2GP = False
 
         End If
     End Sub

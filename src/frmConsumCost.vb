@@ -236,6 +236,11 @@ Partial Public Class frmConsumCost
             Call Format_ConsumCost() 'ProgLevel Programmer
             Call Fill_CosumCost() 'ProgLevel Programmer
             Call Memorise_ConsumDet() 'ProgLevel Programmer
+            ' As after an addition, closing the form will then ask to store.
+            If Iplant = 1 Then ConsCStore_NPP = False
+            If Iplant = 2 Then ConsCStore_H2GP = False
+            If Iplant = 3 Then ConsCStore_H2T = False
+            If Iplant = 4 Then ConsCStore_H2S = False
         End If
     End Sub
 End Class

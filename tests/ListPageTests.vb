@@ -45,7 +45,12 @@ Public Class ListPageTests
                    Assert.Equal(2, NByProd_H2GP)
                    Assert.Equal({"Heat", "Argon"}, ByProdTy_H2GP.Skip(1).Take(2))
                    Assert.Equal({3.0F, 1.5F}, ByProdRate_H2GP.Skip(1).Take(2))
-               End Sub)
+                   ' A row deleted after storing is offered for storing on closing.
+                   F = Ui.ShowPage(Global.HEEP.My.MyProject.Forms.frmByProdCost)
+                   ClickCell(F.FGBP, F.FGBP.ColumnCount - 1, 0)
+                   F.Close()
+                   Assert.Equal({"Argon"}, ByProdTy_H2GP.Skip(1).Take(NByProd_H2GP))
+               End Sub, DialogResult.Yes)
     End Sub
 
     ' Each page opened for a facility shows that facility's stored rows, H2T being Iplant 3 and
@@ -71,9 +76,12 @@ Public Class ListPageTests
                            Assert.Equal(New Object() {"l", 10.0F, 400.0F, 1.2F, CShort(1)}, Enumerable.Range(2, 5).Select(Function(I) C.FGCT.Item(I, 0).Value).ToArray())
                        Else
                            Assert.Equal({"Nitrogen", "Water"}, Column(C.FGCT, 1))
+                           ' A row deleted after storing is offered for storing on closing.
+                           ClickCell(C.FGCT, C.FGCT.ColumnCount - 1, 0)
                        End If
                        C.Close()
                    Next
-               End Sub)
+                   Assert.Equal({"Water"}, ConsumTy_H2S.Skip(1).Take(NConsum_H2S))
+               End Sub, DialogResult.Yes)
     End Sub
 End Class
