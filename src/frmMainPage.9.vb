@@ -159,14 +159,14 @@ Partial Public Class frmMainPage
             ' Electricity cost details are written only for vehicle transport.
             If H2TTy = 1 Then
                 If OMECostVal_H2T = 1 Then
-                    xlworksheet.Cells(StartRow, 1) = "User provided operating cost of energy consumption is " & OMECost_H2S & " " & Cur
+                    xlworksheet.Cells(StartRow, 1) = "User provided operating cost of energy consumption is " & OMECost_H2T & " " & Cur
                     StartRow = StartRow + 1
                     xlworksheet.Cells(StartRow, 1) = ("Cost of electricity drawn from grid (" + Cur + "/kWe-h)")
                     xlworksheet.Cells(StartRow, 2) = (H2TOMEleCost)
                 End If
 
                 If OMECostVal_H2T = 0 Then
-                    xlworksheet.Cells(StartRow, 1) = "Operating cost of energy consumption calculated uisng built-in features is " & OMECost_H2S & " " & Cur
+                    xlworksheet.Cells(StartRow, 1) = "Operating cost of energy consumption calculated uisng built-in features is " & OMECost_H2T & " " & Cur
                     StartRow = StartRow + 1
                     xlworksheet.Cells(StartRow + 1, 1) = ("Unit cost of electricity drawn from grid (" + Cur + "/kWe-h)")
                     xlworksheet.Cells(StartRow + 1, 2) = (H2TOMEleR)
@@ -229,20 +229,20 @@ Partial Public Class frmMainPage
                 xlworksheet.Cells(StartRow + 1, 2) = (SpOMCost_H2T * 100)
                 xlworksheet.Cells(StartRow + 1, 3) = (SpRfurCost_H2T * 100)
             End If
-        ElseIf OptOMC_H2S = 1 Then   'Year wise
+        ElseIf OptOMC_H2T = 1 Then   'Year wise
             xlworksheet.Cells(StartRow + 2, 1) = ("Varying  O&&M Cost for different years")
             StartRow = StartRow + 3
             xlworksheet.Cells(StartRow, 1) = ("Year")
-            xlworksheet.Cells(StartRow, 2) = ("Total O&M cost of one unit of h2s")
+            xlworksheet.Cells(StartRow, 2) = ("Total O&M cost of one unit of H2T")
             ' Both the start and end years are included, so 2020 to 2024 gives five rows.
-            For i = 1 To (Y_OpEnd_H2S - Y_OpStart_H2S + 1)
+            For i = 1 To (Y_OpEnd_H2T - Y_OpStart_H2T + 1)
                 StartRow = StartRow + 1
-                ' The year is rebuilt from the loop index, so entry 1 of MHOMCost_H2S is the start
+                ' The year is rebuilt from the loop index, so entry 1 of MHOMCost_H2T is the start
                 ' year.
-                xlworksheet.Cells(StartRow, 1).Value = (Y_OpStart_H2S + i - 1)
+                xlworksheet.Cells(StartRow, 1).Value = (Y_OpStart_H2T + i - 1)
                 ' Yearly costs are rounded to two decimals for display only; the stored values
                 ' keep full precision.
-                xlworksheet.Cells(StartRow, 2).Value = System.Math.Round(MHOMCost_H2S(i), 2)
+                xlworksheet.Cells(StartRow, 2).Value = System.Math.Round(MHOMCost_H2T(i), 2)
             Next
         End If
 

@@ -47,5 +47,19 @@ Public Class ReportTests
         Assert.Contains(Texts, Function(T) T.StartsWith("User provided operating cost of energy consumption"))
         Assert.Equal(Math.Round(L1(1), 2), Double.Parse(Cell(Book, "Results", 5, 8), CultureInfo.InvariantCulture))
         Assert.Equal(Math.Round(L1(1) + L1(2) + L1(3) + L1(4), 2), Double.Parse(Cell(Book, "Results", 9, 8), CultureInfo.InvariantCulture))
+
+        ' Vehicle transport's additional data gives its own energy cost and yearly O&M costs.
+        Dim Write = Function() As Microsoft.Office.Interop.Excel.Worksheet
+                        Dim Sheet = New Microsoft.Office.Interop.Excel.Application().Workbooks.Add().Worksheets(1)
+                        GetType(frmMainPage).GetMethod("Report_H2T_AddData", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(F, {Sheet, CShort(0)})
+                        Return Sheet
+                    End Function
+        H2TTy = 1 : OMECostVal_H2T = 1 : OMECost_H2T = 12345 : OMECost_H2S = 999 : OptOMC_H2T = 0 : OptOMC_H2S = 0
+        Dim Sh = Write()
+        Assert.Contains("User provided operating cost of energy consumption is 12345 " & Cur, Enumerable.Range(1, 99).Select(Function(R) CStr(Sh.Cells(R, 1).Value)))
+        OptOMC_H2T = 1 : Y_OpStart_H2T = 2030 : Y_OpEnd_H2T = 2031 : MHOMCost_H2T(2) = 77
+        Sh = Write()
+        Dim At = Enumerable.Range(1, 99).First(Function(R) Equals(Sh.Cells(R, 2).Value, "Total O&M cost of one unit of H2T"))
+        Assert.Equal({2030, 2031, 77}, {CInt(Sh.Cells(At + 1, 1).Value), CInt(Sh.Cells(At + 2, 1).Value), CInt(Sh.Cells(At + 2, 2).Value)})
     End Sub
 End Class
