@@ -445,6 +445,11 @@ lblCurExR:
                     For I As Short = 1 To Ncur
                         If .Items(I).ToString = Str Then .SelectedIndex = I
                     Next
+                Else
+                    ' With no name given, the header is selected again in place of "ADD NEW
+                    ' Currency", whose index has no rate; that pass warns and stores.
+                    .SelectedIndex = 0
+                    Exit Sub
                 End If
             End If
             Set_Currency_Type()

@@ -9,5 +9,19 @@ Public Class StartTests
                    Assert.Equal(CSng(0.92), CSng(Splash.LstCurExR.Items(1)))
                    Assert.True(SFH > 0 AndAlso SFV > 0)
                End Sub)
+        ' "ADD NEW Currency" with its name prompt cancelled selects the header again.
+        Dim Msgs = Ui.Run(Sub()
+                              Dim Cancel As New Timer With {.Interval = 50}
+                              AddHandler Cancel.Tick, Sub()
+                                                          For Each Box In Application.OpenForms.Cast(Of Form).Where(Function(B) B.Visible AndAlso B.Controls.OfType(Of Label).Any(Function(L) L.Text = "Enter New Currency")).ToList()
+                                                              Box.DialogResult = DialogResult.Cancel
+                                                          Next
+                                                      End Sub
+                              Cancel.Start()
+                              Splash.LstCur.SelectedIndex = 6
+                              Cancel.Dispose()
+                              Assert.Equal(0, Splash.LstCur.SelectedIndex)
+                          End Sub)
+        Assert.Contains("currency", Msgs.Single())
     End Sub
 End Class
