@@ -69,6 +69,9 @@ Partial Module Module1Store
                     Calculate_OM_H2TCost()
                 End If
                 Store_FGOMH2TC()
+                ' With the built-in feature unticked, the cost typed on the page is used, as for
+                ' the H2 plant and storage.
+                If OMECostVal_H2T = 0 Then OMECost_H2T = Val(.TxtOMEcost.Text)
 
                 'Calculate O&M cost
                 Calculate_OMCost_BlockEst_H2T(SpOMCost_H2T, SpRfurCost_H2T, OMECost_H2T)

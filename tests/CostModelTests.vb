@@ -219,6 +219,14 @@ Public Class OMCostTests
                    F.CmdStore_OMCost.PerformClick()
                    F.CmdGoNext.PerformClick()
                    Assert.Equal("3.70E+07", Global.HEEP.My.MyProject.Forms.frmMainPage.FGDetH2G(1, 5).Value)
+                   ' Transport's energy cost typed as a total, the built-in feature unticked.
+                   Global.HEEP.My.MyProject.Forms.MDIMainHEEP.mnuOMCH2T.PerformClick()
+                   F = Global.HEEP.My.MyProject.Forms.frmOMCost
+                   F.chkOMECost.Checked = False
+                   F.TxtOMEcost.Text = "12345678"
+                   F.CmdStore_OMCost.PerformClick()
+                   Assert.Equal(12345678.0!, OMECost_H2T)
+                   F.CmdGoNext.PerformClick()
                End Sub, DialogResult.No)
     End Sub
 
